@@ -1,0 +1,4 @@
+Partial Public Class frmBaseS
+    Inherits System.Windows.Forms.Form
+
+End Class

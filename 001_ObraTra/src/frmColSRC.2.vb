@@ -1,0 +1,4 @@
+Partial Public Class frmColSRC
+    Inherits System.Windows.Forms.Form
+
+End Class
