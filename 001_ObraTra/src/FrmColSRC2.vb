@@ -6,10 +6,8 @@ Partial Public Class frmColSRC
     Private Const MAX_DATF As Integer = 33
     Private Const Dn1max As Integer = 44
     Private Const Dn1maxOld As Integer = 29
-    Private Const Sn1max As Integer = 13
     Private Const Rn As Integer = 39
     Private Const LOAD_IND As Integer = 10
-    Private Const UNT1 As Single = 0.001
 #Region "ÉxÅ[ÉX"
     ''' <summary>
     ''' ud(xi) = -1 marks a direction that is skipped. This fills resf(xi,25) for each active

@@ -3,7 +3,6 @@ Imports System.Math
 Partial Public Class frmBaseS
     Inherits System.Windows.Forms.Form
 
-    Const DATA_BYTE As Integer = 624           'フレン数
 
 
     ' ===============================================================

@@ -9,7 +9,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmColRC
     Inherits System.Windows.Forms.Form
 
-    Const UNT2 As Single = 0.00001
 
     '一軸曲げモーメントに対する設計
     '                                                 S56.10.01

@@ -4,7 +4,6 @@ Partial Public Class frmColSRC
     '種別
     '定義
     Const MAX_RESF As Integer = 47
-    Const Sn1max As Integer = 13
     Const DATA_BYTE As Integer = 1250
     '表示
 

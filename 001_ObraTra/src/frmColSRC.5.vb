@@ -14,8 +14,6 @@ Partial Public Class frmColSRC
     '       Call err_200, err_300
 	'======================================================
 	
-    Private Const Sn1max As Integer = 13
-	Private Const UNT1 As Single = 0.001 ' input実数の最小値
 
     '============================================================================
     ' Subroutine col_import_mat

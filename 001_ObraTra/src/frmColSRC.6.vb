@@ -5,9 +5,7 @@ Partial Public Class frmColSRC
 #End Region
 
 #Region " 定数（一般解析） "
-    Const Sn1max As Integer = 13
 
-    Const UNT1 As Single = 0.001  '0.001
 #End Region
 
 #Region " 一般解析（積雪時） "

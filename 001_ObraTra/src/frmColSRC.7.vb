@@ -13,12 +13,10 @@ Partial Public Class frmColSRC
     ''' it is the bar code above which data comes from hi_bar_data row (code - LOAD_IND). Sn1max is
     ''' used only as a plain index into resf and opt.
     ''' </summary>
-    Const Sn1max As Integer = 13, LOAD_IND As Integer = 10
     ''' <summary>
     ''' Most results are scaled by these on exit: forces by UNT1, moments by UNT2. UNT1 also floors
     ''' Sqrt arguments in col_rma.
     ''' </summary>
-    Const UNT1 As Single = 0.001!, UNT2 As Single = 0.00001!
 
     '配筋図情報
     '------------------------------------------------------------------------------------

@@ -2,7 +2,6 @@ Partial Public Class frmColSRC
     Inherits System.Windows.Forms.Form
 #Region "変数設定部"
 
-    Private Const Sn1max As Integer = 13
 
 #End Region
 

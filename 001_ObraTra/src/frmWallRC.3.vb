@@ -4,12 +4,6 @@ Partial Public Class frmWallRC
     ''' <summary>
     ''' Dn, Sn and Rn are upper bounds, so records hold 38 Singles, 31 integers and 37 results.
     ''' </summary>
-    Private Const MAX_RESF As Int32 = 13
-    Private Const MAX_DATF As Int32 = 22
-    Private Const Dn As Int32 = 37
-    Private Const Sn As Int32 = 30
-    Private Const Rn As Int32 = 36
-    Private Const DATA_BYTE As Int32 = 436
 
     Private Sub set_stat()
         btnBefore.Enabled = True

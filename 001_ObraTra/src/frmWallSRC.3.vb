@@ -1,9 +1,6 @@
 Partial Public Class frmWallSRC
     Inherits System.Windows.Forms.Form
 
-    Const MAX_RESF = 15, MAX_DATF = 25
-    Const Dnmax = 54, Snmax = 34, Rnmax = 29
-    Const MIN_PW As Single = 0.25
 
     ''--- 初期表示			'V1.0.1 Upd 
     Private Sub show_dat()

@@ -4,9 +4,6 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class frmWallSRC
     Inherits System.Windows.Forms.Form
 #Region "SRC造耐震壁(87版)"
-    Const MAX_RESF As Integer = 15
-    Const Dnmax As Integer = 54
-    Const MIN_PW As Single = 0.25 '最小横筋比
 
     '
     '
