@@ -1,0 +1,29 @@
+Option Strict On
+Option Explicit On 
+
+Imports System.Windows.Forms
+
+''' <summary>
+''' Print preview of a check form. The caller sets PrintPreviewControl1.Document; 印刷 returns OK
+''' (the caller then prints), 閉じる returns Cancel.
+''' </summary>
+Public Class frmPreview
+
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    '前の頁を表示する
+    Private Sub btnBefore_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBefore.Click
+        If PrintPreviewControl1.StartPage > 0 Then PrintPreviewControl1.StartPage -= 1
+    End Sub
+
+    '次の頁を表示する（最終頁を越える指定は、コントロールが最終頁に戻す）
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        PrintPreviewControl1.StartPage += 1
+    End Sub
+
+End Class
