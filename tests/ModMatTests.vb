@@ -120,8 +120,8 @@ Public Class ModMatTests
         Assert.Equal(2.0F, t_to_kn(2))
         Assert.Equal(2.0F, kn_to_t(2))
         unit_si = 1
-        Assert.Equal(9.80665F, t_to_kn(1))
-        Assert.Equal(1.0F, kn_to_t(9.80665F))
+        Assert.Equal(10.0F, t_to_kn(1))
+        Assert.Equal(1.0F, kn_to_t(10.0F))
         unit_si = 0
     End Sub
 

@@ -38,8 +38,8 @@ Public Module ModMat
     ' Bytes of the record title and of a beam-end name in file #1.
     Const TITLE_BYTE As Integer = 22
     Const NAME_BYTE As Integer = 5
-    ' 1 tf = 9.80665 kN
-    Const KN_PER_T As Single = 9.80665F
+    ' The checks work in t with 1 t = 10 kN, the scale of stl_f (N/mm2 / 100) and con_use (10 Fc).
+    Const KN_PER_T As Single = 10.0F
 
     ''' <summary>
     ''' Reads the launch file (the first command-line argument, or launch when given) into the
@@ -48,6 +48,35 @@ Public Module ModMat
     ''' Returns 0, -1 no argument, -2 file missing or unreadable, -3 calc_stat missing or not 0..3,
     ''' -4 a path the mode needs is missing, -5 a value that does not parse.
     ''' </summary>
+    ''' <summary>
+    ''' The VB runtime keeps file numbers per calling assembly, but a program opens file #1 in its
+    ''' own frmMain and the forms and records of ObraTra read and write it: every assembly of the
+    ''' program (on this thread) is given ObraTra's file numbers.
+    ''' </summary>
+    Private Class OneFileTable
+        Inherits Hashtable
+        Private data As Object
+        Public Sub New(ByVal d As Object)
+            data = d
+        End Sub
+        Default Public Overrides Property Item(ByVal key As Object) As Object
+            Get
+                Return data
+            End Get
+            Set(ByVal value As Object)
+            End Set
+        End Property
+    End Class
+
+    Friend Sub share_file_numbers()
+        Dim fl = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        Dim pdT As Type = GetType(CompilerServices.ProjectData)
+        Dim pd As Object = pdT.GetMethod("GetProjectData", fl).Invoke(Nothing, Nothing)
+        Dim fi As Reflection.FieldInfo = pdT.GetField("m_AssemblyData", fl)
+        If TypeOf fi.GetValue(pd) Is OneFileTable Then Return
+        fi.SetValue(pd, New OneFileTable(pdT.GetMethod("GetAssemblyData", fl).Invoke(pd, New Object() {GetType(ModMat).Assembly})))
+    End Sub
+
     Public Function set_env(Optional ByVal launch As String = Nothing) As Integer
         Dim lines() As String
         Dim stat_set As Boolean = False
@@ -63,6 +92,7 @@ Public Module ModMat
             If args.Length > 1 Then launch = args(1)
         End If
         If launch = "" Then Return -1
+        share_file_numbers()
         Try
             lines = System.IO.File.ReadAllLines(launch, ansi_code())
         Catch

@@ -426,6 +426,5 @@ Partial Module ModMat
     Public q_beam As Integer
 
     ' User bar allowables (user_mat <> 0), filled by set_env.
-    Public user_bar_ft(5, 2) As Single ' moves to ModMat.vb when merged
 
 End Module
