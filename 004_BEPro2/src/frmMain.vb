@@ -829,8 +829,9 @@ Public Class frmMain
             For nCnt = 0 To strExSel.Count - 1
                 strFile = strExDir & "\" & strExSel(nCnt)
                 ' Files go to the Recycle Bin. Shell error dialogs may appear; any exception ends
-                ' the loop without a message.
-                My.Computer.FileSystem.DeleteFile(strFile, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                ' the loop without a message. FileIO.FileSystem is called directly because Mono's
+                ' My.Computer.FileSystem.DeleteFile with these options looks for a folder and fails.
+                FileIO.FileSystem.DeleteFile(strFile, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
             Next
         Catch ex As Exception
         End Try

@@ -1,0 +1,23 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+
+    'アプリケーションの設定: frmMain をスタートアップ フォームにし、メイン フォームが閉じられたときに終了します。
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.BEPro2.frmMain
+        End Sub
+    End Class
+End Namespace
