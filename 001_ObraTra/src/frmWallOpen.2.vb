@@ -133,6 +133,100 @@ Partial Public Class frmWallOpen
         frm_act = 0
     End Sub
     '******************************************
+    '・データをフォームに表示
+    '
+    Private Sub show_dat()
+        Dim i As Integer
+        Dim mess As String
+
+        'ラベルの表示を消去
+        For i = 0 To MAX_DATF
+            LabelDatf(i).Text = ""
+        Next i
+
+        LabelDatf(0).Text = Format(0.001 * datf(1), "##0.00")
+        LabelDatf(1).Text = Format(0.001 * datf(2), "##0.00")
+        LabelDatf(2).Text = Format(datf(0), "####0")
+        LabelDatf(3).Text = Format(datf(5), "#####0")
+        LabelDatf(4).Text = Format(datf(3), "#####0")
+        LabelDatf(5).Text = Format(datf(4), "#####0")
+
+        '壁筋
+        ' The wall bars index kei, whose round bars start at 9; the bars below index bar_d_c, whose
+        ' round bars start at 11. Each offset follows its own bar_maru switch, as in swall_181.
+        If bar_maru(5) = 0 Then
+            i = 0
+        Else
+            i = 9
+        End If
+        If dati(18) = 0 Then
+            mess = "2-"
+        Else
+            mess = "1-"
+        End If
+        LabelDatf(6).Text = mess & Trim(kei(i + dati(2))) & "@" & Format(dati(3), "####0")
+        LabelDatf(7).Text = mess & Trim(kei(i + dati(0))) & "@" & Format(dati(1), "####0")
+
+        '開口補強に使用可能な主筋
+        If bar_maru(3) = 0 Then
+            i = 0
+        Else
+            i = 11
+        End If
+        LabelDatf(8).Text = dati(10) & "-" & bar_d_c(i + dati(11))
+        LabelDatf(9).Text = dati(12) & "-" & bar_d_c(i + dati(13))
+        If bar_maru(1) = 0 Then
+            i = 0
+        Else
+            i = 11
+        End If
+        LabelDatf(10).Text = dati(14) & "-" & bar_d_c(i + dati(15))
+        LabelDatf(11).Text = dati(16) & "-" & bar_d_c(i + dati(17))
+
+        LabelDatf(12).Text = Format(datf(16), "#####0")
+        LabelDatf(13).Text = Format(datf(17), "#0.00")
+
+        '開口の形状
+        ' The target opening is datf(6..9) when only one opening is considered or dati(21) is 0,
+        ' else datf(10..13); the other block is the second opening, left blank when there is none.
+        For i = 0 To 3
+            If dati(19) = 1 Or dati(21) = 0 Then
+                LabelDatf(14 + i).Text = Format(datf(6 + i), "#####0")
+            Else
+                LabelDatf(14 + i).Text = Format(datf(10 + i), "#####0")
+            End If
+            If dati(19) <> 1 Then
+                If dati(21) = 1 Then
+                    LabelDatf(18 + i).Text = Format(datf(6 + i), "#####0")
+                Else
+                    LabelDatf(18 + i).Text = Format(datf(10 + i), "#####0")
+                End If
+            End If
+        Next i
+
+        ' dati(20) = 1 is a single-storey wall with no wall below it.
+        If dati(20) = 1 Then
+            mess = "無"
+        Else
+            mess = "有"
+        End If
+        LabelDatf(MAX_DATF).Text = mess
+
+        '開口補強筋
+        txtBar1.Value = dati(4)
+        txtBar2.Value = dati(6)
+        txtBar3.Value = dati(8)
+
+        'コンボボックスを当該データの位置に書き換え
+        frm_act = 1
+        cboBar1.SelectedIndex = dati(5)
+        cboBar2.SelectedIndex = dati(7)
+        cboBar3.SelectedIndex = dati(9)
+        cboTitle.SelectedIndex = current - 1
+        frm_act = 0
+        Call show_err()
+    End Sub
+    '******************************************
     '・エラーの記号でステータスバーを更新
     '
     Private Sub show_err()
