@@ -267,6 +267,475 @@ Partial Public Class frmColRC
     End Function
 
     ''' <summary>
+    ''' Checks the column top (datf1, dati1, resf1) and bottom (datf2, dati2, resf2) and returns 1,
+    ''' or 0 when a check cannot run, so col_170 saves nothing. err_index counts the NG items of
+    ''' both ends. The short-term design shear needs the ultimate moments of both ends, so it is
+    ''' formed here after the two ends are checked; its results go to resf1, datf1 and datf2.
+    ''' </summary>
+    Public Function col_150(ByVal datf1() As Single, ByVal datf2() As Single, ByVal dati1() As Integer, ByVal dati2() As Integer, ByVal resf1() As Single, ByVal resf2() As Single, ByVal ud() As Integer, ByVal kei_mat() As Integer) As Integer
+        Dim maxmq(1, 2) As Single
+        Dim kk, ret As Integer
+        Dim ql, qe, qd, qu, mt, mb, an, alp As Single
+
+        For kk = 0 To 9
+            err_index(kk) = 0
+        Next kk
+        ' Column 0 holds the larger |M| and column 2 the larger |Q| of top and bottom, in the
+        ' input units (kN･m, kN); column 1 is not used.
+        For kk = 0 To 1
+            maxmq(kk, 0) = Abs(datf1(kk * Dn + 5))
+            If maxmq(kk, 0) < Abs(datf2(kk * Dn + 5)) Then maxmq(kk, 0) = Abs(datf2(kk * Dn + 5))
+            maxmq(kk, 2) = Abs(datf1(kk * Dn + 7))
+            If maxmq(kk, 2) < Abs(datf2(kk * Dn + 7)) Then maxmq(kk, 2) = Abs(datf2(kk * Dn + 7))
+        Next kk
+        '----------------------
+        '   積雪時
+        '----------------------
+        If snow_case = 1 Then
+            ret = col_151_snow(datf1, dati1, resf1, ud, kei_mat, maxmq)
+            ret = col_151_snow(datf2, dati2, resf2, ud, kei_mat, maxmq)
+            col_150 = ret
+            Exit Function
+        End If
+        ret = col_151(datf1, dati1, resf1, ud, kei_mat, maxmq)
+        If ret = 0 Then
+            col_150 = 0
+            Exit Function
+        End If
+        ret = col_151(datf2, dati2, resf2, ud, kei_mat, maxmq)
+        If ret = 0 Then
+            col_150 = 0
+            Exit Function
+        End If
+        '----------------------
+        '   短期設計用せん断力
+        '----------------------
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                ql = kn_to_t(maxmq(kk, 2))
+                If dati1(22) = 2 Then ql = ql - (snow_opt1 - snow_opt2) * kn_to_t(datf1(53 + kk))
+                qe = kn_to_t(datf1(32 + kk))
+                ' QL + n·QE, with n below 1 taken as 1.
+                an = datf1(kk * Dn + 12)
+                If an < 1 Then an = 1
+                qd = ql + an * qe
+                ' QL + α·(Mu top + Mu bottom)/h0. Flags 4 and 5 take the beam moment at that end
+                ' instead of the column's own Mu.
+                If dati1(kk * 6 + 4) = 1 Then mt = kn_to_t(datf1(kk * Dn + 9)) Else mt = resf1(16 * kk + 15)
+                If dati1(kk * 6 + 5) = 1 Then mb = kn_to_t(datf1(kk * Dn + 10)) Else mb = resf2(16 * kk + 15)
+                alp = datf1(kk * Dn + 13)
+                If alp < 1 Then alp = 1
+                If datf1(kk * Dn + SnmaxOld) > UNT1 Then
+                    qu = ql + alp * (mt + mb) / datf1(kk * Dn + SnmaxOld)
+                Else
+                    qu = qd
+                End If
+                ' 1: Mu, 3: the smaller of both, 4: QL + QE (damage limit); any other value
+                ' keeps QL + n·QE.
+                Select Case dati1(kk * 6 + 3)
+                    Case 1 : qd = qu
+                    Case 3 : If qu < qd Then qd = qu
+                    Case 4 : qd = ql + qe
+                End Select
+                datf1(44 + kk) = t_to_kn(qd)
+                datf2(44 + kk) = datf1(44 + kk)
+                If resf1(16 * kk + SnmaxOld) > UNT1 Then resf1(16 * kk + 13) = qd / resf1(16 * kk + SnmaxOld)
+                If resf2(16 * kk + SnmaxOld) > UNT1 Then resf2(16 * kk + 13) = qd / resf2(16 * kk + SnmaxOld)
+                If resf1(16 * kk + 13) > 1 Or resf2(16 * kk + 13) > 1 Then err_index(1) = err_index(1) + 1
+                ' The bond row shows the larger stress of the two ends in resf1 and its allowable
+                ' in resf2, which is how show_res compares them.
+                If resf2(38 + kk) > resf1(38 + kk) Then resf1(38 + kk) = resf2(38 + kk)
+                resf2(38 + kk) = resf1(36 + kk)
+            End If
+        Next kk
+        col_150 = 1
+    End Function
+
+    '一軸曲げモーメントとせん断力に対する設計（長期・短期）
+    ''' <summary>
+    ''' Checks one end of the column in both directions, long term and short term (N ± ΔN with
+    ''' M + ΔM), and returns 1, or 0 without a concrete strength. Works on a copy of datf0 like
+    ''' col_151_snow; only indices 2 and 14 to 17 go back. Forces and moments stay in t and t･m in
+    ''' resf, the bond stresses in 38/39 and their allowables in 36/37 are in N/mm².
+    ''' </summary>
+    Private Function col_151(ByRef datf0() As Single, ByRef dati() As Integer, ByRef resf() As Single, ByRef ud() As Integer, ByVal kei_mat() As Integer, ByVal maxmq(,) As Single) As Integer
+        Dim datf(Dnmax) As Single
+        Dim fc(1), ft(1), fs(1) As Single
+        Dim bn(1, 3) As Single
+        Dim i, j, kk, ko, locate As Integer
+        Dim a, ag, b, d, dt, ex, nd, md, rma, wft, nn, fa As Single
+        Dim rb1, rb2, rb3, rnc, rnt, ttb As Single
+
+        For kk = 0 To Dnmax
+            datf(kk) = datf0(kk)
+        Next
+        datf(28) = 10 * datf(28)
+        For kk = 0 To 1
+            For i = 3 To 10
+                datf(kk * Dn + i) = kn_to_t(datf(kk * Dn + i))
+            Next
+        Next
+        For i = 30 To MAX_DATF
+            datf(i) = kn_to_t(datf(i))
+        Next
+        ' 48, 49 are ME'; 50 to 54 the snow loads that col_des subtracts.
+        For i = 48 To 54
+            datf(i) = kn_to_t(datf(i))
+        Next
+        For kk = 0 To 41
+            resf(kk) = 0
+        Next
+        set_bar_ft1(bar_ft)
+        '----------------------
+        '   変数の代入
+        '----------------------
+        con_use = datf(28)
+        If con_use < UNT1 Then
+            Call err_300("コンクリート強度")
+            col_151 = 0
+            Exit Function
+        End If
+        dt_s = datf(29)
+        bar_use = dati(12)
+        bar_use_s = dati(13)
+        con_mat = dati(14)
+        If dati(16) = 0 Then
+            If dati(15) = 0 Then
+                datf(14) = datf(1)
+                datf(15) = datf(0)
+            Else
+                datf(14) = 0
+                datf(15) = datf(1)
+            End If
+            datf(17) = datf(3)
+        End If
+        '----------------------
+        '   有効せい,短期応力
+        '----------------------
+        Call col_dtf(datf)
+        ' dati(22) = 2 takes the (snow_opt1 - snow_opt2) share of snow out of the short-term cases.
+        Call col_des(datf, dati(22), resf)
+        For kk = 0 To 1
+            For i = 0 To 2
+                bn(kk, i) = datf(Dn * kk + i)
+            Next i
+        Next kk
+        For kk = 0 To 1
+            ud(kk) = 0
+            If datf(kk * Dn) < UNT1 And datf(kk * Dn + 1) < UNT1 Or datf(kk * Dn + 4) < UNT1 And datf(kk * Dn + 5) < UNT1 And datf(kk * Dn + 6) < UNT1 Then
+                ud(kk) = -1
+            ElseIf datf(kk * Dn) < 0.1 And datf(kk * Dn + 1) > 0.1 Then
+                ud(kk) = 1
+            End If
+        Next kk
+        '----------------------
+        '   許容応力度
+        '----------------------
+        ' Index 0 is long term (Fc/3), index 1 short term (2Fc/3).
+        fc(0) = con_use / 3
+        fc(1) = con_use * 2 / 3
+        If bar_maru(3) = 0 Then
+            ft(0) = bar_ft(kei_mat(bar_use), 0)
+            ' Deformed bars from D29 up take the lower long-term value.
+            If user_mat = 0 And bar_use >= 6 Then
+                If unit_si = 0 Or unit_conv = 0 Then
+                    ft(0) = 2000
+                Else
+                    ft(0) = bar_si(6)
+                End If
+            End If
+            ft(1) = bar_ft(kei_mat(bar_use), 1)
+            locate = 0
+        Else
+            If bar_maru(6) <> 1 Then
+                i = 5
+            Else
+                i = 4
+            End If
+            ft(0) = bar_ft(i, 0)
+            ft(1) = bar_ft(i, 1)
+            locate = SnmaxOld
+        End If
+        ' Slot 8 carries QL + n·QE to the hoop sizing in col_152 (QL + QE for method 4).
+        For kk = 0 To 1
+            nd = datf(kk * Dn + 12)
+            If nd < 1 Or dati(kk * 6 + 3) = 4 Then nd = 1
+            datf(kk * Dn + 8) = Abs(datf(kk * Dn + 7)) + nd * datf(32 + kk)
+        Next kk
+        Call col_152(datf, dati, resf, ud, fc, ft)
+        '----------------------
+        '   主筋比
+        '----------------------
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                a = dati(kk * 6) * bar_at(locate + bar_use)
+                If ud(kk) = 0 Then
+                    bn(kk, 3) = a / (bn(kk, 0) * bn(kk, 1))
+                Else
+                    bn(kk, 3) = a / (3.141592F * bn(kk, 1) * bn(kk, 1) / 4)
+                End If
+            End If
+        Next kk
+        '----------------------
+        ' 設計応力度との比較
+        '----------------------
+        ' Case 0: long-term N, M (slots 3, 6); case 1: N + ΔN and case 2: N - ΔN with M + ΔM
+        ' (slots 4/7 and 5/8), short-term allowables.
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                For i = 0 To 2
+                    If i = 0 Then
+                        nd = datf(Dn * kk + 3)
+                        md = Abs(datf(Dn * kk + 5))
+                        j = 0
+                    Else
+                        nd = resf(16 * kk + i - 1)
+                        md = Abs(resf(16 * kk + 2))
+                        j = 1
+                    End If
+                    rma = 0
+                    If ud(kk) = 0 Then
+                        Call col_rna(bn(kk, 0), bn(kk, 1), bn(kk, 2), fc(j), ft(j), bn(kk, 3), rb1, rb2, rb3, rnc, rnt)
+                        If nd < rnc And nd > rnt Then
+                            Call col_rma(bn(kk, 0), bn(kk, 1), bn(kk, 2), fc(j), ft(j), bn(kk, 3), nd, rb1, rb2, rb3, rma)
+                        End If
+                    Else
+                        Call col_rna_en(bn(kk, 1), bn(kk, 2), fc(j), ft(j), bn(kk, 3), rb1, rb2, rb3, rnc, rnt, ttb)
+                        If nd < rnc And nd > rnt Then
+                            Call col_rma_en(bn(kk, 1), bn(kk, 2), fc(j), ft(j), bn(kk, 3), nd, rb1, rb2, rb3, ttb, rma)
+                        End If
+                    End If
+                    ' Outside rnt..rnc the ratio is 99.999, an NG.
+                    If rma > UNT1 Then
+                        resf(16 * kk + 3 + i) = rma
+                        resf(16 * kk + 6 + i) = md / rma
+                    Else
+                        resf(16 * kk + 6 + i) = 99.999
+                    End If
+                Next i
+            End If
+        Next kk
+        If calc_opt1 = 1 Then
+            ' Two-way bending: the long-term ratios of both directions are added, and each
+            ' short-term ratio gets the other direction's ML + ME' over its short-term capacity.
+            resf(6) = resf(6) + resf(Snmax) : resf(Snmax) = resf(6)
+            For kk = 0 To 1
+                ko = 1 - kk
+                If ud(kk) >= 0 And ud(ko) >= 0 Then
+                    For i = 0 To 1
+                        If resf(16 * ko + 4 + i) > UNT1 Then
+                            resf(16 * kk + 7 + i) = resf(16 * kk + 7 + i) + (Abs(datf(Dn * ko + 5)) + datf(48 + kk)) / resf(16 * ko + 4 + i)
+                        End If
+                    Next i
+                End If
+            Next kk
+        End If
+        '----------------------
+        '  終局曲げ耐力,引張鉄筋比,付着
+        '----------------------
+        ' Long-term allowable bond stress of bars other than top bars, short term 1.5 times.
+        If bar_maru(3) = 0 Then
+            fa = con_use / 10
+            If fa > 13.5 + 0.04 * con_use Then fa = 13.5 + 0.04 * con_use
+        Else
+            fa = 0.06 * con_use
+            If fa > 13.5 Then fa = 13.5
+        End If
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                ' nn is the number of bars on the tension side; a circle counts 2 + (n - 4)/4 of its
+                ' n bars and uses the square of equal area.
+                If ud(kk) = 0 Then
+                    b = bn(kk, 0)
+                    d = bn(kk, 1)
+                    nn = dati(6 * kk)
+                    ag = (2 * (dati(0) + dati(6)) - 4) * bar_at(locate + bar_use)
+                Else
+                    b = Sqrt(3.141592F * bn(kk, 1) * bn(kk, 1) / 4)
+                    d = b
+                    If dati(6 * kk) <= 4 Then
+                        nn = 2
+                    Else
+                        nn = 2 + (dati(6 * kk) - 4) / 4
+                    End If
+                    ag = dati(6 * kk) * bar_at(locate + bar_use)
+                End If
+                dt = bn(kk, 2)
+                a = nn * bar_at(locate + bar_use)
+                ' Mu = 0.8·at·σy·D + 0.5·N·D·(1 - N/(b·D·Fc)), reduced linearly to Nmax above
+                ' 0.4·b·D·Fc and 0.8·at·σy·D + 0.4·N·D in tension; the largest over NL, N ± ΔN.
+                rnc = b * d * con_use + ag * ft(1)
+                rma = 0
+                For i = 0 To 2
+                    If i = 2 Then nd = 1000 * datf(Dn * kk + 3) Else nd = 1000 * resf(16 * kk + i)
+                    If nd > 0.4 * b * d * con_use Then
+                        ex = (0.8 * a * ft(1) * d + 0.12 * b * d * d * con_use) * (rnc - nd) / (rnc - 0.4 * b * d * con_use)
+                    ElseIf nd >= 0 Then
+                        ex = 0.8 * a * ft(1) * d + 0.5 * nd * d * (1 - nd / (b * d * con_use))
+                    Else
+                        ex = 0.8 * a * ft(1) * d + 0.4 * nd * d
+                    End If
+                    If ex > rma Then rma = ex
+                Next i
+                resf(16 * kk + 15) = rma * UNT2
+                resf(32 + kk) = a / (b * (d - dt))
+                ' 限界引張鉄筋比 from the shear span ratio M/(Q·D) of the short-term forces, as for
+                ' beams; k is 0.7 with two bars on the face, else 0.6.
+                If dati(20 + kk) > 0 And bar_maru(3) = 0 Then
+                    md = Abs(datf(Dn * kk + 5)) + datf(Dn * kk + 6)
+                    ex = Abs(datf(Dn * kk + 7)) + datf(32 + kk)
+                    If ex > UNT1 Then
+                        ex = 100 * md / (ex * d)
+                        If 0.001 < ex And ex < 3 Then
+                            If dati(6 * kk) = 2 Then nd = 0.7 Else nd = 0.6
+                            resf(34 + kk) = col_153(ex, 10 * d, 10 * dt, 0.1 * con_use, 0.1 * ft(1), nd, bar_use)
+                        End If
+                    End If
+                End If
+                ' τ = (QL + QE)/(ψ·j); ψ is 3 + bar index cm for deformed bars (D10 3 cm ... D41
+                ' 13 cm) and π·d for round bars.
+                If bar_maru(3) = 0 Then
+                    ex = 3.0 + bar_use
+                Else
+                    ex = 0.314159 * ybar(SnmaxOld + bar_use)
+                End If
+                ex = nn * ex * 0.875 * (d - dt)
+                If ex > UNT1 Then
+                    resf(38 + kk) = 0.1 * 1000 * (Abs(datf(Dn * kk + 7)) + datf(32 + kk)) / ex
+                End If
+                resf(36 + kk) = 0.1 * 1.5 * fa
+            End If
+        Next kk
+        '
+        ' せん断検討
+        '
+        If bar_maru(4) = 0 Then
+            locate = 0
+        Else
+            locate = SnmaxOld
+        End If
+        If bar_use_s > 10 Then
+            a = hi_bar_data(bar_use_s - 10, 1)
+        Else
+            a = bar_at(locate + bar_use_s)
+        End If
+        For kk = 0 To 1
+            If dati(6 * kk + 1) = 0 Or dati(6 * kk + 2) = 0 Then
+                ud(kk) = -2
+            End If
+            If ud(kk) >= 0 Then
+                If ud(kk) = 0 Then
+                    ex = dati(6 * kk + 1) * a / (0.1 * bn(kk, 0) * dati(6 * kk + 2))
+                Else
+                    d = Sqrt(3.141592F * bn(kk, 1) * bn(kk, 1) / 4)
+                    ex = dati(6 * kk + 1) * a / (0.1 * d * dati(6 * kk + 2))
+                End If
+                resf(16 * kk + 9) = ex
+            End If
+        Next kk
+        ' Short-term ft of the hoops (wft), chosen as for the stirrups of frmBeamRC.
+        If bar_use_s > 10 Then
+            If unit_si = 0 Or unit_conv = 0 Then
+                wft = hi_bar_data(bar_use_s - 10, 3)
+            Else
+                wft = 10 * hi_bar_data(bar_use_s - 10, 3)
+            End If
+        ElseIf user_mat <> 0 Or unit_si = 1 And unit_conv = 1 Then
+            If bar_maru(4) = 0 Then
+                wft = bar_ft(kei_mat(bar_use_s), 1)
+            ElseIf bar_maru(6) < 2 Then
+                wft = bar_ft(4, 1)
+            Else
+                wft = bar_ft(5, 1)
+            End If
+        Else
+            wft = 3000
+        End If
+
+        Call con_fs(fs)
+
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                If ud(kk) = 0 Then
+                    d = bn(kk, 0)
+                    b = bn(kk, 1)
+                Else
+                    d = Sqrt(3.141592F * bn(kk, 1) * bn(kk, 1) / 4)
+                    b = d
+                End If
+                dt = bn(kk, 2)
+                ' alpha = 4 / (M/(Q·d) + 1), kept within 1 to 1.5, as in col_151_snow.
+                ex = 1.0
+                If maxmq(kk, 2) > UNT1 Then
+                    ex = maxmq(kk, 0) / (maxmq(kk, 2) * 0.01 * (b - dt))
+                    ex = 4 / (ex + 1)
+                    If ex < 1.0 Then
+                        ex = 1.0
+                    ElseIf ex > 1.5 Then
+                        ex = 1.5
+                    End If
+                End If
+                ' Long term b·j·α·fs; short term b·j·(fs + 0.5·wft·(pw - 0.002)) through col_rqa,
+                ' with 2/3·α·fs for method 4.
+                resf(16 * kk + 10) = 0.001 * d * (b - dt) * 7 / 8 * ex * fs(0)
+                If resf(16 * kk + 10) > UNT1 Then
+                    resf(16 * kk + 12) = Abs(datf(Dn * kk + 7)) / resf(16 * kk + 10)
+                End If
+                resf(16 * kk + Dn) = ex
+                If dati(6 * kk + 3) <> 4 Then ex = 1.0
+                Call col_rqa(d, b, dt, fs(1), wft, resf(16 * kk + 9), dati(6 * kk + 3), ex, rma)
+                resf(16 * kk + SnmaxOld) = rma
+            End If
+        Next kk
+        '----------------------
+        '   全主筋比,軸応力度
+        '----------------------
+        If ud(0) <> -1 Or ud(1) <> -1 Then
+            resf(40) = col_pg(datf, dati)
+            If dati(15) = 0 Then
+                a = datf(0) * datf(1)
+            Else
+                a = 3.141592F * datf(1) * datf(1) / 4
+            End If
+            If a > UNT1 Then resf(41) = 1000 * datf(3) / (a * con_use)
+        End If
+        '----------------------
+        '   判定
+        '----------------------
+        ' The smallest side (a circle's diameter) is checked against the clear height of each
+        ' direction, 1/15 at least.
+        If datf(0) < 0.1 Or datf(1) < datf(0) Then d = datf(1) Else d = datf(0)
+        For kk = 0 To 1
+            If ud(kk) >= 0 Then
+                For i = 6 To 8
+                    If resf(kk * 16 + i) > 1 Then err_index(0) = err_index(0) + 1
+                Next i
+                If resf(kk * 16 + 12) > 1 Then err_index(1) = err_index(1) + 1
+                ' pw below 0.2% is counted in 2; below the required pw of the data (a wing-wall
+                ' column) in 8.
+                If 100 * resf(kk * 16 + 9) < 0.2 - UNT1 Then
+                    err_index(2) = err_index(2) + 1
+                ElseIf 100 * resf(kk * 16 + 9) < datf(46 + kk) - UNT1 Then
+                    err_index(8) = err_index(8) + 1
+                End If
+                If datf(kk * Dn + SnmaxOld) > UNT1 And 15 * d < 100 * datf(kk * Dn + SnmaxOld) Then err_index(4) = err_index(4) + 1
+                If skip_tau = 0 And resf(38 + kk) > resf(36 + kk) Then err_index(7) = err_index(7) + 1
+                If dati(20 + kk) > 0 And resf(34 + kk) > 0.00001 And resf(32 + kk) > resf(34 + kk) Then err_index(9) = err_index(9) + 1
+            End If
+        Next kk
+        If (ud(0) <> -1 Or ud(1) <> -1) And resf(40) < 0.8 Then err_index(3) = err_index(3) + 1
+        If resf(41) >= 0.333 Then err_index(5) = err_index(5) + 1
+        If dati(2) > 100 Or dati(8) > 100 Then err_index(6) = err_index(6) + 1
+
+        datf0(2) = datf(2)
+        datf0(Dn) = datf(Dn)
+        datf0(15) = datf(15)
+        datf0(16) = datf(16)
+        datf0(17) = t_to_kn(datf(17))
+        col_151 = 1
+    End Function
+
+    ''' <summary>
     ''' Sizes main bars only where dati(i*6) is 0 and ties only where dati(i*6+1) is 0; counts
     ''' already given are kept.
     ''' </summary>
