@@ -3,10 +3,8 @@ Imports ObraTra
 ''' <summary>
 ''' Batch imports of 001 as MainModule runs them: a launch file from stubs/launch (calc_stat 0), one
 ''' frmMain Run sub, then the work file read back. Each export file in stubs/data holds four
-''' members, the last one NG. VB file numbers belong to the assembly that opens the file, so the
-''' forms' *_ref cannot read a file opened here: the records are read as bytes instead, at the
-''' offsets of each form's *_170 (22-byte title, memb_index and err_index as Short, then the
-''' fields in their write order).
+''' members, the last one NG. The records are read as bytes, at the offsets of each form's *_170
+''' (22-byte title, memb_index and err_index as Short, then the fields in their write order).
 ''' </summary>
 Public Class Import001Tests
 
