@@ -42,6 +42,9 @@ Public Class Import001Tests
         Loop
         Directory.SetCurrentDirectory(root)
         Assert.Equal(0, set_env("stubs/launch/" & launch))
+        ' set_env gives every assembly the program's file numbers, so this also closes a file #1
+        ' that an earlier failed import left open.
+        FileClose()
         If File.Exists(FilWrk) Then File.Delete(FilWrk)
         mode = 0
         run(New frmMain)
