@@ -27,7 +27,6 @@ Public Class frmMain
             counter = frm.import_data()
         ElseIf calc_stat = 3 Then
             FilWrk = "c:\temp\beam0.wrk"
-            If IO.File.Exists(FilWrk) Then IO.File.Delete(FilWrk)
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = (FileLen(FilWrk) + 10) \ datsize
         End If
@@ -43,7 +42,7 @@ Public Class frmMain
     Public Sub RunColWRC()
         Dim Index As Integer = 1
 
-        Dim frm As New frmColWRC
+        Dim frm As New frmWallRC
 
         frm.ext_def()
 
@@ -63,7 +62,6 @@ Public Class frmMain
             counter = frm.import_data()
         ElseIf calc_stat = 3 Then
             FilWrk = "c:\temp\col0.wrk"
-            If IO.File.Exists(FilWrk) Then IO.File.Delete(FilWrk)
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = (FileLen(FilWrk) + 10) \ datsize
         End If
