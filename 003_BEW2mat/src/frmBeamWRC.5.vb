@@ -260,8 +260,6 @@ Partial Public Class frmBeamWRC
                 itemp = "pwが規定値以下"
             Case 7
                 itemp = "長期たわみが1/250を超える"
-            Case Else
-                itemp = ""
         End Select
         lblWarning.Text = itemp
 
