@@ -87,7 +87,7 @@ Partial Public Class frmWallOpen
         If bar_maru(5) = 0 Then
             j = 0
         Else
-            j = 9
+            j = 11
         End If
 
         ' Each combo lists five sizes starting at bar_d_c(j). get_val stores the selected position

@@ -486,7 +486,7 @@ Partial Public Class frmWallOpen
         yc = 0
 
         For i = id To counter
-            n = swall_ref(datf, dati, resf, title, ief, i, 0)
+            n = swall_ref(datf, dati, resf, title, ief, i, 1)
             If n > 0 Then
                 Call swall_181(g, datf, dati, resf, title, ief)
                 yc += 1

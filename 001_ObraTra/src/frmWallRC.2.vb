@@ -135,7 +135,8 @@ Partial Public Class frmWallRC
             mess = "1 -"
         End If
         LabelDatf(2).Text = mess
-        mess = mess & " " & Trim(kei(dati(16))) & "@" & dati(17)
+        If bar_maru(5) = 0 Then i = 0 Else i = 9
+        mess = mess & " " & Trim(kei(i + dati(16))) & "@" & dati(17)
         LabelDatf(3).Text = mess
         LabelDatf(4).Text = Format(10 * datf(6), "#####") & " x " & Format(10 * datf(7), "#####")
         mess = dati(8) & "-"

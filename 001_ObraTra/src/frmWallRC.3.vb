@@ -742,7 +742,7 @@ Partial Public Class frmWallRC
         ' ends, so pr_yn 20 gives 40 records a page and the next page starts at 41.
         For nn = data_count To counter
             'データ参照
-            i = swall_ref(datf, dati, resf, title, kei_mat, nn, 0)
+            i = swall_ref(datf, dati, resf, title, kei_mat, nn, 1)
             If i <= 0 Then swall_180 = 0 : Exit Function
             swall_181(g, datf, dati, resf, title, kei_mat)
             pr_dcount = pr_dcount + 1

@@ -155,14 +155,14 @@ Partial Public Class frmWallSRC
             OutStr(i) = ""
             Col(i) = 0
         Next
-        OutStr(0) = Format$(resf(16), "######0") 'Q基
-        OutStr(1) = Format$(resf(17), "######0") 'Q基
+        OutStr(0) = Format$(0.001 * resf(16), "##0.00") 'Q基
+        OutStr(1) = Format$(0.001 * resf(17), "##0.00") 'Q基
         s = Format$(100.0 * resf(4), "##0.00")                'pw
         ' pw is stored as a ratio and shown as a percent: 0.0021 shows as "0.21 < 0.25" in
         ' orange-red.
         If 100.0 * resf(4) < MIN_PW Then
             s = s & " < "
-            Col(0) = 1
+            Col(2) = 1
         Else
             s = s & " > "
         End If

@@ -284,7 +284,7 @@ Partial Public Class frmWallSRC
         '
         j_line = 0 : js = 0
         For n = i To counter
-            If swall_ref(datf, dati, resf, strs, npf, n, 0) > 0 Then
+            If swall_ref(datf, dati, resf, strs, npf, n, 1) > 0 Then
                 swall_181(g, datf, dati, resf, strs, npf) : js = js + 1
                 '
                 If n < counter And js = pr_yn Then
