@@ -578,7 +578,7 @@ Partial Public Class frmBaseS
         nx(1) = datf1(26 - 2 * npsw)
         nx(2) = datf1(30 - 2 * npsw)
         nx(3) = datf1(34 - 2 * npsw)
-        nx(4) = datf1(36 - 2 * npsw)
+        nx(4) = datf1(38 - 2 * npsw)
         ms(1) = datf1(27 - 2 * npsw)
         ms(2) = datf1(31 - 2 * npsw)
         ms(3) = datf1(35 - 2 * npsw)

@@ -944,8 +944,8 @@ Last:
 
         Dim ftt As Single
         ' nMemb 0 means beam main bars, 1 means slab bars, and any other value means column bars.
-        ' When the flag is 0, the grade comes from kei_mat; otherwise a fixed row 3 or 4 is chosen
-        ' by bar_maru(6).
+        ' When the flag is 0, the grade comes from kei_mat; otherwise bar_maru(6) picks row 4 (SR235)
+        ' or 5 (SR295) of the set_bar_ft1 table.
         If nMemb = 0 Then
             'à
             If bar_maru(1) = 0 Then
@@ -955,10 +955,10 @@ Last:
                 'åkSD295©SD345(SD295)
                 If bar_maru(6) <> 1 Then
                     'SD295
-                    ftt = bar_ft(4, 1)
+                    ftt = bar_ft(5, 1)
                 Else
                     'SD345
-                    ftt = bar_ft(3, 1)
+                    ftt = bar_ft(4, 1)
                 End If
             End If
         ElseIf nMemb = 1 Then
@@ -970,10 +970,10 @@ Last:
                 'åkSD295©SD345(SD345)
                 If bar_maru(6) < 2 Then
                     'SD345
-                    ftt = bar_ft(3, 1)
+                    ftt = bar_ft(4, 1)
                 Else
                     'SD295
-                    ftt = bar_ft(4, 1)
+                    ftt = bar_ft(5, 1)
                 End If
             End If
         Else
@@ -986,10 +986,10 @@ Last:
                 'åkSD295©SD345(SD295)
                 If bar_maru(6) <> 1 Then
                     'SD295
-                    ftt = bar_ft(4, 1)
+                    ftt = bar_ft(5, 1)
                 Else
                     'SD345
-                    ftt = bar_ft(3, 1)
+                    ftt = bar_ft(4, 1)
                 End If
             End If
         End If
