@@ -146,4 +146,49 @@ Public Class Forms001Tests
         Assert.Equal({"2", "3", "1", "D19", "D16", "D22"}, shown.GetRange(23, 6))
     End Sub
 
+    <Fact>
+    Public Sub SectionHRoundTrip()
+        svf1 = New Single() {400, 200, 8, 13, 0} : svf2 = New Single() {400, 200, 9, 16, 13} : svf3 = New Single() {1.2, 1.5}
+        Dim loaded As String() = Nothing
+        Dim result As DialogResult
+        Modal.Run(Sub()
+                      Dim f As New frmSectionH
+                      result = f.ShowDialog()
+                      f.Dispose()
+                  End Sub,
+                  Sub(f)
+                      loaded = {TextOf(f, "txtShape0"), TextOf(f, "txtShape1"), TextOf(f, "txtJoint0"), TextOf(f, "txtJoint1")}
+                      f.Controls.Find("txtShape0", True)(0).Text = "500*250*10*16*13"
+                      f.Controls.Find("txtShape1", True)(0).Text = "500 * 250 * 12 * 19"
+                      f.Controls.Find("txtJoint0", True)(0).Text = "1.8"
+                      f.Controls.Find("txtJoint1", True)(0).Text = "0"
+                      CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                  End Sub)
+
+        Assert.Equal({"400*200*8*13", "400*200*9*16*13", "1.2", "1.5"}, loaded)
+        Assert.Equal(DialogResult.OK, result)
+        Assert.Equal(New Single() {500, 250, 10, 16, 13}, svf1)
+        ' A section given without r gets r = 0.
+        Assert.Equal(New Single() {500, 250, 12, 19, 0}, svf2)
+        Assert.Equal(New Single() {1.8, 0}, svf3)
+    End Sub
+
+    <Fact>
+    Public Sub SectionHRefusesThreeValues()
+        svf1 = New Single() {400, 200, 8, 13, 0} : svf2 = New Single() {400, 200, 9, 16, 13} : svf3 = New Single() {1.2, 1.5}
+        Dim f As New frmSectionH
+        f.Show()
+        f.Controls.Find("txtShape0", True)(0).Text = "500*250*10*16"
+        f.Controls.Find("txtShape1", True)(0).Text = "500*250*12"
+        Modal.Run(Sub() CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick())
+        Dim result = f.DialogResult
+        f.Close()
+
+        Assert.Contains(Modal.Seen, Function(s) s.Contains("断面寸法の入力に誤りがあります"))
+        ' The dialog stays open, and neither section is taken, not even the good one.
+        Assert.Equal(DialogResult.None, result)
+        Assert.Equal(New Single() {400, 200, 8, 13, 0}, svf1)
+        Assert.Equal(New Single() {400, 200, 9, 16, 13}, svf2)
+    End Sub
+
 End Class
