@@ -572,10 +572,12 @@ Partial Public Class frmBeamRC
 				End If
 			Next 
 			
-			' With no failing member, the combo returns to all members.
+			' With no failing member, the combo returns to all members and the member shown is
+			' read back.
 			If ng_count = 0 Then
 				MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
 				cboMode.SelectedIndex = 0
+				i_res = beam_ref(datf, dati, resf, opt, ud, title, l_name, r_name, kei_mat, current, 0)
 				Exit Sub
 			End If
 			

@@ -274,8 +274,9 @@ Partial Public Class frmBeamS
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 ' Resetting the index re-raises this event. It exits at the first check because
-                ' mode is still 0.
+                ' mode is still 0. The member shown is read back over the scan's last one.
                 cboMode.SelectedIndex = 0
+                beam_ref(datf1, datf2, dati, opt, resf, resi, title, l_name, r_name, current)
             Else
                 mode = 1
                 title_set()

@@ -701,7 +701,9 @@ Partial Public Class frmBeamSRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 ' mode is still 0 here, so the re-entered handler exits at the same-value check.
+                ' The member shown is read back over the scan's last one.
                 cboMode.SelectedIndex = 0
+                Rc = beam_ref(datf1, datf2, dati1, dati2, resf, opt, ud, title, l_name, r_name, kei_mat, current, 0)
             Else
 
                 mode = 1 'NGのみモード

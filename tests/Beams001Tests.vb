@@ -1,0 +1,309 @@
+Imports System.Reflection
+Imports System.Drawing.Printing
+Imports ObraTra
+
+''' <summary>
+''' The beam checks of 001 as a user works them: the RC (frmBeamRC), steel (frmBeamS with
+''' frmSectionH) and SRC (frmBeamSRC) dialogs, each opened from the menu on a work file imported
+''' from the sample export in stubs/data (four members, the last one NG).
+''' </summary>
+Public Class Beams001Tests
+    Implements IDisposable
+
+    Private ReadOnly dir As String
+
+    Public Sub New()
+        Dim root As String = Path.GetDirectoryName(GetType(Beams001Tests).Assembly.Location)
+        Do Until Directory.Exists(Path.Combine(root, "stubs"))
+            root = Path.GetDirectoryName(root)
+        Loop
+        Directory.SetCurrentDirectory(root)
+        dir = Path.Combine(Path.GetTempPath(), "beams001_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Directory.Delete(dir, True)
+        Catch
+        End Try
+    End Sub
+
+#Region "helpers"
+
+    ' The three beam types: export name, DataFile index, the menu link, the dialog's type and
+    ' record size.
+    Private Class Kind
+        Public Name As String, Index As Integer, Link As String, Dialog As Type, Size As Integer
+        Public Run As Action(Of frmMain)
+    End Class
+
+    Private Shared ReadOnly RC As New Kind With {.Name = "beam_rc", .Index = 0, .Link = "LnkBeamRC", .Dialog = GetType(frmBeamRC), .Size = 640, .Run = Sub(m) m.RunBeamRC()}
+    Private Shared ReadOnly S As New Kind With {.Name = "beam_s", .Index = 1, .Link = "LnkBeamS", .Dialog = GetType(frmBeamS), .Size = 800, .Run = Sub(m) m.RunBeamS()}
+    Private Shared ReadOnly SRC As New Kind With {.Name = "beam_src", .Index = 2, .Link = "LnkBeamSRC", .Dialog = GetType(frmBeamSRC), .Size = 1068, .Run = Sub(m) m.RunBeamSRC()}
+
+    ' Imports the sample export of k (its snow version with snow) through the launch file's
+    ' batch run into a work file of this test; edit may change the export's lines first.
+    Private Function Import(ByVal k As Kind, ByVal snow As Boolean, Optional ByVal edit As Action(Of String()) = Nothing) As String
+        Dim name As String = k.Name & If(snow, "_snow", "")
+        Assert.Equal(0, set_env("stubs/launch/obratra_import_" & name & ".txt"))
+        If edit IsNot Nothing Then
+            Dim lines() As String = File.ReadAllLines(FilExp)
+            edit(lines)
+            FilExp = Path.Combine(dir, name & ".txt")
+            File.WriteAllLines(FilExp, lines)
+        End If
+        FileClose()
+        FilWrk = Path.Combine(dir, name & ".wrk")
+        mode = 0
+        k.Run(New frmMain)
+        Return FilWrk
+    End Function
+
+    ' Opens the dialog of k from the menu (launch file obratra_menu, or obratra_menu_snow with
+    ' the snow box checked) on work files imported for this test, and hands it to act. Returns the
+    ' work copy the dialog wrote to.
+    Private Function Open(ByVal k As Kind, ByVal act As Action(Of Form), Optional ByVal snow As Boolean = False,
+                          Optional ByVal edit As Action(Of String()) = Nothing) As String
+        Dim wrk As String = Import(k, False, edit)
+        Dim wrkSnow As String = If(snow, Import(k, True), "")
+        Assert.Equal(0, set_env("stubs/launch/obratra_menu" & If(snow, "_snow", "") & ".txt"))
+        For i As Integer = 0 To 17
+            DataFile(i) = ""
+        Next
+        DataFile(k.Index) = wrk
+        If snow Then DataFile(k.Index + 12) = wrkSnow
+        FilTmp = Path.Combine(dir, "work.tmp")
+        Dim err As Exception = Nothing
+        Dim opened As Boolean = False
+        Using m As New frmMain
+            m.Show()
+            If snow Then Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
+            Assert.True(Ctl(Of LinkLabel)(m, k.Link).Enabled)
+            Modal.Run(Sub() Handler(m, k.Link & "_LinkClicked").Invoke(m, {m, Nothing}),
+                      Sub(f)
+                          If f.GetType() Is k.Dialog Then
+                              opened = True
+                              Try
+                                  act(f)
+                              Catch ex As Exception
+                                  err = ex
+                              End Try
+                          End If
+                      End Sub)
+        End Using
+        If err IsNot Nothing Then Throw New Exception("in the dialog", err)
+        Assert.True(opened)
+        Return FilTmp
+    End Function
+
+    Private Shared Function Handler(ByVal o As Object, ByVal name As String) As MethodInfo
+        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function Txt(ByVal f As Control, ByVal name As String) As String
+        Return Ctl(Of Control)(f, name).Text.Trim()
+    End Function
+
+    Private Shared Function Ng(ByVal f As Control, ByVal name As String) As Boolean
+        Return Ctl(Of Control)(f, name).ForeColor = Drawing.Color.OrangeRed
+    End Function
+
+    Private Shared Function Tool(ByVal f As Control, ByVal name As String) As ToolStripButton
+        Return CType(Ctl(Of ToolStrip)(f, "ToolStrip1").Items(name), ToolStripButton)
+    End Function
+
+    Private Shared Sub Click(ByVal f As Control, ByVal name As String)
+        Ctl(Of Button)(f, name).PerformClick()
+    End Sub
+
+    ' "current / count", the shown title, and whether before and next are enabled.
+    Private Shared Function Place(ByVal f As Control) As String
+        Return Txt(f, "LabelCurData") & " " & Ctl(Of ComboBox)(f, "cboTitle").Text & " " &
+            If(Tool(f, "btnBefore").Enabled, "<", "-") & If(Tool(f, "btnNext").Enabled, ">", "-")
+    End Function
+
+    ' Record n (1-based) of a work file, as bytes.
+    Private Shared Function Record(ByVal file As String, ByVal k As Kind, ByVal n As Integer) As Byte()
+        Dim b() As Byte = IO.File.ReadAllBytes(file)
+        Dim r(k.Size - 1) As Byte
+        Array.Copy(b, (n - 1) * k.Size, r, 0, k.Size)
+        Return r
+    End Function
+
+    ' Walks the records with next, back with before, through the title list, then the NG-only
+    ' mode and back, noting the place after each step.
+    Private Shared Function Walk(ByVal f As Form) As String()
+        Dim seen As New List(Of String) From {Place(f)}
+        Tool(f, "btnNext").PerformClick()
+        seen.Add(Place(f))
+        Ctl(Of ComboBox)(f, "cboTitle").SelectedIndex = 3
+        seen.Add(Place(f) & " " & Txt(f, "lblWarning"))
+        Tool(f, "btnBefore").PerformClick()
+        seen.Add(Place(f))
+        Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
+        seen.Add(Place(f) & " " & Ctl(Of ComboBox)(f, "cboTitle").Items.Count)
+        Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 0
+        seen.Add(Place(f) & " " & Ctl(Of ComboBox)(f, "cboTitle").Items.Count)
+        Return seen.ToArray()
+    End Function
+
+    ' Shows the preview, then prints through the print dialog (OK); both are caught in memory.
+    ' Returns the preview's and the print's page counts.
+    Private Shared Function PreviewAndPrint(ByVal f As Form) As Integer()
+        Dim doc As PrintDocument = Nothing
+        Modal.Run(Sub() Tool(f, "btnPreview").PerformClick(),
+                  Sub(p)
+                      If TypeOf p Is frmPreview Then doc = Ctl(Of PrintPreviewControl)(p, "PrintPreviewControl1").Document
+                  End Sub)
+        Assert.NotNull(doc)
+        Dim pc As New PreviewPrintController
+        doc.PrintController = pc
+        pr_page_count = 1
+        pr_data_count = 1
+        doc.Print()
+        Dim pages As Integer = pc.GetPreviewPageInfo().Length
+        Assert.True(Inked(pc.GetPreviewPageInfo()(0).Image) > 1000)
+
+        Dim pc2 As New PreviewPrintController
+        doc.PrintController = pc2
+        Modal.Run(Sub() Tool(f, "btnPrint").PerformClick(), Sub(p) p.DialogResult = DialogResult.OK)
+        Assert.Single(Modal.Seen)
+        Return {pages, pc2.GetPreviewPageInfo().Length}
+    End Function
+
+    ' Dark pixels on a page image (every second pixel each way).
+    Private Shared Function Inked(ByVal img As Drawing.Image) As Integer
+        Dim n As Integer = 0
+        Using b As New Drawing.Bitmap(img)
+            For y As Integer = 0 To b.Height - 1 Step 2
+                For x As Integer = 0 To b.Width - 1 Step 2
+                    If b.GetPixel(x, y).GetBrightness() < 0.5 Then n += 1
+                Next
+            Next
+        End Using
+        Return n
+    End Function
+
+#End Region
+
+#Region "RC beam"
+
+    <Fact>
+    Public Sub RCOpensOnTheFirstMember()
+        Open(RC, Sub(f)
+                     Assert.Equal("梁の設計(RC)", f.Text)
+                     Assert.Equal("1 / 4 2G1 ->", Place(f))
+                     ' b x D, ML, ME, QL, QE of the C1 end.
+                     Assert.Equal({"400", "700", "145", "230", "120", "66", "C1"},
+                                  {Txt(f, "LabelDatf0"), Txt(f, "LabelDatf1"), Txt(f, "LabelDatf6"), Txt(f, "LabelDatf9"),
+                                   Txt(f, "LabelDatf12"), Txt(f, "LabelDatf14"), Txt(f, "LabelTanbu0")})
+                     ' MS = 145 + (230 - 66 x 0.35) = 352 (seismic moment at the column face);
+                     ' QS = 120 + 1.5 x 66 = 219.
+                     Assert.Equal("352", Txt(f, "lblResf3"))
+                     Assert.Equal("219", Txt(f, "lblResf5"))
+                     ' Top bars 4 + 2 D22, bottom 4 D22, d = 70 - 8.28 cm: pt = 23.22 / (40 x 61.72)
+                     ' = 0.94 %, γ = 2/3, n = 15, fc = 8 N/mm2: xn = 0.367 d, and the concrete
+                     ' governs: Ma = 17.02 x 40 x 61.72² = 259.3 kN･m, ML / Ma = 145 / 259.3 = 0.56.
+                     Assert.Equal("0.94", Txt(f, "lblResf30"))
+                     Assert.Equal("0.56", Txt(f, "lblResf7"))
+                     ' Stirrups 2-D10 @ 150: pw = 2 x 0.71 / (40 x 15) = 0.24 %.
+                     Assert.Equal("0.24", Txt(f, "lblResf18"))
+                     Assert.Equal("なし", Txt(f, "lblWarning"))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCMovesThroughTheMembers()
+        Dim seen() As String = Nothing
+        Open(RC, Sub(f) seen = Walk(f))
+        Assert.Equal({"1 / 4 2G1 ->", "2 / 4 2G2 <>", "4 / 4 2G3 <- 曲げ耐力が不足", "3 / 4 RG1 <>",
+                      "1 / 1 2G3 -- 1", "1 / 4 2G1 -> 4"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub RCRecalculatesAndKeepsTheChange()
+        Dim wrk As String = Nothing
+        Dim seen As New List(Of String)
+        Dim work As String = Open(RC, Sub(f)
+                                          wrk = DataFile(RC.Index)
+                                          ' In the NG-only mode the one member shown is record 4: more top bars and
+                                          ' closer stirrups at both ends make it pass, so the next NG-only request
+                                          ' finds none.
+                                          Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
+                                          For Each n In {"txtDati1", "txtDati13"}
+                                              Ctl(Of NumericUpDown)(f, n).Value = 3
+                                          Next
+                                          For Each n In {"txtDati5", "txtDati17"}
+                                              Ctl(Of NumericUpDown)(f, n).Value = 100
+                                          Next
+                                          Click(f, "btnCalc0")
+                                          seen.Add(Place(f) & " " & Txt(f, "lblWarning"))
+                                          Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 0
+                                          Modal.Run(Sub() Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1)
+                                          seen.Add(Modal.Seen.Single().Split("|"c)(1).Trim() & " " & Place(f))
+
+                                          ' No second row of top bars at the C1 end: dt = 6.35 cm, pt = 4 x 3.87 /
+                                          ' (40 x 63.65) = 0.61 %, Ma = 190.6 kN･m and ML / Ma = 0.76.
+                                          Ctl(Of NumericUpDown)(f, "txtDati1").Value = 0
+                                          Click(f, "btnCalc0")
+                                          seen.Add(Txt(f, "lblResf30") & " " & Txt(f, "lblResf7"))
+                                          ' The design run chooses the bars and stirrup pitches itself.
+                                          Click(f, "btnCalc1")
+                                          seen.Add(Ctl(Of NumericUpDown)(f, "txtDati0").Value & " " & Ctl(Of NumericUpDown)(f, "txtDati5").Value & " " & Txt(f, "lblResf7"))
+                                          Tool(f, "btnNext").PerformClick()
+                                          Tool(f, "btnBefore").PerformClick()
+                                          seen.Add(Ctl(Of NumericUpDown)(f, "txtDati0").Value & " " & Ctl(Of NumericUpDown)(f, "txtDati5").Value & " " & Txt(f, "lblResf7"))
+                                      End Sub)
+        Assert.Equal({"1 / 1 2G3 -- なし", "NG部材はありません OK 1 / 4 2G1 ->", "0.61 0.76", "5 175 0.62", "5 175 0.62"}, seen)
+        ' The work copy holds the two changed records at their places; the others are as imported.
+        For n As Integer = 1 To 4
+            Assert.Equal(n = 2 Or n = 3, Record(work, RC, n).SequenceEqual(Record(wrk, RC, n)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RCTakesANewSection()
+        Dim seen As New List(Of String)
+        Open(RC, Sub(f)
+                     Modal.Run(Sub() Click(f, "btnSection"),
+                               Sub(d)
+                                   seen.Add(d.GetType().Name & " " & Txt(d, "txtSection"))
+                                   Ctl(Of TextBox)(d, "txtSection").Text = "450*800"
+                                   Click(d, "btnOk")
+                               End Sub)
+                     Click(f, "btnCalc0")
+                     seen.Add(String.Join(" ", From n In {"LabelDatf0", "LabelDatf1", "LabelDatf4", "LabelDatf5", "lblResf7"} Select Txt(f, n)))
+                 End Sub)
+        ' 450 x 800 with the same bars: d = 71.72 cm, pt = 0.72 %, now the bars govern: Ma = 317.8
+        ' kN･m, ML / Ma = 145 / 317.8 = 0.46.
+        Assert.Equal({"frmSection 400*700", "450 800 450 800 0.46"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub RCPreviewsAndPrints()
+        Dim pages() As Integer = Nothing
+        Open(RC, Sub(f) pages = PreviewAndPrint(f))
+        Assert.Equal({2, 2}, pages)
+    End Sub
+
+    <Fact>
+    Public Sub RCShowsTheSnowResults()
+        Dim seen As New List(Of String)
+        Open(RC, Sub(f)
+                     seen.Add(f.Text)
+                     ' The snow line's moments and shear (168, 93, 139) stand for the long-term
+                     ' ones; the seismic fields are hidden.
+                     seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12"} Select Txt(f, n)))
+                     seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Txt(f, "lblWarning"))
+                 End Sub, snow:=True)
+        Assert.Equal({"梁の設計(RC)：積雪時", "MS 168 93 139", "False なし"}, seen)
+    End Sub
+
+#End Region
+
+End Class
