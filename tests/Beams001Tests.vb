@@ -306,4 +306,122 @@ Public Class Beams001Tests
 
 #End Region
 
+#Region "steel beam"
+
+    <Fact>
+    Public Sub SOpensOnTheFirstMember()
+        Open(S, Sub(f)
+                    Assert.Equal("梁の設計(S)", f.Text)
+                    Assert.Equal("1 / 4 2G1 ->", Place(f))
+                    ' Sections of the ends and the middle, length, joints, ML, ME, QL, QE of the C1 end.
+                    Assert.Equal({"H-500x200x10x16", "(SN490)", "H-500x200x10x16", "7.20", "0.90", "135", "210", "118", "58"},
+                                 {Txt(f, "LabelShape1"), Txt(f, "LabelMat1"), Txt(f, "LabelShape2"), Txt(f, "LabelDatf0"),
+                                  Txt(f, "LabelDatf1"), Txt(f, "LabelDatf6"), Txt(f, "LabelDatf9"), Txt(f, "LabelDatf11"),
+                                  Txt(f, "LabelDatf13")})
+                    ' H-500x200x10x16, r = 13: Ix = 46811 cm4 (fillets included), Zx = 1872 cm3,
+                    ' Iy = 2138 cm4. Lateral buckling over lb = 2.4 m from the C1 end: the long-term
+                    ' moment there is -4.7 t･m against 13.5, M2/M1 = -0.35, C = 2.15, Me = C·√(π⁴
+                    ' EIy EIw / lb⁴ + π² EIy GJ / lb²), λb = √(My / Me) = 0.383 below pλb = 0.705,
+                    ' ν = 1.5 + 2/3 (λb / eλb)² = 1.559, fb = 325 / ν = 208.5 N/mm2.
+                    ' ML / (Zx fb) = 135e6 / (1872e3 x 208.5) = 0.35.
+                    Assert.Equal("208.5", Txt(f, "lblResf9"))
+                    Assert.Equal("0.35", Txt(f, "lblResf0"))
+                    ' Short term 135 + 210 = 345 kN･m: C = 1.68, fb = 206.3, 345e6 / (1872e3 x
+                    ' 1.5 x 206.3) = 0.60. Long-term shear 118e3 / (468 x 10) / (325 / 1.5 / √3) = 0.20.
+                    Assert.Equal("0.60", Txt(f, "lblResf5"))
+                    Assert.Equal("0.20", Txt(f, "lblResf12"))
+                    Assert.Equal("なし", Txt(f, "lblWarning"))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SMovesThroughTheMembers()
+        Dim seen() As String = Nothing
+        Open(S, Sub(f) seen = Walk(f))
+        Assert.Equal({"1 / 4 2G1 ->", "2 / 4 2G2 <>", "4 / 4 2G3 <- 曲げ耐力が不足", "3 / 4 RG1 <>",
+                      "1 / 1 2G3 -- 1", "1 / 4 2G1 -> 4"}, seen)
+    End Sub
+
+    ' Sets the end and middle sections and the joint lengths in frmSectionH and takes them with
+    ' OK, noting what the dialog showed.
+    Private Shared Sub NewSteel(ByVal f As Form, ByVal ends As String, ByVal middle As String, ByVal joint As String, ByVal seen As List(Of String))
+        Modal.Run(Sub() Click(f, "btnSection"),
+                  Sub(d)
+                      seen.Add(d.GetType().Name & " " & String.Join(" ", From n In {"txtShape0", "txtShape1", "txtJoint0", "txtJoint1"} Select Txt(d, n)))
+                      Ctl(Of TextBox)(d, "txtShape0").Text = ends
+                      Ctl(Of TextBox)(d, "txtShape1").Text = middle
+                      Ctl(Of TextBox)(d, "txtJoint0").Text = joint
+                      Ctl(Of TextBox)(d, "txtJoint1").Text = joint
+                      Click(d, "btnOk")
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub STakesANewSectionAndKeepsIt()
+        Dim wrk As String = Nothing
+        Dim seen As New List(Of String)
+        Dim work As String = Open(S, Sub(f)
+                                         wrk = DataFile(S.Index)
+                                         Dim shown = Function() String.Join(" ", From n In {"LabelShape1", "LabelDatf1", "lblResf0", "lblResf5", "lblWarning"} Select Txt(f, n))
+                                         ' In the NG-only mode the one member shown is record 4, 2G3: a deeper H
+                                         ' takes its short-term moment, so the next NG-only request finds none.
+                                         Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
+                                         NewSteel(f, "600*200*12*17*13", "600*200*12*17*13", "1.2", seen)
+                                         Click(f, "btnCalc0")
+                                         seen.Add(Place(f) & " " & shown())
+                                         Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 0
+                                         Modal.Run(Sub() Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1)
+                                         seen.Add(Modal.Seen.Single().Split("|"c)(1).Trim() & " " & Place(f))
+
+                                         ' Record 1, 2G1, with the deeper H: the ratios fall from 0.35 and 0.60.
+                                         NewSteel(f, "600*200*12*17*13", "600*200*12*17*13", "1.2", seen)
+                                         Click(f, "btnCalc0")
+                                         seen.Add(shown())
+                                         Tool(f, "btnNext").PerformClick()
+                                         Tool(f, "btnBefore").PerformClick()
+                                         seen.Add(shown())
+                                     End Sub)
+        Assert.Equal({"frmSectionH 400*200*8*13*13 400*200*8*13*13 0 0",
+                      "1 / 1 2G3 -- H-600x200x12x17 1.20 0.28 0.57 なし", "NG部材はありません OK 1 / 4 2G1 ->",
+                      "frmSectionH 500*200*10*16*13 500*200*10*16*13 0.9 0.9",
+                      "H-600x200x12x17 1.20 0.25 0.44 なし", "H-600x200x12x17 1.20 0.25 0.44 なし"}, seen)
+        ' The work copy holds the two changed records at their places; the others are as imported.
+        For n As Integer = 1 To 4
+            Assert.Equal(n = 2 Or n = 3, Record(work, S, n).SequenceEqual(Record(wrk, S, n)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SListsAndNamesAMemberFailingOnlyTheJointCheck()
+        Dim seen As New List(Of String)
+        ' 2G1 asks for the 保有耐力接合部 check (third value of its last line) but its export gives
+        ' no plastic-zone data for it: the check is flagged as not made.
+        Open(S, Sub(f)
+                    Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
+                    seen.Add(Place(f) & " " & Txt(f, "lblWarning"))
+                End Sub, edit:=Sub(lines) lines(8) = "0 0 1 2 240 480")
+        Assert.Equal({"1 / 2 2G1 -> 保有耐力接合部の検討は行われません"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub SPreviewsAndPrints()
+        Dim pages() As Integer = Nothing
+        Open(S, Sub(f) pages = PreviewAndPrint(f))
+        Assert.Equal({2, 2}, pages)
+    End Sub
+
+    <Fact>
+    Public Sub SShowsTheSnowResults()
+        Dim seen As New List(Of String)
+        Open(S, Sub(f)
+                    seen.Add(f.Text)
+                    ' The snow line's moments and shear (160, 85, 138) stand for the long-term ones.
+                    seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf11", "lblResf0"} Select Txt(f, n)))
+                    seen.Add(Ctl(Of Label)(f, "lblResf5").Visible & " " & Txt(f, "lblWarning"))
+                End Sub, snow:=True)
+        Assert.Equal({"梁の設計(S)：積雪時", "MS 160 85 138 0.27", "False なし"}, seen)
+    End Sub
+
+#End Region
+
 End Class

@@ -212,7 +212,7 @@ Partial Public Class frmBeamS
         x = -1
         ' Only the first check with err_index above 0 is named; a later failure is hidden until
         ' the earlier one passes, and -1 means none failed.
-        For i = 0 To 5
+        For i = 0 To 7
             If (err_index(i) > 0) Then
                 x = i
                 Exit For
