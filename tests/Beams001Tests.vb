@@ -424,4 +424,124 @@ Public Class Beams001Tests
 
 #End Region
 
+#Region "SRC beam"
+
+    <Fact>
+    Public Sub SRCOpensOnTheFirstMember()
+        Open(SRC, Sub(f)
+                      Assert.Equal("梁の設計(SRC)", f.Text)
+                      Assert.Equal("1 / 4 2G1 ->", Place(f))
+                      ' b x D, ML, ME, QL, QE of the C1 end, the steel and its joint length.
+                      Assert.Equal({"450", "800", "250", "420", "190", "105", "H-500x200x10x16 (SS400)", "0.45"},
+                                   {Txt(f, "LabelDatf0"), Txt(f, "LabelDatf1"), Txt(f, "LabelDatf6"), Txt(f, "LabelDatf9"),
+                                    Txt(f, "LabelDatf12"), Txt(f, "LabelDatf14"), Txt(f, "LabelShape0"), Txt(f, "LabelShape2")})
+                      ' MS = 250 + (420 - 105 x 0.45) = 623, QS = 190 + 105 = 295.
+                      Assert.Equal("623", Txt(f, "lblResf0"))
+                      Assert.Equal("295", Txt(f, "lblResf5"))
+                      ' Steel part, flanges only: Z = 20 x (50³ - 46.8³) / 12 / 25 = 1500 cm3, sMo =
+                      ' 1500e3 x 235 = 352 kN･m at every section.
+                      Assert.Equal("352", Txt(f, "lblResf45"))
+                      ' Stirrups 2-D10 @ 150: pw = 2 x 0.71 / (45 x 15) = 0.21 %.
+                      Assert.Equal("0.21", Txt(f, "lblResf60"))
+                      Assert.Equal("なし", Txt(f, "lblWarning"))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SRCMovesThroughTheMembers()
+        Dim seen() As String = Nothing
+        Open(SRC, Sub(f) seen = Walk(f))
+        Assert.Equal({"1 / 4 2G1 ->", "2 / 4 2G2 <>", "4 / 4 2G3 <- 曲げ耐力が不足", "3 / 4 RG1 <>",
+                      "1 / 1 2G3 -- 1", "1 / 4 2G1 -> 4"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub SRCRecalculatesAndKeepsTheChange()
+        Dim wrk As String = Nothing
+        Dim seen As New List(Of String)
+        Dim work As String = Open(SRC, Sub(f)
+                                           wrk = DataFile(SRC.Index)
+                                           ' rMo, pw and the top-tension ratio MS 上 of the C1 end.
+                                           Dim shown = Function() String.Join(" ", From n In {"lblResf50", "lblResf60", "lblResf15", "lblWarning"} Select Txt(f, n))
+                                           ' No second row of top bars at the C1 end, D13 stirrups: rMo falls, pw =
+                                           ' 2 x 1.27 / (45 x 15) = 0.38 %.
+                                           Ctl(Of NumericUpDown)(f, "txtDati1").Value = 0
+                                           Ctl(Of ComboBox)(f, "cboBar2").SelectedIndex = 1
+                                           Click(f, "btnCalc0")
+                                           seen.Add(shown())
+                                           Tool(f, "btnNext").PerformClick()
+                                           Tool(f, "btnBefore").PerformClick()
+                                           seen.Add(shown() & " " & Ctl(Of NumericUpDown)(f, "txtDati1").Value & " " & Ctl(Of ComboBox)(f, "cboBar2").Text)
+
+                                           ' In the NG-only mode the one member shown is record 4, 2G3: three more
+                                           ' top bars at each section make it pass, so the next NG-only request
+                                           ' finds none.
+                                           Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
+                                           For Each n In {"txtDati1", "txtDati7", "txtDati13"}
+                                               Ctl(Of NumericUpDown)(f, n).Value = 3
+                                           Next
+                                           Click(f, "btnCalc0")
+                                           seen.Add(Place(f) & " " & shown())
+                                           Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 0
+                                           Modal.Run(Sub() Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1)
+                                           seen.Add(Modal.Seen.Single().Split("|"c)(1).Trim() & " " & Place(f) & " " & shown())
+                                       End Sub)
+        Assert.Equal({"462 0.38 0.76 なし", "462 0.38 0.76 なし 0 D13", "1 / 1 2G3 -- 423 0.18 0.86 なし",
+                      "NG部材はありません OK 1 / 4 2G1 -> 462 0.38 0.76 なし"}, seen)
+        ' The work copy holds the two changed records at their places; the others are as imported.
+        For n As Integer = 1 To 4
+            Assert.Equal(n = 2 Or n = 3, Record(work, SRC, n).SequenceEqual(Record(wrk, SRC, n)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SRCShowsAHighStrengthStirrup()
+        Dim seen As New List(Of String)
+        ' 2G1's stirrups are the launch file's high-strength bar HS785 (bar code 11).
+        Open(SRC, Sub(f)
+                      seen.Add(Ctl(Of ComboBox)(f, "cboBar2").Text & " " & Ctl(Of ComboBox)(f, "cboBar2").Items.Count)
+                      seen.Add(Txt(f, "lblResf60") & " " & Txt(f, "lblResf40"))
+                  End Sub, edit:=Sub(lines) lines(7) = "45 80 5 11 402 400 400 400 402 400 2150 2200 2150 0 0 0 0")
+        ' The list holds the eleven D sizes and the high-strength bar. HS785 has D10's area, so pw
+        ' stays 0.21 %, and its strength takes QS-RC at the C1 end from 0.32 to 0.27.
+        Assert.Equal({"HS785 12", "0.21 0.27"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub SRCTakesANewSteelSection()
+        Dim seen As New List(Of String)
+        Open(SRC, Sub(f)
+                      NewSteel(f, "600*200*12*17*13", "500*200*10*16*13", "0.6", seen)
+                      Click(f, "btnCalc0")
+                      seen.Add(String.Join(" ", From n In {"LabelShape0", "LabelShape1", "LabelShape2", "LabelShape3", "lblResf45", "lblResf47"} Select Txt(f, n)))
+                  End Sub)
+        ' Flanges of the 600 H: Z = 20 x (60³ - 56.6³) / 12 / 30 = 1927 cm3, sMo = 1927e3 x 235
+        ' = 453 kN･m at the ends; the middle keeps 352.
+        Assert.Equal({"frmSectionH 500*200*10*16*13 500*200*10*16*13 0.45 0.45",
+                      "H-600x200x12x17 (SS400) H-500x200x10x16 (SS400) 0.60 0.60 453 352"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub SRCPreviewsAndPrints()
+        Dim pages() As Integer = Nothing
+        Open(SRC, Sub(f) pages = PreviewAndPrint(f))
+        Assert.Equal({2, 2}, pages)
+    End Sub
+
+    <Fact>
+    Public Sub SRCShowsTheSnowResults()
+        Dim seen As New List(Of String)
+        Open(SRC, Sub(f)
+                      seen.Add(f.Text)
+                      ' The snow line's moments and shear (285, 148, 216) stand for the long-term
+                      ' ones, checked against the short-term allowables; the seismic fields and the
+                      ' short-term stresses are hidden.
+                      seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12", "lblResf10"} Select Txt(f, n)))
+                      seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Ctl(Of Label)(f, "lblResf0").Visible & " " & Txt(f, "lblWarning"))
+                  End Sub, snow:=True)
+        Assert.Equal({"梁の設計(SRC)：積雪時", "MS 285 148 216 0.28", "False False なし"}, seen)
+    End Sub
+
+#End Region
+
 End Class

@@ -170,6 +170,10 @@ Partial Public Class frmBeamSRC
                 cboBar2.Items.Add(bar_d_c(i + 11)) 'D only 
             End If
         Next i
+        ' The high-strength stirrups follow the standard sizes, as opt(13) numbers them.
+        For i = 1 To hi_bar_list
+            cboBar2.Items.Add(hi_bar_name(i))
+        Next i
 
         cboMode.SelectedIndex = mode
 
