@@ -61,10 +61,10 @@ Public Class Beams001Tests
     End Function
 
     ' Opens the dialog of k from the menu (launch file obratra_menu, or obratra_menu_snow with
-    ' the snow box checked) on work files imported for this test, and hands it to act. Returns the
-    ' work copy the dialog wrote to.
+    ' the snow box checked unless box is False) on work files imported for this test, and hands
+    ' it to act. Returns the work copy the dialog wrote to.
     Private Function Open(ByVal k As Kind, ByVal act As Action(Of Form), Optional ByVal snow As Boolean = False,
-                          Optional ByVal edit As Action(Of String()) = Nothing) As String
+                          Optional ByVal edit As Action(Of String()) = Nothing, Optional ByVal box As Boolean = True) As String
         Dim wrk As String = Import(k, False, edit)
         Dim wrkSnow As String = If(snow, Import(k, True), "")
         Assert.Equal(0, set_env("stubs/launch/obratra_menu" & If(snow, "_snow", "") & ".txt"))
@@ -78,7 +78,7 @@ Public Class Beams001Tests
         Dim opened As Boolean = False
         Using m As New frmMain
             m.Show()
-            If snow Then Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
+            If snow And box Then Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
             Assert.True(Ctl(Of LinkLabel)(m, k.Link).Enabled)
             Modal.Run(Sub() Handler(m, k.Link & "_LinkClicked").Invoke(m, {m, Nothing}),
                       Sub(f)
@@ -301,7 +301,9 @@ Public Class Beams001Tests
                      seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12"} Select Txt(f, n)))
                      seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Txt(f, "lblWarning"))
                  End Sub, snow:=True)
-        Assert.Equal({"梁の設計(RC)：積雪時", "MS 168 93 139", "False なし"}, seen)
+        ' With the box left clear the same menu opens the ordinary results.
+        Open(RC, Sub(f) seen.Add(f.Text & " " & snow_case & " " & Txt(f, "LabelDatf6")), snow:=True, box:=False)
+        Assert.Equal({"梁の設計(RC)：積雪時", "MS 168 93 139", "False なし", "梁の設計(RC) 0 145"}, seen)
     End Sub
 
 #End Region
