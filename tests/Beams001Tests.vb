@@ -109,10 +109,6 @@ Public Class Beams001Tests
         Return Ctl(Of Control)(f, name).Text.Trim()
     End Function
 
-    Private Shared Function Ng(ByVal f As Control, ByVal name As String) As Boolean
-        Return Ctl(Of Control)(f, name).ForeColor = Drawing.Color.OrangeRed
-    End Function
-
     Private Shared Function Tool(ByVal f As Control, ByVal name As String) As ToolStripButton
         Return CType(Ctl(Of ToolStrip)(f, "ToolStrip1").Items(name), ToolStripButton)
     End Function
