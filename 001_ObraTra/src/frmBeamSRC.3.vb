@@ -170,6 +170,10 @@ Partial Public Class frmBeamSRC
                 cboBar2.Items.Add(bar_d_c(i + 11)) 'D only 
             End If
         Next i
+        ' The high-strength stirrups follow the standard sizes, as opt(13) numbers them.
+        For i = 1 To hi_bar_list
+            cboBar2.Items.Add(hi_bar_name(i))
+        Next i
 
         cboMode.SelectedIndex = mode
 
@@ -701,7 +705,9 @@ Partial Public Class frmBeamSRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 ' mode is still 0 here, so the re-entered handler exits at the same-value check.
+                ' The member shown is read back over the scan's last one.
                 cboMode.SelectedIndex = 0
+                Rc = beam_ref(datf1, datf2, dati1, dati2, resf, opt, ud, title, l_name, r_name, kei_mat, current, 0)
             Else
 
                 mode = 1 'NGのみモード
