@@ -393,6 +393,28 @@ Public Class Others001Tests
         Assert.Equal(before, after)
     End Sub
 
+    ' With no NG member the mode falls back to all members; the member shown must be read back over
+    ' the scan's last one, or the next save writes that member into the shown record.
+    <Theory>
+    <InlineData("panel_rc", 7)>
+    <InlineData("brace", 3)>
+    Public Sub NgOnlyWithNoNgMemberKeepsTheShownMember(ByVal kind As String, ByVal perMember As Integer)
+        Dim lines() As String = File.ReadAllLines("stubs/data/" & kind & ".txt")
+        Dim export As String = Path.Combine(dir, kind & "_ok.txt")
+        Array.Resize(lines, lines.Length - perMember)
+        File.WriteAllLines(export, lines)
+        Dim before() As Byte = Nothing
+        Dim after() As Byte = WithDialog(kind,
+            Sub(f)
+                before = File.ReadAllBytes(DataFile(If(kind = "panel_rc", 9, If(kind = "brace", 10, 11))))
+                Modal.Run(Sub() Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1)
+                Assert.Contains("NG部材はありません", Modal.Seen.Single())
+                Tool(f, "btnNext").PerformClick()
+                Assert.Equal("2 / 3", Txt(f, "LabelCurData"))
+            End Sub, export)
+        Assert.Equal(before, after)
+    End Sub
+
     <Theory>
     <InlineData("panel_rc")>
     <InlineData("brace")>

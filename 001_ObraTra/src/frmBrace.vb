@@ -360,6 +360,7 @@ Public Class frmBrace
                 ' This re-enters the handler, which exits at once because the index now equals
                 ' mode.
                 cboMode.SelectedIndex = 0
+                brace_ref(datf, dati, resf, title, current)
             Else
                 mode = 1
                 title_set()

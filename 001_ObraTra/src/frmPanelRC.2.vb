@@ -542,6 +542,7 @@ Partial Public Class frmPanelRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", vbOKOnly + vbInformation, job_name)
                 cboMode.SelectedIndex = 0
+                panel_ref(datf, dati, resf, title, kei_mat, current, 0)
             Else
                 mode = 1
                 title_set()
