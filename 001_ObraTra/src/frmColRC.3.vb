@@ -53,8 +53,9 @@ Partial Public Class frmColRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, job_name)
                 ' mode is still 0, so the event raised by this assignment exits at the first
-                ' check.
+                ' check. The member shown is read back over the scan's last one.
                 cboMode.SelectedIndex = 0
+                col_ref(datf1, datf2, dati1, dati2, resf1, resf2, ud, title, kei_mat, current)
             Else
                 mode = 1
                 title_set()

@@ -665,7 +665,7 @@ Partial Class frmColRC
         '
         Me.txtDati0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDati0.Location = New System.Drawing.Point(144, 300)
-        Me.txtDati0.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.txtDati0.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati0.Name = "txtDati0"
         Me.txtDati0.Size = New System.Drawing.Size(44, 22)
         Me.txtDati0.TabIndex = 58
@@ -686,7 +686,7 @@ Partial Class frmColRC
         '
         Me.txtDati6.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDati6.Location = New System.Drawing.Point(144, 328)
-        Me.txtDati6.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.txtDati6.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati6.Name = "txtDati6"
         Me.txtDati6.Size = New System.Drawing.Size(44, 22)
         Me.txtDati6.TabIndex = 62
@@ -1081,7 +1081,7 @@ Partial Class frmColRC
         '
         Me.txtDati3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDati3.Location = New System.Drawing.Point(216, 300)
-        Me.txtDati3.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.txtDati3.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati3.Name = "txtDati3"
         Me.txtDati3.Size = New System.Drawing.Size(44, 22)
         Me.txtDati3.TabIndex = 61
@@ -1091,7 +1091,7 @@ Partial Class frmColRC
         '
         Me.txtDati7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDati7.Location = New System.Drawing.Point(216, 328)
-        Me.txtDati7.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.txtDati7.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati7.Name = "txtDati7"
         Me.txtDati7.Size = New System.Drawing.Size(44, 22)
         Me.txtDati7.TabIndex = 63

@@ -534,7 +534,7 @@ Partial Public Class frmColS
             '----->NG selection
             ng_count = 0
             ' Each record is loaded in turn through col_ref, so the shared arrays end up holding
-            ' the last record; the branches below reload position 1 before anything is shown.
+            ' the last record; the branches below reload the member to show.
             For i = 1 To counter
                 col_ref(datf1, datf2, dati, opt, resf1, resf2, _
                         resi, title, i, 0)
@@ -556,6 +556,8 @@ Partial Public Class frmColS
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 cboMode.SelectedIndex = 0
+                col_ref(datf1, datf2, dati, opt, resf1, resf2, _
+                        resi, title, current, 0)
             Else
                 mode = 1
                 title_set()

@@ -223,6 +223,8 @@ Partial Public Class frmColSRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 cboMode.SelectedIndex = 0
+                ' The member shown is read back over the scan's last one.
+                err_code = col_ref(datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, title, kei_mat, current, 0)
                 Return
             End If
 
