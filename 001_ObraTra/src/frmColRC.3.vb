@@ -584,11 +584,9 @@ Partial Public Class frmColRC
         '0>pw(0)のときはpw(0)を柱せい中心とする
         If (f1(15) > pw(0)) Then
             datf(46) = f1(15)
-            dati(34) = 1
         End If
         If (f1(17) > pw(1)) Then
             datf(47) = f1(17)
-            dati(35) = 1
         End If
         datf(29) = f1(12)
         datf(28) = f1(8)

@@ -385,8 +385,8 @@ Partial Public Class frmColSRC
                 .LabelBase0.Text = "非埋込み型"
             Else
                 .LabelBase0.Text = "埋込み型"
-                ' 0.01 scaling: a stored 1250 shows as 12.50.
-                .LabelBase8.Text = Format$(0.01 * datf11(35), "#####0.00")
+                ' Stored at 0.1 times the file value, as the plate and bolt figures above.
+                .LabelBase8.Text = Format$(10.0 * datf11(34), "#####0")
                 .LabelBase9.Text = Format$(opt(Sn1max), "#####0")
                 ' 0 gives 中柱; any other value gives 側柱.
                 If dati2(4) = 0 Then

@@ -711,7 +711,7 @@ LoopE:
         For i = saisyu To ModMat.counter
             ' When col_ref fails, the function ends and returns 0, as it also does after the last
             ' item.
-            If col_ref(datf1, datf2, e5, dati1, dati2, dati5, sign_d, tate1, tate2, msg_c, txt_p, obj_c, i, 0) > 0 Then
+            If col_ref(datf1, datf2, e5, dati1, dati2, dati5, sign_d, tate1, tate2, msg_c, txt_p, obj_c, i, 1) > 0 Then
                 Call col_181(g, datf1, datf2, e5, dati1, dati2, dati5, sign_d, tate1, tate2, msg_c, txt_p, obj_c)
                 dmy_i = dmy_i + 1
                 ' The first time the count reaches pr_yn, exit_c becomes 1 and printing continues.
