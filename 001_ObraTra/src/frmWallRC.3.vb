@@ -137,6 +137,7 @@ Partial Public Class frmWallRC
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 cboMode.SelectedIndex = 0
+                swall_ref(datf, dati, resf, title, kei_mat, current, 0)
             Else
                 mode = 1
                 title_set()
