@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Drawing.Printing
 Imports ObraTra
 
@@ -7,34 +6,12 @@ Imports ObraTra
 ''' and 001's steel beam, steel column and brace dialogs opened from that menu.
 ''' </summary>
 Public Class BE6matw002Tests
-    Implements IDisposable
-
-    Private ReadOnly dir As String
+    Inherits TempFolderTests
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "be6_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
+        MyBase.New("be6_")
         AtRepoRoot()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
-    End Sub
-
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Txt(ByVal f As Control, ByVal name As String) As String
-        Return Ctl(Of Control)(f, name).Text.Trim()
-    End Function
-
-    Private Shared Function Tool(ByVal f As Control, ByVal name As String) As ToolStripButton
-        Return CType(Ctl(Of ToolStrip)(f, "ToolStrip1").Items(name), ToolStripButton)
-    End Function
 
     ' Batch import of one member type as BE6matw.exe runs it: stubs/launch/be6matw_import_<t>.txt.
     ' A new process starts in mode 0 with no file open.
@@ -54,47 +31,22 @@ Public Class BE6matw002Tests
         Assert.Equal(0, set_env("stubs/launch/be6matw_menu.txt"))
         FileClose()
         mode = 0 : frm_act = 0
-        Dim err As Exception = Nothing
         Using m As New BE6matw.frmMain
             m.Show()
-            Dim l As LinkLabel = Ctl(Of LinkLabel)(m, link)
-            Modal.Run(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, New Object() {New LinkLabelLinkClickedEventArgs(l.Links(0))}),
-                      Sub(f)
-                          If TypeOf f Is frmBeamS OrElse TypeOf f Is frmColS OrElse TypeOf f Is frmBrace Then
-                              Try
-                                  act(f)
-                              Catch ex As Exception
-                                  err = ex
-                              End Try
-                          End If
-                      End Sub)
+            InDialog(Sub() ClickLink(Ctl(Of LinkLabel)(m, link)),
+                     Function(f) TypeOf f Is frmBeamS OrElse TypeOf f Is frmColS OrElse TypeOf f Is frmBrace, act)
         End Using
-        If err IsNot Nothing Then Throw New Exception("in the dialog", err)
-    End Sub
-
-    ' The section dialog opened by btnSection: the text typed into box and OK.
-    Private Shared Sub NewSection(ByVal f As Form, ByVal box As String, ByVal text As String)
-        Modal.Run(Sub() Ctl(Of Button)(f, "btnSection").PerformClick(),
-                  Sub(s)
-                      Ctl(Of TextBox)(s, box).Text = text
-                      Ctl(Of Button)(s, "btnOk").PerformClick()
-                  End Sub)
     End Sub
 
     ' Preview hands the dialog's own document to frmPreview, and print opens the print dialog
     ' (closed here, so no printer is needed). The pages are then drawn through the form's
     ' PrintPage into bitmaps, counters set as both do: the page count.
     Private Shared Function PrintedPages(ByVal f As Form) As Integer
-        Dim doc As PrintDocument = Nothing
-        Modal.Run(Sub() Tool(f, "btnPreview").PerformClick(),
-                  Sub(p)
-                      If TypeOf p Is frmPreview Then doc = Ctl(Of PrintPreviewControl)(p, "PrintPreviewControl1").Document
-                  End Sub)
-        Assert.Same(f.GetType().GetProperty("PrintDocument1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), doc)
+        Dim doc As PrintDocument = PreviewDoc(f)
+        Assert.Same(Prop(f, "PrintDocument1"), doc)
         Modal.Run(Sub() Tool(f, "btnPrint").PerformClick())
         Assert.Single(Modal.Seen)
 
-        Dim page As MethodInfo = f.GetType().GetMethod("PrintDocument1_PrintPage", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim n As Integer = 0
         Dim e As PrintPageEventArgs
         pr_page_count = 1 : pr_data_count = 1
@@ -102,7 +54,7 @@ Public Class BE6matw002Tests
             Dim bmp As New Drawing.Bitmap(827, 1169)
             bmp.SetResolution(100, 100)
             e = New PrintPageEventArgs(Drawing.Graphics.FromImage(bmp), New Drawing.Rectangle(50, 50, 727, 1069), New Drawing.Rectangle(0, 0, 827, 1169), Nothing)
-            page.Invoke(f, New Object() {doc, e})
+            Invoke(f, "PrintDocument1_PrintPage", doc, e)
             n += 1
         Loop While e.HasMorePages And n < 10
         Return n

@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports System.Drawing.Printing
 Imports ObraTra
 
 ''' <summary>
@@ -8,182 +6,18 @@ Imports ObraTra
 ''' from the sample export in stubs/data (four members, the last one NG).
 ''' </summary>
 Public Class Beams001Tests
-    Implements IDisposable
-
-    Private ReadOnly dir As String
+    Inherits MenuDialogTests
 
     Public Sub New()
-        Dim root As String = Path.GetDirectoryName(GetType(Beams001Tests).Assembly.Location)
-        Do Until Directory.Exists(Path.Combine(root, "stubs"))
-            root = Path.GetDirectoryName(root)
-        Loop
-        Directory.SetCurrentDirectory(root)
-        dir = Path.Combine(Path.GetTempPath(), "beams001_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
+        MyBase.New("beams001_")
     End Sub
 
 #Region "helpers"
 
-    ' The three beam types: export name, DataFile index, the menu link, the dialog's type and
-    ' record size.
-    Private Class Kind
-        Public Name As String, Index As Integer, Link As String, Dialog As Type, Size As Integer
-        Public Run As Action(Of frmMain)
-    End Class
-
+    ' The three beam types.
     Private Shared ReadOnly RC As New Kind With {.Name = "beam_rc", .Index = 0, .Link = "LnkBeamRC", .Dialog = GetType(frmBeamRC), .Size = 640, .Run = Sub(m) m.RunBeamRC()}
     Private Shared ReadOnly S As New Kind With {.Name = "beam_s", .Index = 1, .Link = "LnkBeamS", .Dialog = GetType(frmBeamS), .Size = 800, .Run = Sub(m) m.RunBeamS()}
     Private Shared ReadOnly SRC As New Kind With {.Name = "beam_src", .Index = 2, .Link = "LnkBeamSRC", .Dialog = GetType(frmBeamSRC), .Size = 1068, .Run = Sub(m) m.RunBeamSRC()}
-
-    ' Imports the sample export of k (its snow version with snow) through the launch file's
-    ' batch run into a work file of this test; edit may change the export's lines first.
-    Private Function Import(ByVal k As Kind, ByVal snow As Boolean, Optional ByVal edit As Action(Of String()) = Nothing) As String
-        Dim name As String = k.Name & If(snow, "_snow", "")
-        Assert.Equal(0, set_env("stubs/launch/obratra_import_" & name & ".txt"))
-        If edit IsNot Nothing Then
-            Dim lines() As String = File.ReadAllLines(FilExp)
-            edit(lines)
-            FilExp = Path.Combine(dir, name & ".txt")
-            File.WriteAllLines(FilExp, lines)
-        End If
-        FileClose()
-        FilWrk = Path.Combine(dir, name & ".wrk")
-        mode = 0
-        k.Run(New frmMain)
-        Return FilWrk
-    End Function
-
-    ' Opens the dialog of k from the menu (launch file obratra_menu, or obratra_menu_snow with
-    ' the snow box checked unless box is False) on work files imported for this test, and hands
-    ' it to act. Returns the work copy the dialog wrote to.
-    Private Function Open(ByVal k As Kind, ByVal act As Action(Of Form), Optional ByVal snow As Boolean = False,
-                          Optional ByVal edit As Action(Of String()) = Nothing, Optional ByVal box As Boolean = True) As String
-        Dim wrk As String = Import(k, False, edit)
-        Dim wrkSnow As String = If(snow, Import(k, True), "")
-        Assert.Equal(0, set_env("stubs/launch/obratra_menu" & If(snow, "_snow", "") & ".txt"))
-        For i As Integer = 0 To 17
-            DataFile(i) = ""
-        Next
-        DataFile(k.Index) = wrk
-        If snow Then DataFile(k.Index + 12) = wrkSnow
-        FilTmp = Path.Combine(dir, "work.tmp")
-        Dim err As Exception = Nothing
-        Dim opened As Boolean = False
-        Using m As New frmMain
-            m.Show()
-            If snow And box Then Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
-            Assert.True(Ctl(Of LinkLabel)(m, k.Link).Enabled)
-            Modal.Run(Sub() Handler(m, k.Link & "_LinkClicked").Invoke(m, {m, Nothing}),
-                      Sub(f)
-                          If f.GetType() Is k.Dialog Then
-                              opened = True
-                              Try
-                                  act(f)
-                              Catch ex As Exception
-                                  err = ex
-                              End Try
-                          End If
-                      End Sub)
-        End Using
-        If err IsNot Nothing Then Throw New Exception("in the dialog", err)
-        Assert.True(opened)
-        Return FilTmp
-    End Function
-
-    Private Shared Function Handler(ByVal o As Object, ByVal name As String) As MethodInfo
-        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-    End Function
-
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Txt(ByVal f As Control, ByVal name As String) As String
-        Return Ctl(Of Control)(f, name).Text.Trim()
-    End Function
-
-    Private Shared Function Tool(ByVal f As Control, ByVal name As String) As ToolStripButton
-        Return CType(Ctl(Of ToolStrip)(f, "ToolStrip1").Items(name), ToolStripButton)
-    End Function
-
-    Private Shared Sub Click(ByVal f As Control, ByVal name As String)
-        Ctl(Of Button)(f, name).PerformClick()
-    End Sub
-
-    ' "current / count", the shown title, and whether before and next are enabled.
-    Private Shared Function Place(ByVal f As Control) As String
-        Return Txt(f, "LabelCurData") & " " & Ctl(Of ComboBox)(f, "cboTitle").Text & " " &
-            If(Tool(f, "btnBefore").Enabled, "<", "-") & If(Tool(f, "btnNext").Enabled, ">", "-")
-    End Function
-
-    ' Record n (1-based) of a work file, as bytes.
-    Private Shared Function Record(ByVal file As String, ByVal k As Kind, ByVal n As Integer) As Byte()
-        Dim b() As Byte = IO.File.ReadAllBytes(file)
-        Dim r(k.Size - 1) As Byte
-        Array.Copy(b, (n - 1) * k.Size, r, 0, k.Size)
-        Return r
-    End Function
-
-    ' Walks the records with next, back with before, through the title list, then the NG-only
-    ' mode and back, noting the place after each step.
-    Private Shared Function Walk(ByVal f As Form) As String()
-        Dim seen As New List(Of String) From {Place(f)}
-        Tool(f, "btnNext").PerformClick()
-        seen.Add(Place(f))
-        Ctl(Of ComboBox)(f, "cboTitle").SelectedIndex = 3
-        seen.Add(Place(f) & " " & Txt(f, "lblWarning"))
-        Tool(f, "btnBefore").PerformClick()
-        seen.Add(Place(f))
-        Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
-        seen.Add(Place(f) & " " & Ctl(Of ComboBox)(f, "cboTitle").Items.Count)
-        Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 0
-        seen.Add(Place(f) & " " & Ctl(Of ComboBox)(f, "cboTitle").Items.Count)
-        Return seen.ToArray()
-    End Function
-
-    ' Shows the preview, then prints through the print dialog (OK); both are caught in memory.
-    ' Returns the preview's and the print's page counts.
-    Private Shared Function PreviewAndPrint(ByVal f As Form) As Integer()
-        Dim doc As PrintDocument = Nothing
-        Modal.Run(Sub() Tool(f, "btnPreview").PerformClick(),
-                  Sub(p)
-                      If TypeOf p Is frmPreview Then doc = Ctl(Of PrintPreviewControl)(p, "PrintPreviewControl1").Document
-                  End Sub)
-        Assert.NotNull(doc)
-        Dim pc As New PreviewPrintController
-        doc.PrintController = pc
-        pr_page_count = 1
-        pr_data_count = 1
-        doc.Print()
-        Dim pages As Integer = pc.GetPreviewPageInfo().Length
-        Assert.True(Inked(pc.GetPreviewPageInfo()(0).Image) > 1000)
-
-        Dim pc2 As New PreviewPrintController
-        doc.PrintController = pc2
-        Modal.Run(Sub() Tool(f, "btnPrint").PerformClick(), Sub(p) p.DialogResult = DialogResult.OK)
-        Assert.Single(Modal.Seen)
-        Return {pages, pc2.GetPreviewPageInfo().Length}
-    End Function
-
-    ' Dark pixels on a page image (every second pixel each way).
-    Private Shared Function Inked(ByVal img As Drawing.Image) As Integer
-        Dim n As Integer = 0
-        Using b As New Drawing.Bitmap(img)
-            For y As Integer = 0 To b.Height - 1 Step 2
-                For x As Integer = 0 To b.Width - 1 Step 2
-                    If b.GetPixel(x, y).GetBrightness() < 0.5 Then n += 1
-                Next
-            Next
-        End Using
-        Return n
-    End Function
 
 #End Region
 
@@ -273,7 +107,7 @@ Public Class Beams001Tests
                                    Click(d, "btnOk")
                                End Sub)
                      Click(f, "btnCalc0")
-                     seen.Add(String.Join(" ", From n In {"LabelDatf0", "LabelDatf1", "LabelDatf4", "LabelDatf5", "lblResf7"} Select Txt(f, n)))
+                     seen.Add(Row(f, "LabelDatf0", "LabelDatf1", "LabelDatf4", "LabelDatf5", "lblResf7"))
                  End Sub)
         ' 450 x 800 with the same bars: d = 71.72 cm, pt = 0.72 %, now the bars govern: Ma = 317.8
         ' kN･m, ML / Ma = 145 / 317.8 = 0.46.
@@ -294,7 +128,7 @@ Public Class Beams001Tests
                      seen.Add(f.Text)
                      ' The snow line's moments and shear (168, 93, 139) stand for the long-term
                      ' ones; the seismic fields are hidden.
-                     seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12"} Select Txt(f, n)))
+                     seen.Add(Row(f, "lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12"))
                      seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Txt(f, "lblWarning"))
                  End Sub, snow:=True)
         ' With the box left clear the same menu opens the ordinary results.
@@ -345,7 +179,7 @@ Public Class Beams001Tests
     Private Shared Sub NewSteel(ByVal f As Form, ByVal ends As String, ByVal middle As String, ByVal joint As String, ByVal seen As List(Of String))
         Modal.Run(Sub() Click(f, "btnSection"),
                   Sub(d)
-                      seen.Add(d.GetType().Name & " " & String.Join(" ", From n In {"txtShape0", "txtShape1", "txtJoint0", "txtJoint1"} Select Txt(d, n)))
+                      seen.Add(d.GetType().Name & " " & Row(d, "txtShape0", "txtShape1", "txtJoint0", "txtJoint1"))
                       Ctl(Of TextBox)(d, "txtShape0").Text = ends
                       Ctl(Of TextBox)(d, "txtShape1").Text = middle
                       Ctl(Of TextBox)(d, "txtJoint0").Text = joint
@@ -360,7 +194,7 @@ Public Class Beams001Tests
         Dim seen As New List(Of String)
         Dim work As String = Open(S, Sub(f)
                                          wrk = DataFile(S.Index)
-                                         Dim shown = Function() String.Join(" ", From n In {"LabelShape1", "LabelDatf1", "lblResf0", "lblResf5", "lblWarning"} Select Txt(f, n))
+                                         Dim shown = Function() Row(f, "LabelShape1", "LabelDatf1", "lblResf0", "lblResf5", "lblWarning")
                                          ' In the NG-only mode the one member shown is record 4, 2G3: a deeper H
                                          ' takes its short-term moment, so the next NG-only request finds none.
                                          Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
@@ -414,7 +248,7 @@ Public Class Beams001Tests
         Open(S, Sub(f)
                     seen.Add(f.Text)
                     ' The snow line's moments and shear (160, 85, 138) stand for the long-term ones.
-                    seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf11", "lblResf0"} Select Txt(f, n)))
+                    seen.Add(Row(f, "lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf11", "lblResf0"))
                     seen.Add(Ctl(Of Label)(f, "lblResf5").Visible & " " & Txt(f, "lblWarning"))
                 End Sub, snow:=True)
         Assert.Equal({"梁の設計(S)：積雪時", "MS 160 85 138 0.27", "False なし"}, seen)
@@ -460,7 +294,7 @@ Public Class Beams001Tests
         Dim work As String = Open(SRC, Sub(f)
                                            wrk = DataFile(SRC.Index)
                                            ' rMo, pw and the top-tension ratio MS 上 of the C1 end.
-                                           Dim shown = Function() String.Join(" ", From n In {"lblResf50", "lblResf60", "lblResf15", "lblWarning"} Select Txt(f, n))
+                                           Dim shown = Function() Row(f, "lblResf50", "lblResf60", "lblResf15", "lblWarning")
                                            ' No second row of top bars at the C1 end, D13 stirrups: rMo falls, pw =
                                            ' 2 x 1.27 / (45 x 15) = 0.38 %.
                                            Ctl(Of NumericUpDown)(f, "txtDati1").Value = 0
@@ -511,7 +345,7 @@ Public Class Beams001Tests
         Open(SRC, Sub(f)
                       NewSteel(f, "600*200*12*17*13", "500*200*10*16*13", "0.6", seen)
                       Click(f, "btnCalc0")
-                      seen.Add(String.Join(" ", From n In {"LabelShape0", "LabelShape1", "LabelShape2", "LabelShape3", "lblResf45", "lblResf47"} Select Txt(f, n)))
+                      seen.Add(Row(f, "LabelShape0", "LabelShape1", "LabelShape2", "LabelShape3", "lblResf45", "lblResf47"))
                   End Sub)
         ' Flanges of the 600 H: Z = 20 x (60³ - 56.6³) / 12 / 30 = 1927 cm3, sMo = 1927e3 x 235
         ' = 453 kN･m at the ends; the middle keeps 352.
@@ -534,7 +368,7 @@ Public Class Beams001Tests
                       ' The snow line's moments and shear (285, 148, 216) stand for the long-term
                       ' ones, checked against the short-term allowables; the seismic fields and the
                       ' short-term stresses are hidden.
-                      seen.Add(String.Join(" ", From n In {"lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12", "lblResf10"} Select Txt(f, n)))
+                      seen.Add(Row(f, "lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12", "lblResf10"))
                       seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Ctl(Of Label)(f, "lblResf0").Visible & " " & Txt(f, "lblWarning"))
                   End Sub, snow:=True)
         Assert.Equal({"梁の設計(SRC)：積雪時", "MS 285 148 216 0.28", "False False なし"}, seen)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports ObraTra
 
 ''' <summary>
@@ -51,7 +50,7 @@ Public Class ColRC001Tests
         SetEnd(datf2, dati2, ml)
         dati1(2) = spacing : dati2(2) = spacing
         Dim ret As Integer = f.col_150(datf1, datf2, dati1, dati2, resf1, resf2, ud, kei_mat)
-        err = CType(GetType(frmColRC).GetField("err_index", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Integer())
+        err = CType(Fld(f, "err_index"), Integer())
         f.Dispose()
         Return ret
     End Function

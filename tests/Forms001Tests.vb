@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports ObraTra
 
 ''' <summary>
@@ -6,16 +5,6 @@ Imports ObraTra
 ''' frmWallOpen showing a record.
 ''' </summary>
 Public Class Forms001Tests
-
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
-    Private Shared Function Fld(ByVal o As Object, ByVal name As String) As Object
-        Return o.GetType().GetField(name, Hidden).GetValue(o)
-    End Function
-
-    Private Shared Function Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return o.GetType().GetMethod(name, Hidden).Invoke(o, args)
-    End Function
 
     Private Shared Function TextOf(ByVal f As Form, ByVal name As String) As String
         Return f.Controls.Find(name, True)(0).Text
@@ -158,11 +147,11 @@ Public Class Forms001Tests
                   End Sub,
                   Sub(f)
                       loaded = {TextOf(f, "txtShape0"), TextOf(f, "txtShape1"), TextOf(f, "txtJoint0"), TextOf(f, "txtJoint1")}
-                      f.Controls.Find("txtShape0", True)(0).Text = "500*250*10*16*13"
-                      f.Controls.Find("txtShape1", True)(0).Text = "500 * 250 * 12 * 19"
-                      f.Controls.Find("txtJoint0", True)(0).Text = "1.8"
-                      f.Controls.Find("txtJoint1", True)(0).Text = "0"
-                      CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                      Ctl(Of TextBox)(f, "txtShape0").Text = "500*250*10*16*13"
+                      Ctl(Of TextBox)(f, "txtShape1").Text = "500 * 250 * 12 * 19"
+                      Ctl(Of TextBox)(f, "txtJoint0").Text = "1.8"
+                      Ctl(Of TextBox)(f, "txtJoint1").Text = "0"
+                      Click(f, "btnOk")
                   End Sub)
 
         Assert.Equal({"400*200*8*13", "400*200*9*16*13", "1.2", "1.5"}, loaded)
@@ -178,9 +167,9 @@ Public Class Forms001Tests
         svf1 = New Single() {400, 200, 8, 13, 0} : svf2 = New Single() {400, 200, 9, 16, 13} : svf3 = New Single() {1.2, 1.5}
         Dim f As New frmSectionH
         f.Show()
-        f.Controls.Find("txtShape0", True)(0).Text = "500*250*10*16"
-        f.Controls.Find("txtShape1", True)(0).Text = "500*250*12"
-        Modal.Run(Sub() CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick())
+        Ctl(Of TextBox)(f, "txtShape0").Text = "500*250*10*16"
+        Ctl(Of TextBox)(f, "txtShape1").Text = "500*250*12"
+        Modal.Run(Sub() Click(f, "btnOk"))
         Dim result = f.DialogResult
         f.Close()
 

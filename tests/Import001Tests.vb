@@ -36,11 +36,7 @@ Public Class Import001Tests
 
     ' Runs the import of one launch file and returns the records of its work file.
     Private Shared Function Import(ByVal launch As String, ByVal run As Action(Of frmMain)) As List(Of Rec)
-        Dim root As String = Path.GetDirectoryName(GetType(Import001Tests).Assembly.Location)
-        Do Until Directory.Exists(Path.Combine(root, "stubs"))
-            root = Path.GetDirectoryName(root)
-        Loop
-        Directory.SetCurrentDirectory(root)
+        AtRepoRoot()
         Assert.Equal(0, set_env("stubs/launch/" & launch))
         ' set_env gives every assembly the program's file numbers, so this also closes a file #1
         ' that an earlier failed import left open.

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Microsoft.Win32
 
 ''' <summary>
@@ -71,21 +70,9 @@ Public Class Launcher004Tests
         Return f
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Fld(ByVal f As Object, ByVal name As String) As Object
-        Return GetType(BEPro2.frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-    End Function
-
     ''' <summary>Calls one of frmMain's private event handlers.</summary>
     Private Shared Sub Handler(ByVal f As Object, ByVal name As String, Optional ByVal e As EventArgs = Nothing)
-        Try
-            GetType(BEPro2.frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, e})
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
+        Invoke(f, name, Nothing, e)
     End Sub
 
     ''' <summary>Runs a handler; every dialog it opens goes to onOpen first.</summary>
@@ -95,7 +82,7 @@ Public Class Launcher004Tests
 
     ''' <summary>The FolderBrowserDialog that opens returns OK with the given folder (message boxes are just closed).</summary>
     Private Shared Function Choose(ByVal f As BEPro2.frmMain, ByVal path As String) As Action(Of Form)
-        Dim fbd = CType(GetType(BEPro2.frmMain).GetProperty("FolderBrowserDialog1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FolderBrowserDialog)
+        Dim fbd = CType(Prop(f, "FolderBrowserDialog1"), FolderBrowserDialog)
         Return Sub(dlg)
                    If dlg.GetType().Name = "MessageBoxForm" Then Exit Sub
                    fbd.SelectedPath = path

@@ -1,5 +1,4 @@
 Imports System.Linq
-Imports System.Reflection
 Imports ObraTra
 
 ''' <summary>
@@ -7,39 +6,20 @@ Imports ObraTra
 ''' switched by the snow check box through SetStat) and each link opening its dialog.
 ''' </summary>
 Public Class Menu001Tests
-    Implements IDisposable
-
-    Private ReadOnly dir As String
+    Inherits TempFolderTests
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "menu001_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
+        MyBase.New("menu001_")
         AtRepoRoot()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
     End Sub
 
     Private Shared ReadOnly Links() As String = {"LnkBeamRC", "LnkBeamS", "LnkBeamSRC", "LnkColRC", "LnkColS", "LnkColSRC",
         "LnkWallRC", "LnkWallSRC", "LnkWallOpen", "LnkPanelRC", "LnkBrace", "LnkBaseS"}
 
-    Private Shared Function Lnk(ByVal m As Form, ByVal name As String) As LinkLabel
-        Return CType(m.Controls.Find(name, True)(0), LinkLabel)
-    End Function
-
     ' Names of the enabled links.
     Private Shared Function Enabled(ByVal m As Form) As String
-        Return String.Join(" ", Array.FindAll(Links, Function(n) Lnk(m, n).Enabled))
+        Return String.Join(" ", Array.FindAll(Links, Function(n) Ctl(Of LinkLabel)(m, n).Enabled))
     End Function
-
-    ' A click on the link, through its LinkClicked event.
-    Private Shared Sub Click(ByVal link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
-    End Sub
 
     <Fact>
     Public Sub BadLaunchFileShowsTheCodeAndOpensNoWindow()
@@ -74,7 +54,7 @@ Public Class Menu001Tests
         DataFile(13) = ""
         Using m As New frmMain
             m.Show()
-            Dim snow As CheckBox = CType(m.Controls.Find("ChkSnow", True)(0), CheckBox)
+            Dim snow As CheckBox = Ctl(Of CheckBox)(m, "ChkSnow")
             Assert.Equal("", DataFile(6))
             Assert.True(snow.Enabled)
             Assert.Equal("LnkBeamRC LnkBeamS LnkBeamSRC LnkColRC LnkColS LnkColSRC LnkWallSRC LnkWallOpen LnkPanelRC LnkBrace LnkBaseS", Enabled(m))
@@ -89,7 +69,7 @@ Public Class Menu001Tests
         snow_case = 0
         Using m As New frmMain
             m.Show()
-            Assert.False(CType(m.Controls.Find("ChkSnow", True)(0), CheckBox).Enabled)
+            Assert.False(Ctl(Of CheckBox)(m, "ChkSnow").Enabled)
         End Using
     End Sub
 
@@ -107,28 +87,20 @@ Public Class Menu001Tests
         frm_act = 0
 
         Dim shown As New List(Of String)
-        Dim err As Exception = Nothing
-        Dim look As Action(Of Form) = Sub(f)
-                                          Try
-                                              shown.Add(f.GetType().Name & " " & f.Controls.Find("LabelCurData", True)(0).Text.Trim() & " " & f.Controls.Find("cboTitle", True)(0).Text.Trim())
-                                          Catch ex As Exception
-                                              err = ex
-                                          End Try
-                                      End Sub
+        Dim look As Action(Of Form) = Sub(f) shown.Add(f.GetType().Name & " " & Row(f, "LabelCurData", "cboTitle"))
         Using m As New frmMain
             m.Show()
             For Each n In Links
-                Modal.Run(Sub() Click(Lnk(m, n)), look)
+                InDialog(Sub() ClickLink(Ctl(Of LinkLabel)(m, n)), Function(f) True, look)
             Next
 
             ' With the snow box checked the RC beam link takes the snow case and opens DataFile(12),
             ' here two records.
             DataFile(12) = Path.Combine(dir, "snow.wrk")
             File.WriteAllBytes(DataFile(12), File.ReadAllBytes(DataFile(0)).Take(2 * 640).ToArray())
-            CType(m.Controls.Find("ChkSnow", True)(0), CheckBox).Checked = True
-            Modal.Run(Sub() Click(Lnk(m, "LnkBeamRC")), look)
+            Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
+            InDialog(Sub() ClickLink(Ctl(Of LinkLabel)(m, "LnkBeamRC")), Function(f) True, look)
         End Using
-        If err IsNot Nothing Then Throw New Exception("in a dialog", err)
 
         Assert.Equal(New String() {"frmBeamRC 1 / 4 2G1", "frmBeamS 1 / 4 2G1", "frmBeamSRC 1 / 4 2G1",
                                    "frmColRC 1 / 4 1C1", "frmColS 1 / 4 1C1", "frmColSRC 1 / 4 1C1",

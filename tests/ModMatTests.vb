@@ -9,15 +9,9 @@ Public Class ModMatTests
 
     Private Shared ReadOnly Sjis As Encoding = Encoding.GetEncoding(932)
 
-    Private Shared Function TempDir() As String
-        Dim d As String = Path.Combine(Path.GetTempPath(), "modmat_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
     <Fact>
     Public Sub SetEnvReadsLaunchFile()
-        Dim d As String = TempDir()
+        Dim d As String = TempFolder("modmat_")
         Dim exp As String = Path.Combine(d, "col.txt")
         File.WriteAllText(exp, "")
         Dim launch As String = Path.Combine(d, "launch.txt")
@@ -74,7 +68,7 @@ Public Class ModMatTests
     <InlineData("calc_stat=1|FilTmp=t.tmp|user_mat=1|bar_ft=2000", -5)>
     <InlineData("calc_stat=2|user_mat=0|bar_ft=2000", 0)>
     Public Sub SetEnvReturnCodes(ByVal text As String, ByVal code As Integer)
-        Dim d As String = TempDir()
+        Dim d As String = TempFolder("modmat_")
         Dim exp As String = Path.Combine(d, "exp.txt")
         File.WriteAllText(exp, "")
         Dim launch As String = ""
@@ -147,7 +141,7 @@ Public Class ModMatTests
     ' Record 2 of a 40-byte file as the beam forms write it: title, one Short, two end names.
     <Fact>
     Public Sub TitleFieldWrittenAndReadAtRecordPosition()
-        Dim f As String = Path.Combine(TempDir(), "rec.wrk")
+        Dim f As String = Path.Combine(TempFolder("modmat_"), "rec.wrk")
         Dim pos As Integer = 40 + 1
         Dim title As String = "A大梁ＧＢ１２３４５６７"    ' 1 + 2 * 11 = 23 bytes: "７" is cut whole
         Dim l_name As String = "C1"
@@ -195,10 +189,10 @@ Public Class ModMatTests
         Modal.Run(Sub()
                       Using dlg As New frmSection
                           dlg.Show()
-                          Dim t As Control = dlg.Controls.Find("txtSection", True)(0)
+                          Dim t As TextBox = Ctl(Of TextBox)(dlg, "txtSection")
                           shown = t.Text
                           t.Text = "300*612.5"
-                          CType(dlg.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                          Click(dlg, "btnOk")
                       End Using
                   End Sub)
 

@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.Drawing.Printing
-Imports System.Reflection
 Imports ObraTra
 
 ''' <summary>
@@ -9,30 +8,11 @@ Imports ObraTra
 ''' sample exports. Each export holds four members, the last one NG.
 ''' </summary>
 Public Class Others001Tests
-    Implements IDisposable
-
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
-    Private ReadOnly dir As String
-    Private ReadOnly oldDir As String
+    Inherits TempFolderTests
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "others001_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        oldDir = Environment.CurrentDirectory
-        Dim root As String = Path.GetDirectoryName(GetType(Others001Tests).Assembly.Location)
-        Do Until Directory.Exists(Path.Combine(root, "stubs"))
-            root = Path.GetDirectoryName(root)
-        Loop
-        Environment.CurrentDirectory = root
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.CurrentDirectory = oldDir
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
+        MyBase.New("others001_")
+        AtRepoRoot()
     End Sub
 
 #Region "helpers"
@@ -48,14 +28,11 @@ Public Class Others001Tests
     ' Imports stubs/data/<kind>.txt (or export) as the batch launch does, into the temp folder;
     ' setup runs after the launch file is read.
     Private Function Import(ByVal kind As String, ByVal export As String, ByVal setup As Action) As String
-        Assert.Equal(0, set_env("stubs/launch/obratra_import_" & kind & ".txt"))
-        FileClose()
-        If export IsNot Nothing Then FilExp = export
-        FilWrk = Path.Combine(dir, kind & ".wrk")
-        If setup IsNot Nothing Then setup()
-        mode = 0
-        RunKind(kind, New frmMain)
-        Return FilWrk
+        Return ImportSample(dir, kind, Sub(m) RunKind(kind, m),
+                            Sub()
+                                If export IsNot Nothing Then FilExp = export
+                                If setup IsNot Nothing Then setup()
+                            End Sub)
     End Function
 
     ' Opens the kind's dialog from the menu on a copy of the imported file and hands it to act
@@ -66,44 +43,15 @@ Public Class Others001Tests
         calc_stat = 1
         DataFile(If(kind = "panel_rc", 9, If(kind = "brace", 10, 11))) = wrk
         FilTmp = Path.Combine(dir, kind & ".tmp")
-        Dim err As Exception = Nothing
-        Dim opened As Boolean = False
-        Modal.Run(Sub() RunKind(kind, New frmMain),
-                  Sub(f)
-                      If TypeOf f Is frmPanelRC OrElse TypeOf f Is frmBrace OrElse TypeOf f Is frmBaseS Then
-                          opened = True
-                          Try
-                              act(f)
-                          Catch ex As Exception
-                              err = ex
-                          End Try
-                      End If
-                  End Sub)
-        If err IsNot Nothing Then Throw New Exception("in the dialog", err)
-        Assert.True(opened)
+        Assert.True(InDialog(Sub() RunKind(kind, New frmMain),
+                             Function(f) TypeOf f Is frmPanelRC OrElse TypeOf f Is frmBrace OrElse TypeOf f Is frmBaseS, act))
         Return File.ReadAllBytes(FilTmp)
-    End Function
-
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Txt(ByVal f As Control, ByVal name As String) As String
-        Return Ctl(Of Control)(f, name).Text.Trim()
     End Function
 
     ' The Text of the named labels, trimmed.
     Private Shared Function Texts(ByVal f As Control, ByVal ParamArray names() As String) As String()
         Return Array.ConvertAll(names, Function(n) Txt(f, n))
     End Function
-
-    Private Shared Function Tool(ByVal f As Control, ByVal name As String) As ToolStripButton
-        Return CType(Ctl(Of ToolStrip)(f, "ToolStrip1").Items(name), ToolStripButton)
-    End Function
-
-    Private Shared Sub Click(ByVal f As Object, ByVal handler As String)
-        f.GetType().GetMethod(handler, Hidden).Invoke(f, New Object() {f, Nothing})
-    End Sub
 
     ' Single i of the datf block (after the title, memb_index and err_index) of record n.
     Private Shared Function RecF(ByVal b() As Byte, ByVal size As Integer, ByVal n As Integer, ByVal i As Integer) As Single
@@ -172,7 +120,7 @@ Public Class Others001Tests
                 ' In "NG members only" the one NG joint, record 4, is shown as 1 / 1.
                 Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1
                 Dim shown As String = Nothing
-                Modal.Run(Sub() Click(f, "LinkSectionR_LinkClicked"),
+                Modal.Run(Sub() Invoke(f, "LinkSectionR_LinkClicked", f, Nothing),
                           Sub(s)
                               shown = Txt(s, "txtSection")
                               Ctl(Of TextBox)(s, "txtSection").Text = "400*900"
@@ -260,8 +208,8 @@ Public Class Others001Tests
         Dim dati() As Integer = {1, 0, 0, 0, 0}
         Dim resf(9) As Single
         Dim check = Function() As Integer()
-                        f.GetType().GetMethod("brace_150", Hidden).Invoke(f, New Object() {datf, dati, resf})
-                        Return CType(f.GetType().GetField("err_index", Hidden).GetValue(f), Integer()).Clone()
+                        Invoke(f, "brace_150", datf, dati, resf)
+                        Return CType(Fld(f, "err_index"), Integer()).Clone()
                     End Function
         ' λ = 80 < Λ: (λ/Λ)² = 0.446, ν = 1.5 + 2/3·0.446 = 1.797, fc = 1.5·(1 − 0.4·0.446)·235/1.797
         ' = 161.1 N/mm², Na = 161.1 kN; no flag.
@@ -320,7 +268,7 @@ Public Class Others001Tests
         WithDialog("base_s",
             Sub(f)
                 Tool(f, "btnNext").PerformClick()
-                Modal.Run(Sub() Click(f, "LinkShowGraph_LinkClicked"),
+                Modal.Run(Sub() Invoke(f, "LinkShowGraph_LinkClicked", f, Nothing),
                           Sub(g)
                               If TypeOf g Is frmShowGraph Then
                                   Dim pic As PictureBox = Ctl(Of PictureBox)(g, "picGraph")
@@ -426,7 +374,7 @@ Public Class Others001Tests
         WithDialog(kind,
             Sub(f)
                 job = f.Text
-                Dim doc As PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Hidden).GetValue(f), PrintDocument)
+                Dim doc As PrintDocument = CType(Prop(f, "PrintDocument1"), PrintDocument)
                 ' A print is caught where it starts, after OK in the print dialog, so no printer
                 ' is needed.
                 Dim asked As Boolean = False
@@ -459,7 +407,7 @@ Public Class Others001Tests
                         Dim g As Graphics = Graphics.FromImage(bmp)
                         g.Clear(Color.White)
                         Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 827, 1169), New Rectangle(0, 0, 827, 1169), Nothing)
-                        f.GetType().GetMethod("PrintDocument1_PrintPage", Hidden).Invoke(f, New Object() {doc, e})
+                        Invoke(f, "PrintDocument1_PrintPage", doc, e)
                         more = e.HasMorePages
                         pages.Add(Count(bmp, Color.Black))
                     End Using

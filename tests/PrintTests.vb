@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.Drawing.Printing
-Imports System.Reflection
 Imports ObraTra
 
 ''' <summary>
@@ -18,10 +17,6 @@ Public Class PrintTests
         g.Clear(Color.White)
         Return g
     End Function
-
-    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
-        o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(o, args)
-    End Sub
 
     ' Dark pixels on the horizontal line y between x1 and x2.
     Private Shared Function Ink(ByVal bmp As Bitmap, ByVal x1 As Single, ByVal x2 As Single, ByVal y As Single) As Integer
@@ -149,7 +144,7 @@ Public Class PrintTests
             Dim f As New frmPreview
             Modal.Run(Sub() res = f.ShowDialog(),
                       Sub(w)
-                          If TypeOf w Is frmPreview Then CType(w.Controls.Find(b, True)(0), Button).PerformClick()
+                          If TypeOf w Is frmPreview Then Click(w, b)
                       End Sub)
             Assert.Equal(If(b = "btnPrint", DialogResult.OK, DialogResult.Cancel), res)
             f.Dispose()

@@ -3,7 +3,8 @@ Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Test helper: runs a program's Sub Main in this process as if started as "Program.exe
-''' &lt;launch file&gt;", and finds the repository root that the launch files in stubs/ are relative to.
+''' &lt;launch file&gt;", finds the repository root that the launch files in stubs/ are relative to,
+''' and makes a test's own temporary folder.
 ''' </summary>
 Public Module ProgramMain
 
@@ -51,4 +52,35 @@ Public Module ProgramMain
         Directory.SetCurrentDirectory(root)
     End Sub
 
+    ''' <summary>Makes a new folder prefix&lt;guid&gt; in the temporary folder and returns its path.</summary>
+    Public Function TempFolder(ByVal prefix As String) As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
 End Module
+
+''' <summary>
+''' Base of a test class whose tests each get their own temporary folder dir; after the test the
+''' folder is deleted with what it holds (if it can be) and the working folder is put back.
+''' </summary>
+Public MustInherit Class TempFolderTests
+    Implements IDisposable
+
+    Protected ReadOnly dir As String
+    Private ReadOnly oldDir As String = Environment.CurrentDirectory
+
+    Protected Sub New(ByVal prefix As String)
+        dir = TempFolder(prefix)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = oldDir
+        Try
+            Directory.Delete(dir, True)
+        Catch
+        End Try
+    End Sub
+
+End Class
