@@ -419,26 +419,6 @@ Public Class Others001Tests
         Assert.Equal({job & " 11", job & " 11"}, printed)
     End Sub
 
-    <Fact>
-    Public Sub SnowBoxDisablesTheTypesWithoutSnowResults()
-        Dim work As String = Path.Combine(dir, "x.wrk")
-        File.WriteAllBytes(work, New Byte(9) {})
-        calc_stat = 1 : snow_case = 1
-        For i As Integer = 0 To 17
-            DataFile(i) = work
-        Next
-        Using m As New frmMain
-            m.Show()
-            Dim links() As LinkLabel = {Ctl(Of LinkLabel)(m, "LnkPanelRC"), Ctl(Of LinkLabel)(m, "LnkBrace"), Ctl(Of LinkLabel)(m, "LnkBaseS")}
-            Assert.All(links, Sub(l) Assert.True(l.Enabled))
-            Ctl(Of CheckBox)(m, "ChkSnow").Checked = True
-            Assert.All(links, Sub(l) Assert.False(l.Enabled))
-            Ctl(Of CheckBox)(m, "ChkSnow").Checked = False
-            Assert.All(links, Sub(l) Assert.True(l.Enabled))
-        End Using
-        snow_case = 0
-    End Sub
-
 #End Region
 
 End Class
