@@ -7,6 +7,11 @@ Partial Public Class frmColSRC
     Private Const Dn1max As Integer = 44
     Private Const Dn1maxOld As Integer = 29
     Private Const Rn As Integer = 39
+    ''' <summary>
+    ''' LOAD_IND serves two purposes. It is the offset between the two load-case blocks in resf, and
+    ''' it is the bar code above which data comes from hi_bar_data row (code - LOAD_IND). Sn1max is
+    ''' used only as a plain index into resf and opt.
+    ''' </summary>
     Private Const LOAD_IND As Integer = 10
 #Region "ÉxÅ[ÉX"
     ''' <summary>

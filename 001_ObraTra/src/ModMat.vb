@@ -42,13 +42,6 @@ Public Module ModMat
     Const KN_PER_T As Single = 10.0F
 
     ''' <summary>
-    ''' Reads the launch file (the first command-line argument, or launch when given) into the
-    ''' launch globals. One name=value a line; blank lines and lines starting with ' are skipped,
-    ''' unknown names ignored, names absent stay 0 or "".
-    ''' Returns 0, -1 no argument, -2 file missing or unreadable, -3 calc_stat missing or not 0..3,
-    ''' -4 a path the mode needs is missing, -5 a value that does not parse.
-    ''' </summary>
-    ''' <summary>
     ''' The VB runtime keeps file numbers per calling assembly, but a program opens file #1 in its
     ''' own frmMain and the forms and records of ObraTra read and write it: every assembly of the
     ''' program (on this thread) is given ObraTra's file numbers.
@@ -77,6 +70,13 @@ Public Module ModMat
         fi.SetValue(pd, New OneFileTable(pdT.GetMethod("GetAssemblyData", fl).Invoke(pd, New Object() {GetType(ModMat).Assembly})))
     End Sub
 
+    ''' <summary>
+    ''' Reads the launch file (the first command-line argument, or launch when given) into the
+    ''' launch globals. One name=value a line; blank lines and lines starting with ' are skipped,
+    ''' unknown names ignored, names absent stay 0 or "".
+    ''' Returns 0, -1 no argument, -2 file missing or unreadable, -3 calc_stat missing or not 0..3,
+    ''' -4 a path the mode needs is missing, -5 a value that does not parse.
+    ''' </summary>
     Public Function set_env(Optional ByVal launch As String = Nothing) As Integer
         Dim lines() As String
         Dim stat_set As Boolean = False

@@ -8,16 +8,6 @@ Partial Public Class frmColSRC
 #Region "SRC柱2005計算用"
 
     '柱ＦＴ値，主筋の断面積，使用本数，dt_s，gbar=太さ，ybar=重ね長さ
-    ''' <summary>
-    ''' LOAD_IND serves two purposes. It is the offset between the two load-case blocks in resf, and
-    ''' it is the bar code above which data comes from hi_bar_data row (code - LOAD_IND). Sn1max is
-    ''' used only as a plain index into resf and opt.
-    ''' </summary>
-    ''' <summary>
-    ''' Most results are scaled by these on exit: forces by UNT1, moments by UNT2. UNT1 also floors
-    ''' Sqrt arguments in col_rma.
-    ''' </summary>
-
     '配筋図情報
     '------------------------------------------------------------------------------------
     Private Sub col_154(ByVal xy As Integer, ByRef datf1() As Single, ByRef datf2(,) As Single, ByRef dati2() As Integer, ByRef opt() As Integer, ByRef resf(,) As Single, ByRef kei_mat() As Integer, ByRef wk0(,) As Single, ByRef sqd As Single)

@@ -183,6 +183,10 @@ Partial Public Class frmColSRC
     Const Sn2 = 5
     Const Optmax = 15
     'unit conversion
+    ''' <summary>
+    ''' Most results are scaled by these on exit: forces by UNT1, moments by UNT2. UNT1 also floors
+    ''' Sqrt arguments in col_rma.
+    ''' </summary>
     Const UNT1 As Single = 1 / 1000
     ''' <summary>
     ''' Both factors are Single, so 1/1000 and 1/100000 are held rounded to single precision.

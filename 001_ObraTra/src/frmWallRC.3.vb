@@ -1,10 +1,6 @@
 Partial Public Class frmWallRC
     Inherits System.Windows.Forms.Form
     'インポートデータのフラグ
-    ''' <summary>
-    ''' Dn, Sn and Rn are upper bounds, so records hold 38 Singles, 31 integers and 37 results.
-    ''' </summary>
-
     Private Sub set_stat()
         btnBefore.Enabled = True
         btnNext.Enabled = True

@@ -98,6 +98,9 @@ Partial Public Class frmWallRC
     Private Const MAX_DATF As Integer = 22
     '''早見用
     Private Const Dn As Integer = 37
+    ''' <summary>
+    ''' Dn, Sn and Rn are upper bounds, so records hold 38 Singles, 31 integers and 37 results.
+    ''' </summary>
     Private Const Sn As Integer = 30
     Private Const Rn As Integer = 36
     Private Const DATA_BYTE As Integer = 436
