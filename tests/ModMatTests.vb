@@ -119,25 +119,6 @@ Public Class ModMatTests
         unit_si = 0
     End Sub
 
-    ' The VB runtime keeps file numbers per assembly that calls FileOpen. In the programs file #1
-    ' is opened by frmMain in ObraTra; here the test's file numbers are lent to ObraTra so that the
-    ' test's FileOpen stands in for frmMain's. act runs with them shared.
-    Private Shared Sub WithObraTraFileNumbers(ByVal act As Action)
-        Dim fl = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
-        Dim pdT As Type = GetType(CompilerServices.ProjectData)
-        Dim pd As Object = pdT.GetMethod("GetProjectData", fl).Invoke(Nothing, Nothing)
-        Dim ad As Object = pdT.GetMethod("GetAssemblyData", fl).Invoke(pd, New Object() {GetType(ModMatTests).Assembly})
-        Dim tbl As Hashtable = CType(pdT.GetField("m_AssemblyData", fl).GetValue(pd), Hashtable)
-        Dim obra As Reflection.Assembly = GetType(ModMat).Assembly
-        Dim before As Object = tbl(obra)
-        tbl(obra) = ad
-        Try
-            act()
-        Finally
-            tbl(obra) = before
-        End Try
-    End Sub
-
     ' Record 2 of a 40-byte file as the beam forms write it: title, one Short, two end names.
     <Fact>
     Public Sub TitleFieldWrittenAndReadAtRecordPosition()
@@ -148,24 +129,26 @@ Public Class ModMatTests
         Dim r_name As String = "C12345"
         Dim k As Short
 
-        WithObraTraFileNumbers(
-            Sub()
-                FileOpen(1, f, OpenMode.Binary, OpenAccess.ReadWrite)
-                Try
-                    title_fil(title, 0, pos)
-                    FilePut(1, CShort(77))
-                    name_fil(l_name, 0)
-                    name_fil(r_name, 0)
+        ' The VB runtime keeps file numbers per calling assembly; as in the programs, set_env lets
+        ' this FileOpen (standing in for frmMain's) serve ObraTra's record routines.
+        Dim launch As String = Path.Combine(Path.GetDirectoryName(f), "launch.txt")
+        File.WriteAllText(launch, "calc_stat=2")
+        Assert.Equal(0, set_env(launch))
+        FileOpen(1, f, OpenMode.Binary, OpenAccess.ReadWrite)
+        Try
+            title_fil(title, 0, pos)
+            FilePut(1, CShort(77))
+            name_fil(l_name, 0)
+            name_fil(r_name, 0)
 
-                    title = "" : l_name = "" : r_name = ""
-                    title_fil(title, 1, pos)
-                    FileGet(1, k)
-                    name_fil(l_name, 1)
-                    name_fil(r_name, 1)
-                Finally
-                    FileClose(1)
-                End Try
-            End Sub)
+            title = "" : l_name = "" : r_name = ""
+            title_fil(title, 1, pos)
+            FileGet(1, k)
+            name_fil(l_name, 1)
+            name_fil(r_name, 1)
+        Finally
+            FileClose(1)
+        End Try
 
         Assert.Equal("A大梁ＧＢ１２３４５６", title)
         Assert.Equal(77, k)
