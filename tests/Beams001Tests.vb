@@ -1,4 +1,4 @@
-Imports ObraTra
+﻿Imports ObraTra
 
 ''' <summary>
 ''' The beam checks of 001 as a user works them: the RC (frmBeamRC), steel (frmBeamS with
@@ -238,8 +238,16 @@ Public Class Beams001Tests
     <Fact>
     Public Sub SPreviewsAndPrints()
         Dim pages() As Integer = Nothing
-        Open(S, Sub(f) pages = PreviewAndPrint(f))
+        Dim wrk As String = Nothing
+        ' The print reads every member; the save on moving on still writes record 1's own member
+        ' indices and lateral-brace data.
+        Dim work As String = Open(S, Sub(f)
+                                         wrk = DataFile(S.Index)
+                                         pages = PreviewAndPrint(f)
+                                         Tool(f, "btnNext").PerformClick()
+                                     End Sub)
         Assert.Equal({2, 2}, pages)
+        Assert.Equal(Record(wrk, S, 1), Record(work, S, 1))
     End Sub
 
     <Fact>

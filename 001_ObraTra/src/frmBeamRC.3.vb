@@ -35,6 +35,8 @@ Partial Public Class frmBeamRC
         If pr_data_count = 0 Then 'end of Data
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            beam_ref(datf, dati, resf, opt, ud, title, l_name, r_name, kei_mat, current, 0)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1 '写図を印刷する前は max_page = 0

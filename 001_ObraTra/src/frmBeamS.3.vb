@@ -379,6 +379,8 @@ Partial Public Class frmBeamS
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            beam_ref(datf1, datf2, dati, opt, resf, resi, title, l_name, r_name, current)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

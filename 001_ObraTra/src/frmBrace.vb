@@ -472,6 +472,8 @@ Public Class frmBrace
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            brace_ref(datf, dati, resf, title, current)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

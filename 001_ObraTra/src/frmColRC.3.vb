@@ -186,6 +186,8 @@ Partial Public Class frmColRC
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            col_ref(datf1, datf2, dati1, dati2, resf1, resf2, ud, title, kei_mat, current)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

@@ -685,6 +685,8 @@ Partial Public Class frmColS
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            col_ref(datf1, datf2, dati, opt, resf1, resf2, resi, title, current, 0)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

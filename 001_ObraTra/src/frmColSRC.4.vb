@@ -354,6 +354,8 @@ Partial Public Class frmColSRC
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            col_ref(datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, title, kei_mat, current, 0)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

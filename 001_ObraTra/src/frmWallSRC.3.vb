@@ -419,6 +419,8 @@ Partial Public Class frmWallSRC
         If pr_data_count = 0 Then
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            swall_ref(datf, dati, resf, title, kei_mat, current)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1

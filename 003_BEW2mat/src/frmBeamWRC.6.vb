@@ -29,6 +29,8 @@ Partial Public Class frmBeamWRC
         If pr_data_count = 0 Then 'end of Data
             pr_page_count = 0
             e.HasMorePages = False
+            ' The print read each member into the form's fields: the member shown is read back.
+            beam_ref(datf, dati, resf, opt, ud, title, kei_mat, current, 0)
         Else
             pr_page_count = pr_page_count + 1
             max_page = max_page + 1
