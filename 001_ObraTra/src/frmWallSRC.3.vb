@@ -8,6 +8,11 @@ Partial Public Class frmWallSRC
         Dim i As Integer, sTmp As String
         Dim j As Integer, k As Integer, d(4) As Single
 
+        'ラベルの表示を消去
+        For i = 0 To MAX_DATF
+            LabelDatf(i).Text = ""
+        Next
+
         '===> 001
         '-------------- 位置
         LabelDatf(0).Text = Format$(10.0 * datf(0), "#####")
@@ -63,13 +68,11 @@ Partial Public Class frmWallSRC
         Next
 
         '------------ 開口
-        LabelDatf(13).Text = ""
-        LabelDatf(14).Text = ""
         If datf(39) > 0.1 Then LabelDatf(13).Text = Format$(datf(39), "#####0")
         If datf(40) > 0.1 Then LabelDatf(14).Text = Format$(datf(40), "#####0")
 
-        ' All three values near zero means no openings, and the detailed fields below stay as they
-        ' were.
+        ' All three values near zero means no openings; only the wall type is set and the detailed
+        ' fields below stay blank from the clearing loop.
         If datf(4) + datf(5) + datf(43) < 0.1 Then		'V1.0.4 Upd
             LabelDatf(15).Text = "無開口耐震壁"
         Else
@@ -598,10 +601,13 @@ Partial Public Class frmWallSRC
         s3t = CInt(f1(5) + 0.1)							' "0"、"1"
         s2t = CInt(f1(6) + 0.1)							' "0"、"1"
         b1(31) = CInt(f1(7) + 0.1)
+        ' Each member starts from the header values alone, not from the member before it.
+        Dim c0() As Single = c1.Clone(), b0() As Integer = b1.Clone()
 
         import = 1
         j = 0
         Do Until EOF(2)
+            c1 = c0.Clone() : b1 = b0.Clone()
             sName = LineInput(2)							'部材名
             s = LineInput(2)
             Call txt_to_val(s, f1, e, 4)						'スパン１
