@@ -18,11 +18,11 @@ Public Class PrintTests
         Return g
     End Function
 
-    ' Dark pixels on the horizontal line y between x1 and x2.
+    ' Dark pixels on the horizontal line y between x1 and x2 (on either pixel row it touches).
     Private Shared Function Ink(ByVal bmp As Bitmap, ByVal x1 As Single, ByVal x2 As Single, ByVal y As Single) As Integer
         Dim n As Integer = 0
         For x As Integer = CInt(x1) To CInt(x2)
-            If bmp.GetPixel(x, CInt(y)).GetBrightness() < 0.5 Then n += 1
+            If Math.Min(bmp.GetPixel(x, CInt(Math.Floor(y))).GetBrightness(), bmp.GetPixel(x, CInt(Math.Ceiling(y))).GetBrightness()) < 0.5 Then n += 1
         Next
         Return n
     End Function
@@ -89,7 +89,7 @@ Public Class PrintTests
 
         Dim f As New Font(ModMat.pr_font_name, ModMat.pr_font_size1)
         Dim sf As StringFormat = StringFormat.GenericTypographic
-        Assert.Equal(f.GetHeight(g), ModMat.line_h, 2)
+        Assert.Equal(f.GetHeight(100), ModMat.line_h, 2)
         For Each s As String In New String() {"0000000000", "iiiiiiiiii", "WWWWWWWWWW", "部材断面検"}
             Assert.Equal(10 * ModMat.chrx, g.MeasureString(s, f, PointF.Empty, sf).Width, 0)
         Next

@@ -42,7 +42,7 @@ Partial Module ModMat
 
         Dim f As New Font(pr_font_name, pr_font_size1)
         chrx = g.MeasureString("0000000000", f, PointF.Empty, StringFormat.GenericTypographic).Width / 10
-        line_h = f.GetHeight(g)
+        line_h = f.GetHeight(100)
         f.Dispose()
         pr_ps = g.VisibleClipBounds.IsEmpty
 
