@@ -217,6 +217,18 @@ Public Class Launcher004Tests
     End Sub
 
     <Fact>
+    Public Sub FolderWithADotInItsNameOpens()
+        Directory.CreateDirectory(dir & "/old.2023")
+        File.WriteAllText(dir & "/old.2023/o.ble", "o")
+        Seed("DefFolder", dir)
+        Dim f = Start()
+        Pick(f, "old.2023")
+        Click(f, "LinkRun_LinkClicked")
+        Assert.Equal(dir & "\old.2023", Ctl(Of TextBox)(f, "txtExDir").Text)
+        Assert.Equal({"o"}, Names(f))
+    End Sub
+
+    <Fact>
     Public Sub UpperFolderStopsBelowTheRoot()
         Dim top = "/" & dir.Split("/"c)(1)
         Seed("DefFolder", top)

@@ -345,7 +345,7 @@ Public Class frmMain
             item = New ListViewItem(strTitle, nImg)
 
             ListViewEx.Items.Add(item)
-            item.SubItems.Add(System.IO.Path.GetFileNameWithoutExtension(strExName(nNum)))
+            item.SubItems.Add(If(nIndex = FOLDER_INDEX, strExName(nNum), System.IO.Path.GetFileNameWithoutExtension(strExName(nNum))))
             item.SubItems.Add(strStamp)
 
         Next
