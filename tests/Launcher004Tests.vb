@@ -332,6 +332,18 @@ Public Class Launcher004Tests
     End Sub
 
     <Fact>
+    Public Sub CopyIntoTheCurrentSubFolderIsRefused()
+        Seed("DefFolder", dir)
+        Dim f = Start()
+        Pick(f, "sub")
+        Click(f, "LinkRun_LinkClicked")
+        Pick(f, "x")
+        Click(f, "LinkCopy_LinkClicked", Choose(f, dir & "/sub"))
+        Assert.Contains(Modal.Seen, Function(s) s.Contains("コピー先とコピー元が同じになっています"))
+        Assert.Equal("x", File.ReadAllText(dir & "/sub/x.ble"))
+    End Sub
+
+    <Fact>
     Public Sub SelectionChecks()
         Seed("DefFolder", dir)
         Dim f = Start()

@@ -662,8 +662,7 @@ Public Class frmMain
         FolderBrowserDialog1.Description = "コピー先のフォルダを指定してください"
         If (FolderBrowserDialog1.ShowDialog() = DialogResult.OK) Then
             Dim strDir As String = FolderBrowserDialog1.SelectedPath
-            ' This is a plain string comparison, so it catches only the identical path text.
-            If strDir = strExDir Then
+            If IO.Path.GetFullPath(strDir) = IO.Path.GetFullPath(strExDir) Then
                 ShowWarning("コピー先とコピー元が同じになっています")
                 ListViewEx.SelectedItems.Clear()
                 Exit Sub
@@ -703,14 +702,14 @@ Public Class frmMain
         FolderBrowserDialog1.Description = "移動先のフォルダを指定してください"
         If (FolderBrowserDialog1.ShowDialog() = DialogResult.OK) Then
             Dim strDir As String = FolderBrowserDialog1.SelectedPath
-            If strDir = strExDir Then
+            If IO.Path.GetFullPath(strDir) = IO.Path.GetFullPath(strExDir) Then
                 ShowWarning("移動先と移動元が同じになっています")
                 ListViewEx.SelectedItems.Clear()
                 Exit Sub
             End If
 
             strDir = FolderBrowserDialog1.SelectedPath
-            If strDir = strExDir Then
+            If IO.Path.GetFullPath(strDir) = IO.Path.GetFullPath(strExDir) Then
                 ShowWarning("コピー先とコピー元が同じになっています")
                 ListViewEx.SelectedItems.Clear()
                 Exit Sub
