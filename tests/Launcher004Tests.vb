@@ -217,6 +217,18 @@ Public Class Launcher004Tests
     End Sub
 
     <Fact>
+    Public Sub FolderWithADotInItsNameOpens()
+        Directory.CreateDirectory(dir & "/old.2023")
+        File.WriteAllText(dir & "/old.2023/o.ble", "o")
+        Seed("DefFolder", dir)
+        Dim f = Start()
+        Pick(f, "old.2023")
+        Click(f, "LinkRun_LinkClicked")
+        Assert.Equal(dir & "\old.2023", Ctl(Of TextBox)(f, "txtExDir").Text)
+        Assert.Equal({"o"}, Names(f))
+    End Sub
+
+    <Fact>
     Public Sub UpperFolderStopsBelowTheRoot()
         Dim top = "/" & dir.Split("/"c)(1)
         Seed("DefFolder", top)
@@ -317,6 +329,18 @@ Public Class Launcher004Tests
         Click(f, "LinkMove_LinkClicked", Choose(f, dir))
         Assert.Contains(Modal.Seen, Function(s) s.Contains("移動先と移動元が同じになっています"))
         Assert.True(File.Exists(dir & "/a.ble"))
+    End Sub
+
+    <Fact>
+    Public Sub CopyIntoTheCurrentSubFolderIsRefused()
+        Seed("DefFolder", dir)
+        Dim f = Start()
+        Pick(f, "sub")
+        Click(f, "LinkRun_LinkClicked")
+        Pick(f, "x")
+        Click(f, "LinkCopy_LinkClicked", Choose(f, dir & "/sub"))
+        Assert.Contains(Modal.Seen, Function(s) s.Contains("コピー先とコピー元が同じになっています"))
+        Assert.Equal("x", File.ReadAllText(dir & "/sub/x.ble"))
     End Sub
 
     <Fact>
