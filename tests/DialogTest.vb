@@ -85,11 +85,19 @@ Public Module DialogTest
     ''' <summary>
     ''' Imports the sample export of name through its launch file stubs/launch/obratra_import_&lt;name&gt;.txt
     ''' into the work file name.wrk of dir, by run on a new frmMain; setup runs after the launch
-    ''' file is read. Returns the work file.
+    ''' file is read, then edit may change the export's lines (written to name.txt in dir). Returns
+    ''' the work file.
     ''' </summary>
-    Public Function ImportSample(ByVal dir As String, ByVal name As String, ByVal run As Action(Of frmMain), Optional ByVal setup As Action = Nothing) As String
+    Public Function ImportSample(ByVal dir As String, ByVal name As String, ByVal run As Action(Of frmMain), Optional ByVal setup As Action = Nothing,
+                                 Optional ByVal edit As Action(Of List(Of String)) = Nothing) As String
         Assert.Equal(0, set_env("stubs/launch/obratra_import_" & name & ".txt"))
         If setup IsNot Nothing Then setup()
+        If edit IsNot Nothing Then
+            Dim lines As New List(Of String)(File.ReadAllLines(FilExp))
+            edit(lines)
+            FilExp = Path.Combine(dir, name & ".txt")
+            File.WriteAllLines(FilExp, lines)
+        End If
         FileClose()
         FilWrk = Path.Combine(dir, name & ".wrk")
         mode = 0
@@ -214,14 +222,7 @@ Public MustInherit Class MenuDialogTests
     ' batch run into a work file of this test; edit may change the export's lines first.
     Protected Function Import(ByVal k As Kind, ByVal snow As Boolean, Optional ByVal edit As Action(Of List(Of String)) = Nothing) As String
         Dim name As String = k.Name & If(snow, "_snow", "")
-        Return ImportSample(dir, name, k.Run,
-                            Sub()
-                                If edit Is Nothing Then Return
-                                Dim lines As New List(Of String)(File.ReadAllLines(FilExp))
-                                edit(lines)
-                                FilExp = Path.Combine(dir, name & ".txt")
-                                File.WriteAllLines(FilExp, lines)
-                            End Sub)
+        Return ImportSample(dir, name, k.Run, edit:=edit)
     End Function
 
     ' Opens the dialog of k from the menu (launch file obratra_menu, or obratra_menu_snow with
