@@ -506,7 +506,7 @@ Partial Public Class frmBeamSRC
         If (total_b < Abs(datf1(25))) Then total_b = Abs(datf1(25))
         If total_b > 0.1 Then
             pw_b = CSng(r1 / (total_b * j_b))
-            pw_b = CSng(1 / (pw_b + 1))
+            pw_b = CSng(4 / (pw_b + 1))
             If pw_b < 1 Then
                 pw_b = 1.0
             ElseIf pw_b > 2.0 Then
@@ -525,7 +525,7 @@ Partial Public Class frmBeamSRC
             total_b = total_b + datf1(6)
             If total_b > 0.1 Then
                 pw_b = CSng(r1 / (total_b * j_b))
-                pw_b = CSng(1 / (pw_b + 1))
+                pw_b = CSng(4 / (pw_b + 1))
                 If pw_b < 1 Then
                     pw_b = 1.0
                 ElseIf pw_b > 2.0 Then
@@ -631,7 +631,7 @@ Partial Public Class frmBeamSRC
         Dim i, n1, n2 As Integer
 
         For i = 0 To 2
-            If ud(i) <> -1 Then
+            If ud(2 * i) <> -1 Then
                 ' Each position uses whichever bar group (0,1 or 2,3) holds more bars.
                 If (dati(i * 6) + dati(i * 6 + 1)) > (dati(i * 6 + 2) + dati(i * 6 + 3)) Then
                     n1 = dati(i * 6)
