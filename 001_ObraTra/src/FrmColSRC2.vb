@@ -339,6 +339,12 @@ Partial Public Class frmColSRC
             bar_use_s = wk_opt(7)
             con_mat = wk_opt(8)
             col_152_base(wk_datf1, wk_dati1, wk_opt, wk_resf, ud, kei_mat, wk_stress, wk_wk0, wk_wk1)
+            For xi = 0 To 1
+                If wk_wk1(xi, 1) - 2.0# * wk_wk1(xi, 2) < UNT1 Then
+                    col_150_base = 0
+                    Exit Function
+                End If
+            Next
             ' Compares the plate sides with the section size that col_152_base put into row 0 of
             ' wk_wk1.
             If wk_datf1(9) > wk_wk1(0, 1) Or wk_datf1(24) > wk_wk1(0, 0) Then
@@ -539,6 +545,12 @@ Partial Public Class frmColSRC
         bar_use_s = wk_opt(7)
         con_mat = wk_opt(8)
         col_152_base(wk_datf1, wk_dati1, wk_opt, wk_resf, ud, kei_mat, wk_stress, wk_wk0, wk_wk1)
+        For xi = 0 To 1
+            If wk_wk1(xi, 1) - 2.0# * wk_wk1(xi, 2) < UNT1 Then
+                col_150_base_snow = 0
+                Exit Function
+            End If
+        Next
         col_153_base(wk_datf1, wk_dati1, wk_opt, wk_resf, ud, kei_mat, wk_stress, wk_wk1)
         For xk = 0 To 1
             For xi = 0 To 6
@@ -637,8 +649,9 @@ Partial Public Class frmColSRC
             Next
         Next
         For xi = 0 To 1
-            ' The depth wk1(xi,1) must exceed twice wk1(xi,2). The exit returns no status, so
-            ' later steps run on wk1 rows filled only up to column 2 and on resf as it was.
+            ' The depth wk1(xi,1) must exceed twice wk1(xi,2). The exit returns no status, so a
+            ' caller that does not repeat this test runs on wk1 rows filled only up to column 2
+            ' and on resf as it was.
             If wk1(xi, 1) - 2.0# * wk1(xi, 2) < UNT1 Then
                 err_200("柱の有効せいが確保できません", 0)
                 Exit Sub
