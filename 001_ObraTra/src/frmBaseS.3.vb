@@ -393,6 +393,7 @@ Partial Public Class frmBaseS
             '印刷
             print_begin()
         End If
+        PrintPreviewDialog1.Dispose()
     End Sub
 
 End Class
