@@ -205,6 +205,7 @@ Partial Public Class frmBaseS
             End If
         Next j
         pr_box(g, 0, line_h, pr_xw * chrx, (pr_yw - 1) * line_h, 1)
+        fp.Dispose()
     End Sub
 
     ''' <summary>
