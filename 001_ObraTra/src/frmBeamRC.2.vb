@@ -538,6 +538,7 @@ Partial Public Class frmBeamRC
 		PVCFORMFLG.PrintPreviewControl1.Document = PrintDocument1
 		' OK in the preview goes on to the print dialog.
 		If PVCFORMFLG.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
+		PVCFORMFLG.Dispose()
 		
 	End Sub
 	
