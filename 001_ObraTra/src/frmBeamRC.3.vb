@@ -201,6 +201,7 @@ Partial Public Class frmBeamRC
         opt(3) = 1 : opt(4) = 0 '///baseモード
         '
         FileOpen(2, FilExp, OpenMode.Input) '- 2009/07/13
+        Try
         ' 2009/02/27
         line_text1 = LineInput(2)
         line_text2 = LineInput(2)
@@ -453,10 +454,12 @@ Partial Public Class frmBeamRC
             '//2000.08.02
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
         Loop
+        Finally
         Dim t_fn(1 - 1) As Integer ' 2009/12/05
         t_fn(0) = 2
         FileClose(t_fn)
         import = 0
+        End Try
         import_data = count2
     End Function
 
