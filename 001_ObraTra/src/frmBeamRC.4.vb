@@ -412,9 +412,9 @@ Partial Public Class frmBeamRC
             '---------コンクリートの断面検討-----
             pw = 0.01 * (wrk(0, 1) - wrk(0, 2))
             sg = 0.01 * (wrk(2, 1) - wrk(2, 2))
-            ' d here is the smaller effective depth of the two ends, times 0.01. It is paired with
+            ' d here is the smaller effective depth of the ends in use, times 0.01. It is paired with
             ' the largest |M| and |Q| over the sections.
-            If pw < sg Then
+            If (pw < sg And ud(0) <> -1) Or ud(2) = -1 Then
                 dai = pw
             Else
                 dai = sg
@@ -430,11 +430,13 @@ Partial Public Class frmBeamRC
             If sg < System.Math.Abs(fs(2)) Then
                 sg = System.Math.Abs(fs(2))
             End If
-            tsin = pw / (sg * dai)
             ' α = 4 / (M/(Q·d) + 1), clamped below to 1 and 2. Example: M/(Q·d)=1 gives 2;
             ' M/(Q·d)=3 gives 1. Both ends and midspan share the values computed from the end
             ' forces.
-            xy0(0, 0) = (2.0# * 2.0#) / (tsin + 1.0#)
+            If sg > EP Then
+                tsin = pw / (sg * dai)
+                xy0(0, 0) = (2.0# * 2.0#) / (tsin + 1.0#)
+            End If
 
             pw = System.Math.Abs(datf(3)) + System.Math.Abs(datf(4))
             If pw < System.Math.Abs(datf(13)) Then
@@ -583,7 +585,7 @@ Partial Public Class frmBeamRC
                         End If
                     Next i
                     '付着検討2019
-                    If xy0(j, 2 + ud(j)) > EP Then
+                    If ud(j) >= 0 AndAlso xy0(j, 2 + ud(j)) > EP Then
                         resf(j * Rn + 20) = 1.0E+03 * (fs(j) + datf(6)) / xy0(j, 2 + ud(j))
                     End If
                 End If
@@ -601,10 +603,10 @@ Partial Public Class frmBeamRC
                 End If
             End If
             resf(67) = 1.5 * resf(67)
-            If xy0(0, 2 + ud(0)) > EP Then
+            If ud(0) >= 0 AndAlso xy0(0, 2 + ud(0)) > EP Then
                 resf(68) = 1000.0# * (fs(0)) / xy0(0, 2 + ud(0))
             End If
-            If xy0(2, 2 + ud(2)) > EP Then
+            If ud(2) >= 0 AndAlso xy0(2, 2 + ud(2)) > EP Then
                 resf(69) = 1000.0# * (fs(2)) / xy0(2, 2 + ud(2))
             End If
             '------------------------------
