@@ -230,11 +230,11 @@ Partial Public Class frmBeamRC
 
         fbal(0) = fbal(1)
         ftal(0) = ftal(1)
-        ' d2 becomes the smaller end effective depth times 0.01.
+        ' d2 becomes the smaller effective depth of the ends in use, times 0.01.
         wd = 0.01 * (dtal(0, 1) - dtal(0, 2))
         sw = 0.01 * (dtal(2, 1) - dtal(2, 2))
 
-        If wd < sw Then
+        If (wd < sw And ud(0) <> -1) Or ud(2) = -1 Then
             d2 = wd
         Else
             d2 = sw
@@ -261,11 +261,11 @@ Partial Public Class frmBeamRC
             ' Shear span factor 4/(M/(Q*d)+1), using the largest moment of the three sections, the
             ' larger end shear and the smaller end effective depth. M/(Qd)=1 gives 2 and M/(Qd)=3
             ' gives 1.
-            bdta(0, 1) = 4 / (ak + 1)
+            bdta(0, 0) = 4 / (ak + 1)
         End If
 
-        ' bdta(0,0) still holds the tension bar ratio from the moment step, so it is clamped to
-        ' 1..2 like bdta(0,1). With near-zero shear, bdta(0,1) also keeps its bar ratio.
+        ' bdta(0,1) still holds the side-1 bar ratio from the moment step, so it is clamped to
+        ' 1..2 like bdta(0,0). With near-zero shear, bdta(0,0) also keeps its bar ratio.
         For i = 0 To 1
             If bdta(0, i) < 1 Then
                 bdta(0, i) = 1
@@ -613,9 +613,10 @@ Partial Public Class frmBeamRC
             ud(i) = 0
 
             ' ud(i) is the tension side, 0 or 1: 1 for a positive middle moment or a negative end
-            ' moment, otherwise 0. Every section gets 0 or 1 here.
+            ' moment, otherwise 0. An end with no moment and no shear gets -1 (unused).
             If Math.Abs(datf(i * Dn + 3)) < EP And Math.Abs(datf(i * Dn + 4)) < EP Then	'	許容応力度の条件	end cases is the same
                 ' OK
+                If i <> 1 And Math.Abs(datf(i * Dn + 5)) < EP Then ud(i) = -1
             ElseIf datf(i * Dn + 3) > EP And i = 1 Then
                 ud(i) = 1
             ElseIf datf(i * Dn + 3) < EP And i <> 1 Then
