@@ -246,6 +246,7 @@ Partial Public Class frmBeamS
         If (f.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             print_begin()
         End If
+        f.Dispose()
     End Sub
     Private Sub cboMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMode.SelectedIndexChanged
         Dim i, j, icc As Integer
@@ -457,6 +458,7 @@ Partial Public Class frmBeamS
         Next
 
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         line1 = LineInput(2)
         line2 = LineInput(2)
         Call txt_to_val(line1, j1d, ic, 3)            'タイトル(未使用)
@@ -634,7 +636,9 @@ Partial Public Class frmBeamS
             ret = beam_170(datf1d, datf2d, dati1d, resi1d, resf1d, opt1d, rst, lname1, rname1, ncbn)
             import = 0
         Loop
+        Finally
         FileClose(2)
+        End Try
         import = 0
         import_data = ncbn
     End Function
