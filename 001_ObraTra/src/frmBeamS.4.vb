@@ -210,13 +210,13 @@ Partial Public Class frmBeamS
 				resf(3) = alfA * wa * wa + bra * wa + sfa
 				resf(7) = resf(8) - ac3 * datf(2)
 				resf(11) = System.Math.Abs(resf(3)) + resf(7)
-				resf(Sn) = System.Math.Abs(resf(16) - wa * (datf(11) + datf(12)) / datf(0))
+				resf(Sn) = System.Math.Abs(resf(16) - datf(2) * (datf(11) + datf(12)) / datf(0))
 				resf(19) = resf(Sn) + ac3
 				
 				If snow_case = 0 Then
 					If dati(MAX_DATF) = 2 Then
 						resf(11) = System.Math.Abs(mo2 * wa * wa + mo5 * wa + mo3) + resf(7)
-						resf(19) = System.Math.Abs(qd2 - wa * (qd1 + qd2) / datf(0)) + ac3
+						resf(19) = System.Math.Abs(qd2 - datf(2) * (qd1 + qd2) / datf(0)) + ac3
 					End If
 				End If
 			ElseIf dati(12) = 1 Then 
