@@ -95,11 +95,13 @@ Partial Public Class frmBeamS
             ' from +qu at the left end to -qu at the right. Example: qu 100 and length 6 give
             ' 33.33 per unit length.
             qu = CSng(2 * qu / datf(0))
+            my = 0
             For i = 1 To k
-                ' Each point is the absolute value after subtracting slope times segment length.
-                ' With qu 100, slope 33.33 and a first segment of 1.5, mu(1) is 50. mu(k+1) is set
-                ' above, not in this loop.
-                mu(i) = CSng(Math.Abs((mu(i - 1) - qu * datfh(i - 1))))
+                ' Each point is the absolute value after subtracting slope times the distance from
+                ' the left end. With qu 100, slope 33.33 and a first segment of 1.5, mu(1) is 50.
+                ' mu(k+1) is set above, not in this loop.
+                my = my + datfh(i - 1)
+                mu(i) = CSng(Math.Abs((mu(0) - qu * my)))
             Next
             my1 = 0
             my = 0
@@ -589,6 +591,7 @@ Partial Public Class frmBeamS
                             j * chrx, 15 * line_h, 0, 1)
         Next i
 
+        mj.Dispose()
     End Sub
     ' 絶対値を文字列に変換
     Private Function beam_182(ByVal w As Single) As String
