@@ -658,6 +658,8 @@ Partial Public Class frmBeamSRC
             print_begin()
         End If
 
+        myPreview.Dispose()
+
     End Sub
 
 #End Region
