@@ -71,6 +71,7 @@ Partial Public Class frmBeamSRC
         Next i
 
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         'タイトル
         line1 = LineInput(2)
 
@@ -383,8 +384,10 @@ skip1:
 
         Loop
 
+        Finally
         FileClose(2)
         import = 0
+        End Try
 
         import_data = count
 
