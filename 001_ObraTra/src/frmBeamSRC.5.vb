@@ -504,7 +504,7 @@ Partial Public Class frmBeamSRC
 
                     If (ud(j) <> -1) Then
                         wsca = rr(0, j) + 0.5 * (rr(0, 0) + rr(0, 4))
-                        bn = resf(k, 8) - datf1(9) / datf1(7) * (resf(0, 8) + resf(4, 8))
+                        bn = resf(k, 8) - If(i = 0, datf1(9), datf1(Dn1maxOld)) / datf1(7) * (resf(0, 8) + resf(4, 8))
 
                         resf(j, 27) = At * (resf(k, 23) * wsca + ka * (resf(k, 8) - bn))
                         ' Column 27 is capped at At*ka*resf(k,8). Column 5 is capped at At*ka
@@ -641,7 +641,7 @@ Partial Public Class frmBeamSRC
                     Next j
                     If (i = 1) Or (i = 3) Then
                         If (resf(i, 28) > 1.0) Then
-                            err_index(1) = err_index(0) + 1
+                            err_index(1) = err_index(1) + 1
                         End If
                     End If
                     If (i <> 1) And (i <> 3) Then
