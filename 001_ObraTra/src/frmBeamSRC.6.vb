@@ -426,6 +426,7 @@ ByVal kei_mat() As Integer)
             ' rule between each pair of position columns.
             Call pr_line(g, (30 + sy1 * i) * chrx, 6 * line_h, (30 + 13 * i) * chrx, 24 * line_h, 0, 1)
         Next i
+        pr_font.Dispose()
     End Sub
 
     '鉄筋量出力;
