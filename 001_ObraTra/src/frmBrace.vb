@@ -321,6 +321,7 @@ Public Class frmBrace
         If (frmP.ShowDialog() = DialogResult.OK) Then
             print_begin()
         End If
+        frmP.Dispose()
     End Sub
 
 
@@ -524,6 +525,7 @@ Public Class frmBrace
 
         import = 1
         Dim cnt As Integer = 0
+        Try
         Do While Not EOF(2)
             title = LineInput(2)
             ss = LineInput(2)
@@ -555,7 +557,9 @@ Public Class frmBrace
             import = 0
         Loop
 
-        FileClose(2)
+        Finally
+            FileClose(2)
+        End Try
 
         import = 0
         Return cnt
@@ -866,6 +870,7 @@ Public Class frmBrace
 
         '-- 枠
         pr_box(g, 0, line_h, pr_xw * chrx, 9 * line_h, 1)
+        fnt.Dispose()
 
     End Sub
 
