@@ -306,10 +306,14 @@ Partial Public Class frmColRC
 
             If datf1(40) > 0.001 Then
                 LabelDatf(32).Text = Format(datf1(40), "##0.00")
+            Else
+                LabelDatf(32).Text = ""
             End If
 
             If datf1(41) > 0.001 Then
                 LabelDatf(33).Text = Format(datf1(41), "##0.00")
+            Else
+                LabelDatf(33).Text = ""
             End If
         End If
 
