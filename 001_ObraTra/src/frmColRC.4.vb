@@ -850,7 +850,11 @@ Partial Public Class frmColRC
                     If sig_load < 0.002 Then sig_load = 0.002
                     ' Count = ratio × width × 0.1 × spacing / tie area, rounded up by Int + 1,
                     ' then raised to at least 2.
-                    d_req = sig_load * d0 * 0.1 * dati(i * 6 + 2) / bar_at(locate + bar_use_s)
+                    If bar_use_s > 10 Then
+                        d_req = sig_load * d0 * 0.1 * dati(i * 6 + 2) / hi_bar_data(bar_use_s - 10, 1)
+                    Else
+                        d_req = sig_load * d0 * 0.1 * dati(i * 6 + 2) / bar_at(locate + bar_use_s)
+                    End If
                     dati(i * 6 + 1) = Int(d_req) + 1
                 End If
                 If dati(i * 6 + 1) < 2 Then dati(i * 6 + 1) = 2
@@ -1144,7 +1148,7 @@ LABEL33:
         If ka > 0 Then
             ttb = Atan(kd / ka)
         Else
-            ttb = Atan(-kd / ka) + 3.141592F / 2
+            ttb = CSng(Atan2(kd, ka))
         End If
         b = Cos(ttb) : a = Sin(ttb)
         bn1 = 0.5 * fc * 3.141592F * d0 * d0 * (n * pg + 1)
