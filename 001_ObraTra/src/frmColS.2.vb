@@ -517,6 +517,7 @@ Partial Public Class frmColS
         If fpr.ShowDialog() = Windows.Forms.DialogResult.OK Then
             print_begin()
         End If
+        fpr.Dispose()
 
     End Sub
 
