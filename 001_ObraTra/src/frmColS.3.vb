@@ -218,8 +218,8 @@ Partial Public Class frmColS
 
             datf1(38) = DF2w(17) : datf1(39) = DFd(17)
 
-            ' Fields 31 to 37 are only set here. datf1 is cleared once before the loop, so for a
-            ' record with dati(12) = 0 they keep what the previous record left.
+            ' Fields 31 to 37 are only set here. For a record with dati(12) = 0 they are cleared
+            ' to 0.
             If (dati(12) > 0) Then
                 datf1(31) = DFw_tmp(6)
                 datf1(32) = Math.Abs(DFw_tmp(7)) : datf1(33) = Math.Abs(DFd_tmp(7))
@@ -234,6 +234,8 @@ Partial Public Class frmColS
                 Else
                     datf1(37) = Math.Abs(DFd_tmp(10))
                 End If
+            Else
+                For i = 31 To 37 : datf1(i) = 0 : Next
             End If
 
             If (kjs = 1) Then
