@@ -422,14 +422,14 @@ Partial Public Class frmColS
                 s(1, 0) = s(0, 0)
 
                 s(0, 1) = resf(2) / resf(45) + 100 * resf(8) / resf(46) + 100 * resf(7) / resf(47)
-                s(1, 1) = resf(2) / resf(45) + 100 * resf(6) / resf(46) + 100 * resf(9) / resf(47)
+                s(1, 1) = resf(3) / resf(45) + 100 * resf(6) / resf(46) + 100 * resf(9) / resf(47)
                 If rate <= 3 Then
                     ' The web area times the web factor carries shear on one axis. The other axis
                     ' uses 2/3 of both flanges: 0.04/3 = 2 * 2/3 * 0.01.
                     ni(0) = 0.01 * st(2) * (st(0) - 2 * st(3)) * dt(DnOld)
                     ni(1) = 0.04 * st(1) * st(3) / 3
                 ElseIf rate = 8 Then
-                    ni(0) = 0.02 * st(3) * (st(0) - 2 * st(3))
+                    ni(0) = 0.02 * st(2) * (st(0) - 2 * st(3))
                     ni(1) = 0.04 * st(1) * st(3) / 3
                 Else
                     ni(0) = ai(0) / 2
@@ -526,7 +526,7 @@ Partial Public Class frmColS
                         If resf(i) > 1.0 Then err_index(0) = err_index(0) + 1
                     Next i
                     For i = 30 To 31
-                        If resf(i) > 1.0 Then err_index(0) = err_index(0) + 1
+                        If resf(i) > 1.0 Then err_index(1) = err_index(1) + 1
                     Next i
                 End If
                 col_151 = 1
