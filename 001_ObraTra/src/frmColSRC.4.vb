@@ -191,6 +191,7 @@ Partial Public Class frmColSRC
         If frmPre.ShowDialog() = DialogResult.OK Then
             print_begin()
         End If
+        frmPre.Dispose()
     End Sub
 
     Private Sub cboMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMode.SelectedIndexChanged
@@ -365,9 +366,9 @@ Partial Public Class frmColSRC
 
     Private Sub LinkShowBase_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkShowBase.LinkClicked
         Dim frmBase As frmShowBase
-        frmBase = New frmShowBase
         ' opt(LOAD_IND) = 0 means no base data was imported, so nothing is shown.
         If opt(LOAD_IND) = 0 Then Return
+        frmBase = New frmShowBase
         With frmBase
             ' These four are cleared first so the 非埋込み型 case shows them blank.
             .LabelBase8.Text = ""
@@ -558,7 +559,7 @@ Partial Public Class frmColSRC
         dtf11(12) = 1
         dtf12(12) = 1
         dtf11(27) = 1
-        dtf11(27) = 1
+        dtf12(27) = 1
 
         For itt = 0 To 1
             For ET = 0 To 7
@@ -596,6 +597,7 @@ Partial Public Class frmColSRC
         ' before a block, so the file must end right after a complete block; LineInput past the
         ' end throws.
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         buf = LineInput(2)
         get_kei_mat(buf, kd1)
         buf = LineInput(2)
@@ -822,7 +824,9 @@ Partial Public Class frmColSRC
             err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, e_resrc, job_name_in, kd1, istock)
 
         Loop
-        FileClose(2)
+        Finally
+            FileClose(2)
+        End Try
 
         import = 0
         ' Returns the member count, which is 0 for a file holding only the header.
