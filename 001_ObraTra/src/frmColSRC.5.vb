@@ -319,6 +319,10 @@ Partial Public Class frmColSRC
         Else
             f1 = col_150_snow(datf11, datf2, dati11, dati2, resf1, opt, ud, kei_mat, maxmq)
         End If
+        If f1 = 0 Then
+            col_150 = 0
+            Exit Function
+        End If
 
         If snow_case = 0 Then
             If opt(LOAD_IND) <> 1 Then
