@@ -580,7 +580,7 @@ line145:
                             If ud(lad) = 0 Then
                                 Call col_rma(wk1(lad, 0), wk1(lad, 1), wk1(lad, 2), s1_a(1) * rw(lad), s1_b(1), wk1(lad, 3), sig - resf(lad, 9), sig_bo, sig_ao, sig_to, sig_r)
                             Else
-                                Call col_rma_en(wk1(lad, 1), wk1(lad, 2), s1_a(0) * rw(lad), s1_b(0), wk1(lad, 3), sig - resf(lad, 9), sig_bo, sig_ao, sig_to, boyoku, sig_r)
+                                Call col_rma_en(wk1(lad, 1), wk1(lad, 2), s1_a(1) * rw(lad), s1_b(1), wk1(lad, 3), sig - resf(lad, 9), sig_bo, sig_ao, sig_to, boyoku, sig_r)
                             End If
                             resf(lad, 20 + iw) = sig_r
                         ElseIf -resf(lad, 9) - resf(lad, 18) < sig And sig < -resf(lad, 9) Then
@@ -662,7 +662,7 @@ line145:
                             If ud(lad2) = 0 Then
                                 Call col_rma(wk1(lad2, 0), wk1(lad2, 1), wk1(lad2, 2), s1_a(1) * rw(lad2), s1_b(1), wk1(lad2, 3), sig - resf(lad2, 9), sig_bo, sig_ao, sig_to, sig_r)
                             Else
-                                Call col_rma_en(wk1(lad2, 1), wk1(lad2, 2), s1_a(0) * rw(lad2), s1_b(0), wk1(lad2, 3), sig - resf(lad2, 9), sig_bo, sig_ao, sig_to, boyoku, sig_r)
+                                Call col_rma_en(wk1(lad2, 1), wk1(lad2, 2), s1_a(1) * rw(lad2), s1_b(1), wk1(lad2, 3), sig - resf(lad2, 9), sig_bo, sig_ao, sig_to, boyoku, sig_r)
                             End If
                             resf(lad, 35 + iw) = sig_r
                         ElseIf -resf(lad2, 9) - resf(lad2, 18) < sig And sig < -resf(lad2, 9) Then
