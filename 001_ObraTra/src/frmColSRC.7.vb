@@ -585,7 +585,7 @@ LoopE:
         bn3 = bn3 * UNT1
     End Sub
 
-    Private Sub col_rna_en(ByVal d As Single, ByVal dt As Single, ByVal fc As Single, ByVal ft As Single, ByVal pg As Single, ByRef bn1 As Single, ByVal bn2 As Single, ByVal bn3 As Single, ByRef rnc As Single, ByRef rnt As Single, ByRef ttb As Single)
+    Private Sub col_rna_en(ByVal d As Single, ByVal dt As Single, ByVal fc As Single, ByVal ft As Single, ByVal pg As Single, ByRef bn1 As Single, ByRef bn2 As Single, ByRef bn3 As Single, ByRef rnc As Single, ByRef rnt As Single, ByRef ttb As Single)
 
         '２００１年　円形鋼管コンクリート柱
         Dim n_use As Single, K As Single, a As Single, e As Single, d1 As Single, d2 As Single
@@ -604,7 +604,7 @@ LoopE:
         If d1 > 0 Then
             ttb = Atan(d2 / d1)
         Else
-            ttb = Atan(-d2 / d1) + 3.141592! / 2
+            ttb = CSng(Atan2(d2, d1))
         End If
 
         a = Cos(ttb)
