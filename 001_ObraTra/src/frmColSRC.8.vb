@@ -491,6 +491,7 @@ Partial Public Class frmColSRC
         pr_line(g, 31 * chrx, 4 * line_h, 31 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 23 * chrx, 5 * line_h, 23 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 39 * chrx, 5 * line_h, 39 * chrx, (pr_yw - 1) * line_h, 0, 1)
+        pr_font.Dispose()
 
 
     End Sub
