@@ -19,6 +19,7 @@ Public Class frmMain
 
         ' Called in every mode, before file 1 is opened.
         beamrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             ' FilWrk is taken as already set by the caller. counter comes from the import, not
@@ -66,8 +67,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             beamrc.ShowDialog()
         End If
-        ' Closes file 1 on every path, so the next Run sub can reuse the same file number.
-        FileClose(1)
+        Finally
+            ' Closes file 1 on every path, so the next Run sub can reuse the same file number.
+            FileClose(1)
+        End Try
     End Sub
     Sub RunBeamS()
         Dim DefCase As Integer = 1
