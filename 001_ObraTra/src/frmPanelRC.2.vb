@@ -298,9 +298,13 @@ Partial Public Class frmPanelRC
             res_err(i) = 0
         Next
 
-        ' resf(5) below 0.001 counts as no result, so the method returns before any lblResf label
-        ' is rewritten.
+        ' resf(5) below 0.001 counts as no result, so the lblResf labels are cleared and the
+        ' method returns.
         If resf(5) < 0.001 Then
+            For i As Integer = 0 To MAX_RESF
+                lblResf(i).Text = ""
+                lblResf(i).ForeColor = Color.Black
+            Next
             Exit Sub
         End If
 
@@ -494,6 +498,7 @@ Partial Public Class frmPanelRC
         If ctx.ShowDialog() = Windows.Forms.DialogResult.OK Then
             print_begin()
         End If
+        ctx.Dispose()
 
 
     End Sub
