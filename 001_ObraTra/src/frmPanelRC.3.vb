@@ -316,6 +316,7 @@ Partial Public Class frmPanelRC
         ' member takes seven lines: title, member type, section and material, then one line for
         ' each of the four bar groups.
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         line_txt = LineInput(2)
         Call get_kei_mat(line_txt, t_kei_mat)
         import = 1
@@ -540,11 +541,13 @@ Partial Public Class frmPanelRC
 
         End While
 
+        Finally
         Dim wn(0) As Integer
 
         wn(0) = 2
         FileClose(wn)
         import = 0
+        End Try
 
         ' Count of members read, including any that failed the check.
         Return ns
