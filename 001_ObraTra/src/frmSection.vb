@@ -90,6 +90,7 @@ Public Class frmSection
             iwk = i : str1 = str3
             If j < 0 Then Exit For
         Next i
+        If j >= 0 Then iwk = 5
 
         flgErr = 0
         ' Allowed counts are 2 for a rectangle or round pipe, 1 for a circle, 4 or 5 for H-steel
@@ -113,7 +114,10 @@ Public Class frmSection
             Exit Sub
         End If
 
-        ' Only slots 0 to iwk are written, and later svf1 slots keep their earlier values.
+        ' Only slots 0 to iwk are written, and later svf1 slots keep their earlier values,
+        ' except that the optional r slot of H-steel or square tube is always written.
+        If job_flg = 3 Then iwk = 4
+        If job_flg = 4 Then iwk = 3
         For i = 0 To iwk
             svf1(i) = fwk(i)
         Next i
