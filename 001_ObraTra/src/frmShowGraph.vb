@@ -203,6 +203,7 @@ Public Class frmShowGraph
         g.DrawLine(P, Offset - CSizeX, Top0, Offset + CSizeX, Top0)
         g.DrawLine(P, Offset, Top0 - CSizeX, Offset, Top0 + CSizeX)
         g.DrawString("短期応力", F, BrushFont, CSng(Offset + 2 * NY), CSng(Top0 - NY))
+        P.Dispose() : F.Dispose() : BrushFont.Dispose()
 
     End Sub
 
@@ -216,7 +217,7 @@ Public Class frmShowGraph
         Dim G As Graphics = Graphics.FromImage(BM)
         ' The chart is drawn at the picture box size, so the copy keeps the same scale as the
         ' screen.
-        G.Clear(Color.White) : mn_draw(G)
+        G.Clear(Color.White) : mn_draw(G) : G.Dispose()
         Dim DOB As New DataObject() : DOB.SetData(BM)
         ' True keeps the image on the clipboard after the application exits.
         Clipboard.SetDataObject(DOB, True)
