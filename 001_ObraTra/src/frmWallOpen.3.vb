@@ -170,8 +170,8 @@ Partial Public Class frmWallOpen
         tt = 100.0 * i_c * atf(sp + dati(0))
         spt = 100.0 * i_c * atf(sp + dati(2))
 
-        resf(2) = spt / (datf(0) * dati(1))
-        resf(3) = tt / (datf(0) * dati(3))
+        resf(2) = tt / (datf(0) * dati(1))
+        resf(3) = spt / (datf(0) * dati(3))
 
         If bar_maru(5) = 0 Then
             ii = 0.1 * bar_ft(kei_mat(dati(5)), 1)
@@ -202,12 +202,18 @@ Partial Public Class frmWallOpen
             cpdl = 0.1 * bar_ft(kei_mat(dati(15)), 1)
             cpdr = 0.1 * bar_ft(kei_mat(dati(17)), 1)
         Else
-            cpdl = cpl
-            cpdr = cpl
+            If bar_maru(6) = 1 Then
+                cpdl = 0.1 * bar_si(10)
+            Else
+                cpdl = 0.1 * bar_si(12)
+            End If
+            cpdr = cpdl
         End If
 
+        If bar_maru(3) = 0 Then sp = 0 Else sp = 11
         sl = 100.0 * dati(10) * bar_at(sp + dati(11))
         sr = 100.0 * dati(12) * bar_at(sp + dati(13))
+        If bar_maru(1) = 0 Then sp = 0 Else sp = 11
         sum = 100.0 * dati(14) * bar_at(sp + dati(15))
         sdm = 100.0 * dati(16) * bar_at(sp + dati(17))
 
@@ -315,7 +321,7 @@ Partial Public Class frmWallOpen
         qt = 0.000001 * datf(0) * s1 * s1 * resf(3) * j_c / (4 * (nts + 1))
         resf(42) = qto + qt
         resf(43) = 0.001 * resf(1) * sdl * datf(2) / (2 * resf(0))
-        s1 = datf(2) - sdr
+        s1 = datf(2) - datf(15)
         qto = 0.000001 * s1 * (0.707 * tcpr * spr + tcpl * spl)
         nts = 1
         If dati(19) = 2 Then
@@ -678,6 +684,7 @@ Partial Public Class frmWallOpen
         Call pr_print1(g, f1, 16, si_w, st(0) & st(1))
 
         Call pr_box(g, 0, line_h, pr_xw * chrx, (pr_yw - 1) * line_h, 1)
+        f1.Dispose()
 
     End Sub
 
