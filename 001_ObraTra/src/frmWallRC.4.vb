@@ -231,6 +231,7 @@ Partial Public Class frmWallRC
         pr_print1(g, font1, 15.0, dan, bxc(0) & bxc(1))
         ' - - - - - - - - - - - - - - - - - - - - - -
         pr_box(g, 0.0, line_h, chrx * pr_xw, (pr_yw - 1) * line_h, 1)
+        font1.Dispose()
         ' - - - - - - - - - - - - - - - - - - - - - -
     End Sub
 
