@@ -585,6 +585,7 @@ Partial Public Class frmWallSRC
         ' Layout: one line for kei_mat, one line of eight global values, then eight lines per
         ' member until end of file.
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         s = LineInput(2)
         Call get_kei_mat(s, k_mat)
         s = LineInput(2)
@@ -681,10 +682,10 @@ Partial Public Class frmWallSRC
             j += 1
             rtn = swall_170(c1, b1, r1, sName, k_mat, j)
         Loop
-
-        FileClose(2)
-
-        import = 0
+        Finally
+            FileClose(2)
+            import = 0
+        End Try
         ' Returns the number of members read, or 0 for a file with headers only.
         import_data = j
 
