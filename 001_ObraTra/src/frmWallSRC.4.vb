@@ -511,6 +511,7 @@ Partial Public Class frmWallSRC
         End If
         pr_print1(g, prFont, 17, AA, mj(0) + mj(1))
         pr_box(g, 0, line_h, pr_xw * chrx, (pr_yw - 1) * line_h, 1)
+        prFont.Dispose()
     End Sub
     ''' <summary>
     ''' Same material choice as swall_151 uses for its yield strength, so the sheet names the
