@@ -154,6 +154,7 @@ Partial Public Class frmBeamS
         pr_line(g, (row3 + 0.5) * chrx, 3 * line_h, (row3 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, (row4 + 0.5) * chrx, 3 * line_h, (row4 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, (row5 + 0.5) * chrx, 3 * line_h, (row5 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
+        cc.Dispose()
     End Sub
 
     Private Function beam_182(ByVal w As Single) As String
