@@ -10,6 +10,7 @@ Public Class frmMain
         Dim dataIndex As Integer = 1
 
         frm = New frmBeamS
+        Try
         frm.ext_def()
 
         If calc_stat = 0 Then
@@ -48,7 +49,10 @@ Public Class frmMain
             frm.ShowDialog()
         End If
 
+        Finally
         FileClose(1)
+        frm.Dispose()
+        End Try
     End Sub
 
     Public Sub RunColS()
@@ -58,6 +62,7 @@ Public Class frmMain
         Dim dataIndex As Integer = 4
 
         frm = New frmColS
+        Try
         frm.ext_def()
 
         If calc_stat = 0 Then
@@ -88,7 +93,10 @@ Public Class frmMain
             frm.ShowDialog()
         End If
 
+        Finally
         FileClose(1)
+        frm.Dispose()
+        End Try
     End Sub
 
     Public Sub RunBrace()
@@ -96,6 +104,7 @@ Public Class frmMain
         Dim dataIndex As Integer = 10
 
         frm = New frmBrace
+        Try
         frm.ext_def()
 
         If calc_stat = 0 Then
@@ -126,7 +135,10 @@ Public Class frmMain
             frm.ShowDialog()
         End If
 
+        Finally
         FileClose(1)
+        frm.Dispose()
+        End Try
     End Sub
 
 
