@@ -690,7 +690,7 @@ Partial Public Class frmBeamWRC
                     Next
                 Next
 
-                If i <> 1 Then
+                If ud(i) >= 0 Then
                     d0 = 0.0
                     ' Required tension ratio from M/(ft·j·d) with j=7/8. 100000 takes tf·m to
                     ' kgf·cm.
@@ -817,11 +817,12 @@ Partial Public Class frmBeamWRC
 
         Dim i As Integer
         For i = 0 To 2
-            ud(i) = 0
+            If i <> 1 And Math.Abs(datf(i * Dn + 5)) < 0.001 Then ud(i) = -1 Else ud(i) = 0
             ' ud picks the tension side. It is 1 for a positive mid-span moment or a non-positive
-            ' end moment. It is 0 otherwise, and also when both the moment and datf(+4) are near
-            ' zero.
+            ' end moment. It is 0 otherwise, and -1 at an end where the moment, datf(+4) and the
+            ' shear are all near zero.
             If Not (Math.Abs(datf(i * Dn + 3)) < 0.001 And Math.Abs(datf(i * Dn + 4)) < 0.001) Then
+                ud(i) = 0
                 If datf(i * Dn + 3) > 0.001 And i = 1 Then
                     ud(i) = 1
                 ElseIf datf(i * Dn + 3) < 0.001 And i <> 1 Then
