@@ -92,6 +92,7 @@ Partial Public Class frmBeamWRC
         tmp(4) = 0
 
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
 
         line1 = LineInput(2)
         line2 = LineInput(2)
@@ -226,9 +227,11 @@ Partial Public Class frmBeamWRC
             nd = nd + 1
             sum = beam_170(datf, dati, resf, tmp, ud, title_mat, kei_mat, nd)
         Loop
+        Finally
         FileClose(2)
 
         import = 0
+        End Try
         import_data = nd
 
     End Function
