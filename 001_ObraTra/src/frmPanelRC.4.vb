@@ -898,6 +898,7 @@ Last:
         Call pr_box(g, _
                     0, line_h, _
                     pr_xw * chrx, (pr_yw - 1) * line_h, 1)
+        pr_font.Dispose()
     End Sub
 
 

@@ -453,6 +453,7 @@ Partial Public Class frmWallOpen
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             print_begin()
         End If
+        frm.Dispose()
     End Sub
     '******************************************
     '・入力と出力の状態のＯＮＯＦＦ

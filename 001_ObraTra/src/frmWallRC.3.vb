@@ -101,6 +101,7 @@ Partial Public Class frmWallRC
         PrintDocument1.DocumentName = job_name
         f_pre.PrintPreviewControl1.Document = PrintDocument1
         Dim r As DialogResult = f_pre.ShowDialog()
+        f_pre.Dispose()
         If r <> DialogResult.OK Then Exit Sub
         ' The preview used up the page counters, so print_begin resets them and saves again.
         print_begin()

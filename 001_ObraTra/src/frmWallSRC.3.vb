@@ -298,6 +298,7 @@ Partial Public Class frmWallSRC
             ' Confirming the preview opens the print dialog, which saves the member again.
             Call print_begin()
         End If
+        frmP.Dispose()
         '<===
     End Sub
 

@@ -478,6 +478,7 @@ Partial Public Class frmBeamWRC
         PVCFORMFLG.PrintPreviewControl1.Document = PrintDocument1
         ' OK in the preview goes on to the print dialog.
         If PVCFORMFLG.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
+        PVCFORMFLG.Dispose()
 
     End Sub
 

@@ -430,6 +430,7 @@ Partial Public Class frmBeamWRC
         pr_line(g, 64 * chrx, line_h, 64 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 34 * chrx, 2 * line_h, 34 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 49 * chrx, 2 * line_h, 49 * chrx, (pr_yw - 1) * line_h, 0, 1)
+        m_font.Dispose()
     End Sub
 
     Private Function num_bar(ByVal n As Integer) As String
