@@ -251,6 +251,7 @@ Partial Public Class frmBaseS
         ' section, two lines of 20 values, and one of 13. EOF is tested only at the start of each
         ' block, so the file must end on a whole block.
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         s1 = LineInput(2)
         Call txt_to_val(s1, datf3, l, 6)
         dati(4) = datf3(0) + .1             'acn1i
@@ -365,8 +366,10 @@ Partial Public Class frmBaseS
             k = base_170(datf0, datf2, dati, wf1, s2, n)           'プロジェクトファイル・データをセーブ
 
         Loop
+        Finally
         FileClose(2)
         import = 0                                          '取り込み完了で解除
+        End Try
         ' Returns the number of member blocks written, which is 0 when the file has only the
         ' header.
         import_data = n

@@ -354,6 +354,7 @@ Partial Public Class frmColRC
         ' The file holds one kei_mat line, then two face lines (the first fills qnx, the second
         ' qny), then ten lines per member in the order read below.
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
         ss = LineInput(2)
         'ModMat
         get_kei_mat(ss, kei_mat)
@@ -522,8 +523,10 @@ Partial Public Class frmColRC
             ret = col_170(dat1, dat2, dati1, dati2, conc, reinf, kind, nn, kei_mat, db)
         End While
 
+        Finally
         FileClose(2)
         import = 0
+        End Try
         ' Returns the number of members saved, which is 0 when the file holds only the header
         ' lines.
         import_data = db

@@ -95,6 +95,7 @@ Partial Public Class frmColS
         ' =====================================
         Dim dname As String
         Dim n, tnos As Integer
+        Try
         import = 1
 
         Dim ret As Integer
@@ -266,12 +267,14 @@ Partial Public Class frmColS
 
         Loop
 
+        Finally
         Dim fno() As Integer
         ReDim fno(0)
         fno(0) = 2
         FileClose(fno)
 
         import = 0
+        End Try
         import_data = tnos
 
     End Function

@@ -774,6 +774,7 @@ Partial Public Class frmWallOpen
         ' uses number 2. The file holds two header lines, then six lines per member, and a block
         ' cut short makes LineInput fail.
         Call FileOpen(2, FilExp, OpenMode.Input)
+        Try
         fpatht = LineInput(2)
         fpathkei = LineInput(2)
 
@@ -855,10 +856,12 @@ Partial Public Class frmWallOpen
             Call swall_170(wdatf, widati, fdra, wtitle, wkei_mat, memb_n)
         Loop
 
+        Finally
         Dim fn(0) As Integer
         fn(0) = 2
         Call FileClose(fn)
         import = 0
+        End Try
         import_data = memb_n
     End Function
 

@@ -360,6 +360,7 @@ Partial Public Class frmWallRC
             rd(i) = 0.0#
         Next
         FileOpen(2, FilExp, OpenMode.Input)
+        Try
 
         'データ切り替え
         wk_kei = LineInput(2)
@@ -441,10 +442,12 @@ Partial Public Class frmWallRC
             '書き込み
             id = swall_170(datf, dati, rd, title, kei_mat, nx)
         Loop
+        Finally
         Dim file(0) As Int32
         file(0) = 2
         FileClose(file)
         import = 0
+        End Try
         import_data = nx
     End Function
     Private Function swall_170(ByVal datf() As Single, ByVal dati() As Int32, ByVal resf() As Single, _
