@@ -70,6 +70,7 @@ Public Class frmMain
         Finally
             ' Closes file 1 on every path, so the next Run sub can reuse the same file number.
             FileClose(1)
+            beamrc.Dispose()
         End Try
     End Sub
     Sub RunBeamS()
@@ -77,6 +78,7 @@ Public Class frmMain
         Dim beams As New frmBeamS
 
         beams.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = beams.import_data()
@@ -107,7 +109,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             beams.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        beams.Dispose()
+        End Try
     End Sub
 
     Sub RunBeamSRC()
@@ -115,6 +120,7 @@ Public Class frmMain
         Dim beamsrc As New frmBeamSRC
 
         beamsrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = beamsrc.import_data()
@@ -145,7 +151,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             beamsrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        beamsrc.Dispose()
+        End Try
     End Sub
 
 
@@ -154,6 +163,7 @@ Public Class frmMain
         Dim colrc As New frmColRC
 
         colrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = colrc.import_data()
@@ -184,13 +194,17 @@ Public Class frmMain
         If calc_stat > 0 Then
             colrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        colrc.Dispose()
+        End Try
     End Sub
     Sub RunColS()
         Dim DefCase As Integer = 4
         Dim cols As New frmColS
 
         cols.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = cols.import_data()
@@ -221,7 +235,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             cols.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        cols.Dispose()
+        End Try
     End Sub
 
     Sub RunColSRC()
@@ -229,6 +246,7 @@ Public Class frmMain
         Dim colsrc As New frmColSRC
 
         colsrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = colsrc.import_data()
@@ -259,7 +277,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             colsrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        colsrc.Dispose()
+        End Try
     End Sub
 
 
@@ -270,6 +291,7 @@ Public Class frmMain
         Dim wallrc As New frmWallRC
 
         wallrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = wallrc.import_data()
@@ -295,7 +317,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             wallrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        wallrc.Dispose()
+        End Try
     End Sub
 
     Sub RunWallSRC()
@@ -303,6 +328,7 @@ Public Class frmMain
         Dim wallsrc As New frmWallSRC
 
         wallsrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = wallsrc.import_data()
@@ -326,7 +352,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             wallsrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        wallsrc.Dispose()
+        End Try
     End Sub
 
     Sub RunPanelRC()
@@ -336,6 +365,7 @@ Public Class frmMain
         Dim panelrc As New frmPanelRC
 
         panelrc.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = panelrc.import_data()
@@ -359,7 +389,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             panelrc.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        panelrc.Dispose()
+        End Try
     End Sub
 
     Sub RunWallOpen()
@@ -367,6 +400,7 @@ Public Class frmMain
         Dim wallopen As New frmWallOpen
 
         wallopen.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = wallopen.import_data()
@@ -390,7 +424,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             wallopen.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        wallopen.Dispose()
+        End Try
     End Sub
 
 
@@ -399,6 +436,7 @@ Public Class frmMain
         Dim brace As New frmBrace
 
         brace.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = brace.import_data()
@@ -422,7 +460,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             brace.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        brace.Dispose()
+        End Try
     End Sub
 
     Sub RunBaseS()
@@ -430,6 +471,7 @@ Public Class frmMain
         Dim baseS As New frmBaseS
 
         baseS.ext_def()
+        Try
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
             counter = baseS.import_data()
@@ -453,7 +495,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             baseS.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        baseS.Dispose()
+        End Try
     End Sub
 
 

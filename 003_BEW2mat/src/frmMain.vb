@@ -6,6 +6,7 @@ Public Class frmMain
         Dim frm As New frmBeamWRC
 
         frm.ext_def()
+        Try
 
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
@@ -35,9 +36,12 @@ Public Class frmMain
         If calc_stat > 0 Then
             frm.ShowDialog()
         End If
+        Finally
         ' Both Run methods use file number 1, so it must be closed here before either can open it
         ' again.
         FileClose(1)
+        frm.Dispose()
+        End Try
     End Sub
     Public Sub RunColWRC()
         Dim Index As Integer = 1
@@ -45,6 +49,7 @@ Public Class frmMain
         Dim frm As New frmWallRC
 
         frm.ext_def()
+        Try
 
         If calc_stat = 0 Then
             FileOpen(1, FilWrk, OpenMode.Binary, OpenAccess.ReadWrite)
@@ -69,7 +74,10 @@ Public Class frmMain
         If calc_stat > 0 Then
             frm.ShowDialog()
         End If
+        Finally
         FileClose(1)
+        frm.Dispose()
+        End Try
 
     End Sub
 
