@@ -63,6 +63,7 @@ Public Class frmSectionCol
                     fwk(j) = str_to_float(str2) : iwk = j : str1 = str3
                     If ikey < 0 Then Exit For
                 Next j
+                If ikey >= 0 Then iwk = 4
                 ' iwk 3 means four values were read as H * B * tw * tf. This dialog has no
                 ' optional r.
                 If iwk <> 3 Then

@@ -58,6 +58,7 @@ Public Class frmSectionH
                 fwk(k, j) = str_to_float(str2) : iwk = j : str1 = str3
                 If ikey < 0 Then Exit For
             Next j
+            If ikey >= 0 Then iwk = 5
             ' iwk is the index of the last value read: 3 for H * B * tw * tf, 4 with r.
             If iwk <> 3 And iwk <> 4 Then
                 err_200("断面寸法の入力に誤りがあります", 0)
