@@ -130,10 +130,13 @@ Public Class Beams001Tests
                      ' ones; the seismic fields are hidden.
                      seen.Add(Row(f, "lblDatfML", "LabelDatf6", "LabelDatf7", "LabelDatf12"))
                      seen.Add(Ctl(Of Label)(f, "LabelDatf9").Visible & " " & Txt(f, "lblWarning"))
+                     ' The shear check takes α = 4 / (M/(Q·d) + 1) = 4 / (168 / (139 x 0.6172) + 1)
+                     ' = 1.35 at the ends (1 would give 0.56).
+                     seen.Add(Row(f, "lblResf13", "lblResf14"))
                  End Sub, snow:=True)
         ' With the box left clear the same menu opens the ordinary results.
         Open(RC, Sub(f) seen.Add(f.Text & " " & snow_case & " " & Txt(f, "LabelDatf6")), snow:=True, box:=False)
-        Assert.Equal({"梁の設計(RC)：積雪時", "MS 168 93 139", "False なし", "梁の設計(RC) 0 145"}, seen)
+        Assert.Equal({"梁の設計(RC)：積雪時", "MS 168 93 139", "False なし", "0.42 0.42", "梁の設計(RC) 0 145"}, seen)
     End Sub
 
 #End Region

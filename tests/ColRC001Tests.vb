@@ -87,6 +87,30 @@ Public Class ColRC001Tests
     End Sub
 
     <Fact>
+    Public Sub CircularColumnWithItsNeutralAxisPastTheCentre()
+        SetGlobals(0)
+        Dim f As New frmColRC
+        f.ext_def()
+        Dim datf1(54), datf2(54), resf1(41), resf2(41) As Single
+        Dim dati1(22), dati2(22), ud(1), kei_mat(10) As Integer
+        For Each d In {datf1, datf2}
+            SetEnd(d, If(d Is datf1, dati1, dati2), 20)
+            ' A 60 cm circle, Fc 70, 8-D25 a face, N 300 t.
+            d(0) = 0 : d(3) = 300 : d(28) = 70
+        Next
+        For Each i In {dati1, dati2}
+            i(0) = 8 : i(6) = 8 : i(15) = 1
+        Next
+        Assert.Equal(1, f.col_150(datf1, datf2, dati1, dati2, resf1, resf2, ud, kei_mat))
+        f.Dispose()
+        ' Under N + ΔN = 330 t the compression zone passes the centre: the balance angle is 92.3°
+        ' (acos of the axis depth over the radius), not 177.7°, so the short-term Ma is 66.8 t･m
+        ' (70.1 with the wrong angle) and the ratio 0.52.
+        Assert.Equal(66.8, resf1(4), 1)
+        Assert.InRange(resf1(7), 0.52F, 0.53F)
+    End Sub
+
+    <Fact>
     Public Sub SnowCaseTakesTheSnowCheck()
         SetGlobals(1)
         Dim resf1() As Single = Nothing, datf1() As Single = Nothing, err() As Integer = Nothing

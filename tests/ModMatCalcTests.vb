@@ -20,21 +20,10 @@ Public Class ModMatCalcTests
     ''' </summary>
     <Fact>
     Public Sub BeamSCheckUsesSteelAndSectionRules()
-        ModMat.unit_si = 0 : ModMat.snow_case = 0 : ModMat.new_fb = 1
-        ' The designer reads images that are not part of this test; the check needs only err_index.
-        Dim f As frmBeamS = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(frmBeamS)), frmBeamS)
-        f.err_index = New Integer(9) {}
+        Dim f As frmBeamS = NewBeamS()
         Dim datf(30), datf2(2, 7), resf(67) As Single
         Dim dati(15), opt(10), resi(5) As Integer
-        datf(0) = 6 : datf(4) = 6 : datf(7) = 9 : datf(11) = 6 : datf(12) = 6
-        datf(13) = 1 : datf(14) = 1 : datf(15) = 1 : datf(17) = 2 : datf(18) = 10
-        For i As Integer = 0 To 2
-            dati(i) = 5
-            For j As Integer = 0 To 4
-                datf2(i, j) = h400(j)
-            Next j
-        Next i
-        opt(4) = 2
+        SimpleBeam(datf, datf2, dati, opt)
 
         Assert.Equal(1, f.beam_150(datf, datf2, dati, opt, resf, resi))
         ' Ends with no unbraced length: fb = F/1.5 = 2.35/1.5.
@@ -48,6 +37,63 @@ Public Class ModMatCalcTests
         Near(0.7019, resf(56))
         ' fc over lk 600 on the weak axis: λ 131.5 > Λ, 0.277·2.35/(131.5/119.79)² = 0.5402.
         Near(0.5402, resf(60))
+
+        ' Joints 1 m from each end with QL 6 t and QR 2 t: Q(y) = 6 - 8y/6 is 4.667 at the left
+        ' joint and -0.667 at the right one, in the second load case (dati(13) = 2) too.
+        datf(1) = 1 : datf(2) = 1 : datf(12) = 2
+        Assert.Equal(1, f.beam_150(datf, datf2, dati, opt, resf, resi))
+        Near(4.6667, resf(14))
+        Near(0.6667, resf(15))
+        dati(13) = 2
+        Assert.Equal(1, f.beam_150(datf, datf2, dati, opt, resf, resi))
+        Near(0.6667, resf(19))
+    End Sub
+
+    ''' <summary>
+    ''' The same beam braced at 1, 3.5 and 5.5 m: the moment at each brace is taken at its distance
+    ''' from the left end, so the 2.0 m segment from 3.5 to 5.5 m is checked against its limit
+    ''' 250 x 26 / 40 = 162.5 cm and counted.
+    ''' </summary>
+    <Fact>
+    Public Sub BeamSBraceSegmentsPastMidspanAreChecked()
+        Dim f As frmBeamS = NewBeamS()
+        Dim datfh() As Single = CType(Fld(f, "datfh"), Single())
+        datfh(0) = 1 : datfh(1) = 2.5F : datfh(2) = 2 : datfh(3) = 0.5F
+        Dim datf(30), datf2(2, 7), resf(67) As Single
+        Dim dati(15), opt(10), resi(5) As Integer
+        SimpleBeam(datf, datf2, dati, opt)
+        dati(7) = 2 : dati(8) = 3
+        Assert.Equal(1, f.beam_150(datf, datf2, dati, opt, resf, resi))
+        Near(1.625, resf(60))
+        Near(2.0, resf(61))
+        Near(3.1, resf(62))
+        Assert.Equal(1, f.err_index(5))
+    End Sub
+
+    ' A frmBeamS without its designer, which reads images that are not part of these tests; the
+    ' check needs only err_index and the brace arrays.
+    Private Shared Function NewBeamS() As frmBeamS
+        ModMat.unit_si = 0 : ModMat.snow_case = 0 : ModMat.new_fb = 1
+        Dim f As frmBeamS = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(frmBeamS)), frmBeamS)
+        f.err_index = New Integer(9) {}
+        For Each n As String In {"datfh", "resfh"}
+            GetType(frmBeamS).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, New Single(20) {})
+        Next
+        Return f
+    End Function
+
+    ' A 6 m simple beam H-400x200x8x13 (SS400), unbraced over the centre span, 2 t/m (M = 9 t·m,
+    ' Q = 6 t at each end), 10 t axial.
+    Private Sub SimpleBeam(ByVal datf() As Single, ByVal datf2(,) As Single, ByVal dati() As Integer, ByVal opt() As Integer)
+        datf(0) = 6 : datf(4) = 6 : datf(7) = 9 : datf(11) = 6 : datf(12) = 6
+        datf(13) = 1 : datf(14) = 1 : datf(15) = 1 : datf(17) = 2 : datf(18) = 10
+        For i As Integer = 0 To 2
+            dati(i) = 5
+            For j As Integer = 0 To 4
+                datf2(i, j) = h400(j)
+            Next j
+        Next i
+        opt(4) = 2
     End Sub
 
     <Fact>
