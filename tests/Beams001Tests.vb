@@ -286,6 +286,9 @@ Public Class Beams001Tests
                       Assert.Equal("352", Txt(f, "lblResf45"))
                       ' Stirrups 2-D10 @ 150: pw = 2 x 0.71 / (45 x 15) = 0.21 %.
                       Assert.Equal("0.21", Txt(f, "lblResf60"))
+                      ' The concrete shear takes α = 4 / (M/(Q·d) + 1) = 4 / (250 / (190 x 0.729) + 1)
+                      ' = 1.43 (with α 1: 0.04 and 0.40).
+                      Assert.Equal("0.03 0.31", Row(f, "lblResf30", "lblResf31"))
                       Assert.Equal("なし", Txt(f, "lblWarning"))
                   End Sub)
     End Sub
