@@ -455,9 +455,7 @@ Partial Public Class frmBeamRC
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
         Loop
         Finally
-        Dim t_fn(1 - 1) As Integer ' 2009/12/05
-        t_fn(0) = 2
-        FileClose(t_fn)
+        FileClose(2) ' 2009/12/05
         import = 0
         End Try
         import_data = count2

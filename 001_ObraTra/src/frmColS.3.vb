@@ -268,10 +268,7 @@ Partial Public Class frmColS
         Loop
 
         Finally
-        Dim fno() As Integer
-        ReDim fno(0)
-        fno(0) = 2
-        FileClose(fno)
+        FileClose(2)
 
         import = 0
         End Try

@@ -542,10 +542,7 @@ Partial Public Class frmPanelRC
         End While
 
         Finally
-        Dim wn(0) As Integer
-
-        wn(0) = 2
-        FileClose(wn)
+        FileClose(2)
         import = 0
         End Try
 

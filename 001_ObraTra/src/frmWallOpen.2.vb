@@ -857,9 +857,7 @@ Partial Public Class frmWallOpen
         Loop
 
         Finally
-        Dim fn(0) As Integer
-        fn(0) = 2
-        Call FileClose(fn)
+        Call FileClose(2)
         import = 0
         End Try
         import_data = memb_n

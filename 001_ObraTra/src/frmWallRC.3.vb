@@ -443,9 +443,7 @@ Partial Public Class frmWallRC
             id = swall_170(datf, dati, rd, title, kei_mat, nx)
         Loop
         Finally
-        Dim file(0) As Int32
-        file(0) = 2
-        FileClose(file)
+        FileClose(2)
         import = 0
         End Try
         import_data = nx
