@@ -1,11 +1,11 @@
 Module MainModule
 	Sub Main()
-		Dim bar As Integer
-		bar = set_env()
+		Dim stat As Integer
+		stat = set_env()
 		' A negative set_env result means bad launch settings; the code is shown, then the program
 		' stops.
-		If bar < 0 Then
-			MsgBox("起動情報に誤りがあります (" & bar & ") ", MsgBoxStyle.Critical, "致命的エラー")
+		If stat < 0 Then
+			MsgBox("起動情報に誤りがあります (" & stat & ") ", MsgBoxStyle.Critical, "致命的エラー")
 			Application.Exit()
 			Exit Sub
 		End If

@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmBaseS
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBaseS_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         job_name = "露出柱脚の設計"
         Me.Text = job_name
@@ -379,21 +379,21 @@ Partial Public Class frmBaseS
         End If
     End Sub
     Private Sub preview_begin()
-        Dim PrintPreviewDialog1 As New frmPreview
+        Dim frmPre As New frmPreview
         ' The counters are reset here for the preview. print_begin resets them again, so printing
         ' after a preview does not continue from where the preview stopped.
         pr_page_count = 1
         pr_data_count = 1
 
         PrintDocument1.DocumentName = job_name
-        PrintPreviewDialog1.PrintPreviewControl1.Document = PrintDocument1
+        frmPre.PrintPreviewControl1.Document = PrintDocument1
 
         ' Printing happens only when the preview dialog returns OK.
-        If PrintPreviewDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If frmPre.ShowDialog() = Windows.Forms.DialogResult.OK Then
             '印刷
             print_begin()
         End If
-        PrintPreviewDialog1.Dispose()
+        frmPre.Dispose()
     End Sub
 
 End Class

@@ -10,7 +10,7 @@ Partial Public Class frmBeamRC
 	''' Wires the numbered controls into index-addressed arrays, clears them, fills the bar lists,
 	''' adapts the screen for the snow case, then loads and shows member 1.
 	''' </summary>
-	Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frmBeamRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Dim a As Integer
 		
 		job_name = "梁の設計(RC)"
@@ -525,7 +525,7 @@ Partial Public Class frmBeamRC
 	Private Sub preview_begin()
 		
 		Dim i_res As Integer
-		Dim PVCFORMFLG As New frmPreview
+		Dim frmPre As New frmPreview
 		
 		Call get_val()
 		i_res = beam_170(datf, dati, resf, opt, ud, title, l_name, r_name, kei_mat, current)
@@ -535,10 +535,10 @@ Partial Public Class frmBeamRC
 		
 		PrintDocument1.DocumentName = job_name
 		
-		PVCFORMFLG.PrintPreviewControl1.Document = PrintDocument1
+		frmPre.PrintPreviewControl1.Document = PrintDocument1
 		' OK in the preview goes on to the print dialog.
-		If PVCFORMFLG.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
-		PVCFORMFLG.Dispose()
+		If frmPre.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
+		frmPre.Dispose()
 		
 	End Sub
 	

@@ -29,7 +29,7 @@ Partial Public Class frmBeamRC
         End If
 
         ' This handler runs once per page while HasMorePages is True.
-        pr_data_count = BEAM_180(e.Graphics) 'returns number to be printed
+        pr_data_count = beam_180(e.Graphics) 'returns number to be printed
         'Return  残りのデータ数
 
         If pr_data_count = 0 Then 'end of Data

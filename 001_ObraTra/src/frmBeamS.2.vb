@@ -7,7 +7,7 @@ Option Explicit On
 Partial Public Class frmBeamS
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBeamS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         job_name = "梁の設計(S)"

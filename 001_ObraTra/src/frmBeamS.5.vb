@@ -306,7 +306,7 @@ Partial Public Class frmBeamS
         Dim i, j, k As Integer
         Dim dat(7) As Single
         Dim name(5) As String
-        Dim mj As New Font(pr_font_name, pr_font_size1)
+        Dim pr_font As New Font(pr_font_name, pr_font_size1)
         Dim data1 As String
 
         '梁断面算定
@@ -314,7 +314,7 @@ Partial Public Class frmBeamS
         name(0) = Trim(title)
         If dati(12) > 0 Then name(0) = name(0) & "（片持梁）"
         If snow_case > 0 Then name(0) = name(0) & "（積雪時）"
-        Call pr_print1(g, mj, 0, 2, name(0))
+        Call pr_print1(g, pr_font, 0, 2, name(0))
 
         '部材断面
         For i = 0 To 1
@@ -334,28 +334,28 @@ Partial Public Class frmBeamS
             name(2) = name(2) & data1
             If dati(10) = 0 Then name(3) = "継手部のボルト径：" & blt_c(opt(4))
         End If
-        Call pr_print3(g, mj, 1, 2, "部材断面", 12, "端部  " & name(0), 47, name(2))
-        Call pr_print2(g, mj, 2, 12, "中央  " & name(1), 47, name(3))
+        Call pr_print3(g, pr_font, 1, 2, "部材断面", 12, "端部  " & name(0), 47, name(2))
+        Call pr_print2(g, pr_font, 2, 12, "中央  " & name(1), 47, name(3))
 
         '梁応力
-        Call pr_print5(g, mj, 3, 19, "端", 28, "左継手", 41, "中  央", 54, "右継手", _
+        Call pr_print5(g, pr_font, 3, 19, "端", 28, "左継手", 41, "中  央", 54, "右継手", _
                         71, "端")
-        Call pr_print2(g, mj, 3, 15, l_name, 67, r_name)
+        Call pr_print2(g, pr_font, 3, 15, l_name, 67, r_name)
         For i = 0 To 4
             Call num_out_51(resf(43 + i), data1)
             name(i) = data1
         Next
-        Call pr_print4(g, mj, 4, 2, "Ze", 16, name(0), 29, name(1), 42, name(2))
-        Call pr_print2(g, mj, 4, 55, name(3), 68, name(4))
+        Call pr_print4(g, pr_font, 4, 2, "Ze", 16, name(0), 29, name(1), 42, name(2))
+        Call pr_print2(g, pr_font, 4, 55, name(3), 68, name(4))
         For i = 0 To 4
             name(i) = beam_182(t_to_kn(resf(i)))
         Next
         If snow_case = 0 Then
-            Call pr_print4(g, mj, 5, 2, "ML", 11, name(0), 24, name(1), 37, name(2))
+            Call pr_print4(g, pr_font, 5, 2, "ML", 11, name(0), 24, name(1), 37, name(2))
         Else
-            Call pr_print4(g, mj, 5, 2, "MS", 11, name(0), 24, name(1), 37, name(2))
+            Call pr_print4(g, pr_font, 5, 2, "MS", 11, name(0), 24, name(1), 37, name(2))
         End If
-        Call pr_print2(g, mj, 5, 50, name(3), 63, name(4))
+        Call pr_print2(g, pr_font, 5, 50, name(3), 63, name(4))
         For i = 0 To 4
             ' Columns 0 to 4 take value sets 0, 0, 1, 2, 2, and joint columns 1 and 3 are then
             ' blanked. Example: column 2 uses resf(39) and datf1(4).
@@ -365,75 +365,75 @@ Partial Public Class frmBeamS
             name(i) = name(i) & " " & data1
             If i = 1 Or i = 3 Then name(i) = ""
         Next
-        Call pr_print4(g, mj, 6, 2, "fb  lb", 14, name(0), 27, name(1), 40, name(2))
-        Call pr_print2(g, mj, 6, 53, name(3), 66, name(4))
+        Call pr_print4(g, pr_font, 6, 2, "fb  lb", 14, name(0), 27, name(1), 40, name(2))
+        Call pr_print2(g, pr_font, 6, 53, name(3), 66, name(4))
         For i = 0 To 4
             Call num_out_22(resf(21 + i), data1) ' 検定比
             If data1 = "" Then data1 = " 0.00"
             name(i) = "(" & data1 & ")"
         Next
-        Call pr_print4(g, mj, 7, 1, "(検定比)", 11, name(0), 24, name(1), 37, name(2))
-        Call pr_print2(g, mj, 7, 50, name(3), 63, name(4))
+        Call pr_print4(g, pr_font, 7, 1, "(検定比)", 11, name(0), 24, name(1), 37, name(2))
+        Call pr_print2(g, pr_font, 7, 50, name(3), 63, name(4))
         If snow_case = 0 And dati(12) = 0 Then
             For i = 0 To 3
                 name(i) = beam_182(t_to_kn(resf(5 + i)))
             Next
-            Call pr_print4(g, mj, 8, 2, "ME", 11, name(0), 24, name(1), 50, name(2))
-            Call pr_print1(g, mj, 8, 63, name(3))
+            Call pr_print4(g, pr_font, 8, 2, "ME", 11, name(0), 24, name(1), 50, name(2))
+            Call pr_print1(g, pr_font, 8, 63, name(3))
             For i = 0 To 3
                 name(i) = beam_182(t_to_kn(resf(9 + i)))
             Next
-            Call pr_print4(g, mj, 8, 6, "MS", 17, name(0), 30, name(1), 56, name(2))
-            Call pr_print1(g, mj, 8, 69, name(3))
+            Call pr_print4(g, pr_font, 8, 6, "MS", 17, name(0), 30, name(1), 56, name(2))
+            Call pr_print1(g, pr_font, 8, 69, name(3))
             For i = 0 To 3
                 ' The indexes give 41, 41, 42, 42, and only the two end columns are printed.
                 name(i) = num_out_f(resf(41 + i \ 2))
                 If i = 1 Or i = 2 Then name(i) = ""
             Next
-            Call pr_print3(g, mj, 9, 2, "fb", 14, name(0), 27, name(1))
-            Call pr_print2(g, mj, 9, 53, name(2), 66, name(3))
+            Call pr_print3(g, pr_font, 9, 2, "fb", 14, name(0), 27, name(1))
+            Call pr_print2(g, pr_font, 9, 53, name(2), 66, name(3))
             For i = 0 To 3
                 Call num_out_22(resf(26 + i), data1) ' 検定比
                 If data1 = "" Then data1 = " 0.00"
                 name(i) = "(" & data1 & ")"
             Next
-            Call pr_print5(g, mj, 10, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
+            Call pr_print5(g, pr_font, 10, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
         End If
         For i = 0 To 3
             ' MAX_DATF serves as an offset here, reading resf(13) to resf(16).
             name(i) = beam_182(t_to_kn(resf(MAX_DATF + i))) ' 応力
         Next
         If snow_case = 0 Then
-            Call pr_print3(g, mj, 11, 2, "QL", 11, name(0), 24, name(1))
+            Call pr_print3(g, pr_font, 11, 2, "QL", 11, name(0), 24, name(1))
         Else
-            Call pr_print3(g, mj, 11, 2, "QS", 11, name(0), 24, name(1))
+            Call pr_print3(g, pr_font, 11, 2, "QS", 11, name(0), 24, name(1))
         End If
-        Call pr_print2(g, mj, 11, 50, name(2), 63, name(3))
+        Call pr_print2(g, pr_font, 11, 50, name(2), 63, name(3))
         For i = 0 To 3
             Call num_out_22(resf(30 + i), data1)
             If data1 = "" Then data1 = " 0.00"
             name(i) = "(" & data1 & ")" ' 検定比
         Next
-        Call pr_print5(g, mj, 12, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
+        Call pr_print5(g, pr_font, 12, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
         If snow_case = 0 And dati(12) = 0 Then
             ' One value is printed in all four columns.
             name(0) = beam_182(datf1(16))
             For i = 1 To 3
                 name(i) = name(0)
             Next
-            Call pr_print3(g, mj, 13, 2, "QE", 11, name(0), 24, name(1))
-            Call pr_print2(g, mj, 13, 50, name(2), 63, name(3))
+            Call pr_print3(g, pr_font, 13, 2, "QE", 11, name(0), 24, name(1))
+            Call pr_print2(g, pr_font, 13, 50, name(2), 63, name(3))
             For i = 0 To 3
                 name(i) = beam_182(t_to_kn(resf(17 + i)))
             Next
-            Call pr_print3(g, mj, 13, 6, "QS", 17, name(0), 30, name(1))
-            Call pr_print2(g, mj, 13, 56, name(2), 69, name(3))
+            Call pr_print3(g, pr_font, 13, 6, "QS", 17, name(0), 30, name(1))
+            Call pr_print2(g, pr_font, 13, 56, name(2), 69, name(3))
             For i = 0 To 3
                 Call num_out_22(resf(34 + i), data1)
                 If data1 = "" Then data1 = " 0.00"
                 name(i) = "(" & data1 & ")"
             Next
-            Call pr_print5(g, mj, 14, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
+            Call pr_print5(g, pr_font, 14, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
         End If
 
         name(0) = "曲げ・せん断の合成応力の検定比"
@@ -444,7 +444,7 @@ Partial Public Class frmBeamS
         Call num_out_22(resf(RnOld), data1) ' 検定比
         If data1 = "" Then data1 = " 0.00"
         name(0) = name(0) & ", " & data1 & " (短期)"
-        Call pr_print1(g, mj, 15, 2, name(0))
+        Call pr_print1(g, pr_font, 15, 2, name(0))
 
         For i = 0 To 2
             name(i) = ""
@@ -474,7 +474,7 @@ Partial Public Class frmBeamS
                     Next j
                 Next i
             End If
-            Call pr_print1(g, mj, 16, 2, "幅厚比  端部： " & Trim(name(0)) & _
+            Call pr_print1(g, pr_font, 16, 2, "幅厚比  端部： " & Trim(name(0)) & _
                             ",  中央： " & Trim(name(1)))
         End If
 
@@ -495,7 +495,7 @@ Partial Public Class frmBeamS
         Else
             name(0) = name(0) & "  -"
         End If
-        Call pr_print1(g, mj, 17, 2, name(0))
+        Call pr_print1(g, pr_font, 17, 2, name(0))
 
         If snow_case = 0 Then
             name(0) = "保有耐力仕口部の検定"
@@ -511,7 +511,7 @@ Partial Public Class frmBeamS
                 If opt(0) >= 2 Then name(0) = name(0) & " 1.2"
                 name(0) = name(0) & "Mp = " & float_to_int_to_str(resf(58))
             End If
-            Call pr_print1(g, mj, 18, 2, name(0))
+            Call pr_print1(g, pr_font, 18, 2, name(0))
 
             name(0) = "保有耐力横補剛の検定"
             If dati(7) = 1 Then
@@ -544,7 +544,7 @@ Partial Public Class frmBeamS
             ElseIf opt(0) >= 4 Then
                 '今はない
             End If
-            Call pr_print1(g, mj, 19, 2, name(0))
+            Call pr_print1(g, pr_font, 19, 2, name(0))
             name(0) = "保有耐力接合部の検定"
             ' MAX_RESF and Dn serve as indexes: Mu is datf1(29) and Qu is datf1(30), the last
             ' element.
@@ -569,7 +569,7 @@ Partial Public Class frmBeamS
                 End If
                 name(0) = name(0) & float_to_int_to_str(resf(65))
             End If
-            Call pr_print1(g, mj, 20, 2, name(0))
+            Call pr_print1(g, pr_font, 20, 2, name(0))
         End If
 
         Call pr_box(g, 0, line_h, pr_xw * chrx, (pr_yw - 1) * line_h, 1)
@@ -591,7 +591,7 @@ Partial Public Class frmBeamS
                             j * chrx, 15 * line_h, 0, 1)
         Next i
 
-        mj.Dispose()
+        pr_font.Dispose()
     End Sub
     ' 絶対値を文字列に変換
     Private Function beam_182(ByVal w As Single) As String

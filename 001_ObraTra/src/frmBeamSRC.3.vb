@@ -10,7 +10,7 @@ Partial Public Class frmBeamSRC
     ''' fills cboTitle before show_dat selects an entry in it, and record 1 is loaded before
     ''' show_dat, show_res and set_stat draw it.
     ''' </summary>
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBeamSRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
         job_name = "梁の設計(SRC)"

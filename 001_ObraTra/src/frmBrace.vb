@@ -24,7 +24,7 @@ Public Class frmBrace
     Dim lblResf(5) As Label
     Dim LabelDatf(5) As Label
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBrace_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
 

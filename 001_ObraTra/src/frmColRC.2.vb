@@ -1,7 +1,7 @@
 Partial Public Class frmColRC
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmColRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim j As Int32
 

@@ -5,19 +5,19 @@ Partial Public Class frmColRC
                         Single, ByVal dati1() As Integer, ByVal dati2() As Integer, ByVal resf1() As _
                         Single, ByVal resf2() As Single, ByVal ud() As Integer, ByVal title As _
                         String, ByVal kei_mat() As Integer)
-        Dim s(5) As String, hb As Font
+        Dim s(5) As String, pr_font As Font
         Dim i As Integer, j As Integer, k As Single
         Dim ii As Integer, xname As String
         Dim zr_f(1, 3) As Single
 
-        hb = New Font(pr_font_name, pr_font_size1)
+        pr_font = New Font(pr_font_name, pr_font_size1)
 
         ' A non-zero snow_case switches the labels to short-term and skips the whole seismic
         ' block.
         If snow_case = 0 Then
-            pr_print1(g, hb, 0, 2, title)
+            pr_print1(g, pr_font, 0, 2, title)
         Else
-            pr_print1(g, hb, 0, 2, title & "（積雪時）")
+            pr_print1(g, pr_font, 0, 2, title & "（積雪時）")
         End If
 
         s(0) = "（ ｺﾝｸﾘｰﾄ：" & get_concrete_name(datf1(28), dati1(Dn))
@@ -42,7 +42,7 @@ Partial Public Class frmColRC
             xname = bar_m_c(5)
         End If
         s(2) = ", HOOP：" & xname & " ）"
-        pr_print1(g, hb, 0, 37, s(0) & s(1) & s(2))
+        pr_print1(g, pr_font, 0, 37, s(0) & s(1) & s(2))
 
         If dati1(15) = 0 Then
             ' Widths are multiplied by 10 and printed without decimals, so 60.0 prints as 600. X
@@ -52,9 +52,9 @@ Partial Public Class frmColRC
         Else
             s(0) = "D = " & Format(10.0 * datf1(1), "#####0")
         End If
-        pr_print2(g, hb, 1, 2, "部材断面", 16, s(0))
-        pr_print2(g, hb, 2, 20, "X方向", 36, "Y方向")
-        pr_print2(g, hb, 3, 17, "柱頭    柱脚", 33, "柱頭    柱脚")
+        pr_print2(g, pr_font, 1, 2, "部材断面", 16, s(0))
+        pr_print2(g, pr_font, 2, 20, "X方向", 36, "Y方向")
+        pr_print2(g, pr_font, 3, 17, "柱頭    柱脚", 33, "柱頭    柱脚")
 
         If bar_maru(3) = 0 Then
             xname = bar_d_c(dati1(12))
@@ -74,13 +74,13 @@ Partial Public Class frmColRC
             If ii < 10 Then s(2 + j) = " " & Format(ii, "0") Else s(2 + j) = Format(ii, "###")
             s(2 + j) = " " & s(2 + j) & "-" & xname
         Next
-        pr_print5(g, hb, 4, 2, "主筋", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+        pr_print5(g, pr_font, 4, 2, "主筋", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
 
         If snow_case = 0 Then
             num_out_42(resf1(40), s(0))
             num_out_42(resf2(40), s(1))
             ' pg is printed once per head/foot position and repeated for both directions.
-            pr_print5(g, hb, 5, 7, "pg(%)", 14, s(0), 22, s(1), 30, s(0), 38, s(1))
+            pr_print5(g, pr_font, 5, 7, "pg(%)", 14, s(0), 22, s(1), 30, s(0), 38, s(1))
         End If
 
         If dati1(13) > 10 Then
@@ -101,18 +101,18 @@ Partial Public Class frmColRC
                 s(2 + j) = ""
             End If
         Next
-        pr_print3(g, hb, 6, 2, "HOOP", 17, s(0), 33, s(1))
+        pr_print3(g, pr_font, 6, 2, "HOOP", 17, s(0), 33, s(1))
 
         If snow_case = 0 Then
-            pr_print3(g, hb, 7, 7, "pw(%)", 16, s(2), 32, s(3))
+            pr_print3(g, pr_font, 7, 7, "pw(%)", 16, s(2), 32, s(3))
         End If
 
         num_out_70(datf1(3), s(0))
         If snow_case = 0 Then
             ' The axial force has one value, repeated in the X and Y columns.
-            pr_print4(g, hb, 8, 2, "長期", 9, "NL", 14, s(0), 30, s(0))
+            pr_print4(g, pr_font, 8, 2, "長期", 9, "NL", 14, s(0), 30, s(0))
         Else
-            pr_print4(g, hb, 8, 2, "短期", 9, "NS", 14, s(0), 30, s(0))
+            pr_print4(g, pr_font, 8, 2, "短期", 9, "NS", 14, s(0), 30, s(0))
         End If
 
         For j = 0 To 1
@@ -124,9 +124,9 @@ Partial Public Class frmColRC
             s(2 + j) = xname
         Next
         If snow_case = 0 Then
-            pr_print5(g, hb, 9, 9, "ML", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print5(g, pr_font, 9, 9, "ML", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
         Else
-            pr_print5(g, hb, 9, 9, "MS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print5(g, pr_font, 9, 9, "MS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
         End If
 
         For j = 0 To 1
@@ -138,14 +138,14 @@ Partial Public Class frmColRC
             num_out_22(resf2(j * 16 + 6), xname)
             If xname <> "" Then s(2 + j) = "(" & xname & ")"
         Next
-        pr_print5(g, hb, 10, 1, "(検定比)", 15, s(0), 23, s(2), 31, s(1), 39, s(3))
+        pr_print5(g, pr_font, 10, 1, "(検定比)", 15, s(0), 23, s(2), 31, s(1), 39, s(3))
 
         If snow_case = 0 Then
             For j = 0 To 1
                 num_out_70(datf1(j * Dn + 4), xname)
                 s(j) = xname
             Next
-            pr_print4(g, hb, 11, 2, "短期", 9, "NE", 14, s(0), 30, s(1))
+            pr_print4(g, pr_font, 11, 2, "短期", 9, "NE", 14, s(0), 30, s(1))
 
             For j = 0 To 1
                 num_out_70(datf1(j * Dn + 6), xname)
@@ -153,7 +153,7 @@ Partial Public Class frmColRC
                 num_out_70(datf2(j * Dn + 6), xname)
                 s(2 + j) = xname
             Next
-            pr_print5(g, hb, 12, 9, "ME", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print5(g, pr_font, 12, 9, "ME", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
 
             For j = 0 To 1
                 num_out_70(t_to_kn(resf1(j * 16 + 2)), xname)
@@ -161,7 +161,7 @@ Partial Public Class frmColRC
                 num_out_70(t_to_kn(resf2(j * 16 + 2)), xname)
                 s(2 + j) = xname
             Next
-            pr_print5(g, hb, 13, 9, "MS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print5(g, pr_font, 13, 9, "MS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
 
             For j = 0 To 1
                 For i = 0 To 1
@@ -170,7 +170,7 @@ Partial Public Class frmColRC
                 Next i
                 If j = 0 Then xname = "NS+" Else xname = "NS-"
                 ' Dn doubles as a row number here, giving rows 14 and 15.
-                pr_print3(g, hb, Dn + j, 9, xname, 14, s(0), 30, s(1))
+                pr_print3(g, pr_font, Dn + j, 9, xname, 14, s(0), 30, s(1))
             Next
 
             If calc_opt1 = 1 Then
@@ -185,7 +185,7 @@ Partial Public Class frmColRC
                     s(j) = ""
                 Next
             End If
-            pr_print5(g, hb, 16, 9, "ME'", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print5(g, pr_font, 16, 9, "ME'", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
 
             For j = 0 To 1
                 For i = 0 To 1
@@ -197,7 +197,7 @@ Partial Public Class frmColRC
                     If xname <> "" Then s(2 + i) = "(" & xname & ")"
                 Next
                 If j = 0 Then xname = "(検定比) +" Else xname = "         -"
-                pr_print5(g, hb, 17 + j, 1, xname, 15, s(0), 23, s(2), 31, s(1), 39, s(3))
+                pr_print5(g, pr_font, 17 + j, 1, xname, 15, s(0), 23, s(2), 31, s(1), 39, s(3))
             Next
         End If
 
@@ -208,11 +208,11 @@ Partial Public Class frmColRC
             s(2 + j) = xname
         Next
         If snow_case = 0 Then
-            pr_print1(g, hb, 19, 2, "長期")
-            pr_print5(g, hb, 19, 9, "QL", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print1(g, pr_font, 19, 2, "長期")
+            pr_print5(g, pr_font, 19, 9, "QL", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
         Else
-            pr_print1(g, hb, 19, 2, "短期")
-            pr_print5(g, hb, 19, 9, "QS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
+            pr_print1(g, pr_font, 19, 2, "短期")
+            pr_print5(g, pr_font, 19, 9, "QS", 14, s(0), 22, s(2), 30, s(1), 38, s(3))
         End If
 
         For j = 0 To 1
@@ -221,20 +221,20 @@ Partial Public Class frmColRC
             num_out_22(resf2(j * 16 + 12), xname)
             s(2 + j) = "" : If xname <> "" Then s(2 + j) = "(" & xname & ")"
         Next
-        pr_print5(g, hb, 20, 1, "(検定比)", 15, s(0), 23, s(2), 31, s(1), 39, s(3))
+        pr_print5(g, pr_font, 20, 1, "(検定比)", 15, s(0), 23, s(2), 31, s(1), 39, s(3))
 
         If snow_case = 0 Then
             For j = 0 To 1
                 num_out_70(datf1(32 + j), xname)
                 s(j) = xname
             Next
-            pr_print4(g, hb, 21, 2, "短期", 9, "QE", 14, s(0), 30, s(1))
+            pr_print4(g, pr_font, 21, 2, "短期", 9, "QE", 14, s(0), 30, s(1))
 
             For j = 0 To 1
                 num_out_70(datf1(44 + j), xname)
                 s(j) = xname
             Next
-            pr_print3(g, hb, 22, 9, "QS", 14, s(0), 30, s(1))
+            pr_print3(g, pr_font, 22, 9, "QS", 14, s(0), 30, s(1))
 
             For j = 0 To 1
                 ' Offset 11 within each 16-value direction block of resf1: index 11 for X, 27 for
@@ -242,13 +242,13 @@ Partial Public Class frmColRC
                 num_out_70(t_to_kn(resf1(j * 16 + SnmaxOld)), xname)
                 s(j) = xname
             Next
-            pr_print3(g, hb, 23, 9, "QA", 14, s(0), 30, s(1))
+            pr_print3(g, pr_font, 23, 9, "QA", 14, s(0), 30, s(1))
 
             For j = 0 To 1
                 num_out_22(resf1(j * 16 + 13), xname)
                 s(j) = "" : If xname <> "" Then s(j) = "(" & xname & ")"
             Next
-            pr_print3(g, hb, 24, 1, "(検定比)", 15, s(0), 31, s(1))
+            pr_print3(g, pr_font, 24, 1, "(検定比)", 15, s(0), 31, s(1))
 
             For j = 0 To 1
                 ' The shear stress is shown only when it is above 0.001 and skip_tau is 0.
@@ -258,7 +258,7 @@ Partial Public Class frmColRC
                     s(j) = ""
                 End If
             Next
-            pr_print3(g, hb, 25, 9, "τa1", 16, s(0), 32, s(1))
+            pr_print3(g, pr_font, 25, 9, "τa1", 16, s(0), 32, s(1))
 
             k = 1
             For j = 0 To 1
@@ -269,13 +269,13 @@ Partial Public Class frmColRC
             ' pp advances k by reference and returns the new value, so every pp call moves down
             ' one row. With k = 1 the label lands on row 2, and the following pp on row 3. A bare
             ' k (as in the next print) stays on the row the last pp reached.
-            pr_print1(g, hb, pp(k), 48, "フェイス長")
-            pr_print2(g, hb, pp(k), 50, "X方向", 58, "柱頭：" & s(0))
+            pr_print1(g, pr_font, pp(k), 48, "フェイス長")
+            pr_print2(g, pr_font, pp(k), 50, "X方向", 58, "柱頭：" & s(0))
             ' This uses k rather than pp(k), so the column-foot value shares the row of the
             ' column-head value printed just before.
-            pr_print1(g, hb, k, 69, "  柱脚：" & s(2))
-            pr_print2(g, hb, pp(k), 50, "Y方向", 58, "柱頭：" & s(1))
-            pr_print1(g, hb, k, 69, "  柱脚：" & s(3))
+            pr_print1(g, pr_font, k, 69, "  柱脚：" & s(2))
+            pr_print2(g, pr_font, pp(k), 50, "Y方向", 58, "柱頭：" & s(1))
+            pr_print1(g, pr_font, k, 69, "  柱脚：" & s(3))
 
             For j = 0 To 1
                 ' Offset 11 within each Dn-sized direction block of datf1: index 11 for X, 25 for
@@ -285,8 +285,8 @@ Partial Public Class frmColRC
             ' Adding 1 without printing leaves one blank row between groups. Here k goes 4 → 5, so
             ' the next pp prints on row 6.
             k += 1.0
-            pr_print1(g, hb, pp(k), 48, "内のり高さ")
-            pr_print1(g, hb, pp(k), 50, "X方向：" & s(0) & "  Y方向：" & s(1))
+            pr_print1(g, pr_font, pp(k), 48, "内のり高さ")
+            pr_print1(g, pr_font, pp(k), 50, "X方向：" & s(0) & "  Y方向：" & s(1))
 
             For j = 0 To 1
                 num_out_70(t_to_kn(resf1(j * 16 + 15)), s(j))
@@ -326,21 +326,21 @@ Partial Public Class frmColRC
                 End If
             Next
             k += 1.0
-            pr_print1(g, hb, pp(k), 48, "終局曲げ耐力")
-            pr_print2(g, hb, pp(k), 50, "X方向", 58, "柱頭：" & s(0))
-            pr_print1(g, hb, pp(k), 58, "柱脚：" & s(1))
-            pr_print2(g, hb, pp(k), 50, "Y方向", 58, "柱頭：" & s(2))
-            pr_print1(g, hb, pp(k), 58, "柱脚：" & s(3))
+            pr_print1(g, pr_font, pp(k), 48, "終局曲げ耐力")
+            pr_print2(g, pr_font, pp(k), 50, "X方向", 58, "柱頭：" & s(0))
+            pr_print1(g, pr_font, pp(k), 58, "柱脚：" & s(1))
+            pr_print2(g, pr_font, pp(k), 50, "Y方向", 58, "柱頭：" & s(2))
+            pr_print1(g, pr_font, pp(k), 58, "柱脚：" & s(3))
 
             k += 1.0
-            pr_print1(g, hb, pp(k), 48, "地震時応力割増率")
+            pr_print1(g, pr_font, pp(k), 48, "地震時応力割増率")
             ' The arrays are reference types, so this write changes the caller's datf1 as well.
             ' Any factor below 0.99, such as an unset 0, prints and stays as 1.
             If datf1(40) < 0.99 Then datf1(40) = 1
             If datf1(41) < 0.99 Then datf1(41) = 1
             num_out_22(datf1(40), s(0))
             num_out_22(datf1(41), s(1))
-            pr_print1(g, hb, pp(k), 50, "X方向：" & s(0) & "  Y方向：" & s(1))
+            pr_print1(g, pr_font, pp(k), 50, "X方向：" & s(0) & "  Y方向：" & s(1))
 
             k += 1.0
             num_out_22(resf1(41), xname)
@@ -350,13 +350,13 @@ Partial Public Class frmColRC
             Else
                 s(0) = xname & " > 1/3"
             End If
-            pr_print1(g, hb, pp(k), 48, "最大圧縮応力度/Fc = " & Trim(s(0)))
+            pr_print1(g, pr_font, pp(k), 48, "最大圧縮応力度/Fc = " & Trim(s(0)))
 
             k += 1.0
             ' The heading is printed if either direction is requested. A direction's value line
             ' appears only when its ratio exceeds 0.00001.
             If dati1(20) > 0 Or dati1(21) > 0 Then
-                pr_print1(g, hb, pp(k), 48, "限界引張鉄筋比(%)")
+                pr_print1(g, pr_font, pp(k), 48, "限界引張鉄筋比(%)")
             End If
             If dati1(20) > 0 And resf1(34) > 0.00001 Then
                 num_out_22(CSng(100.0 * resf1(34)), s(0))
@@ -369,7 +369,7 @@ Partial Public Class frmColRC
                     s(0) &= " <"
                 End If
                 s(0) &= " pt ="
-                pr_print1(g, hb, pp(k), 50, "X方向：" & s(0) & s(1))
+                pr_print1(g, pr_font, pp(k), 50, "X方向：" & s(0) & s(1))
             End If
             If dati1(21) > 0 And resf1(35) > 0.00001 Then
                 num_out_22(CSng(100.0 * resf1(35)), s(0))
@@ -381,7 +381,7 @@ Partial Public Class frmColRC
                     s(0) &= " <"
                 End If
                 s(0) &= " pt ="
-                pr_print1(g, hb, pp(k), 50, "Y方向：" & s(0) & s(1))
+                pr_print1(g, pr_font, pp(k), 50, "Y方向：" & s(0) & s(1))
             End If
         End If
 
@@ -406,7 +406,7 @@ Partial Public Class frmColRC
         pr_line(g, 31 * chrx, 2 * line_h, 31 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 23 * chrx, 3 * line_h, 23 * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, 39 * chrx, 3 * line_h, 39 * chrx, (pr_yw - 1) * line_h, 0, 1)
-        hb.Dispose()
+        pr_font.Dispose()
 
     End Sub
 

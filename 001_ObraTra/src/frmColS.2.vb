@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmColS
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmColS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i, j As Integer
 
         job_name = "柱の設計(S)"
@@ -637,10 +637,10 @@ Partial Public Class frmColS
         Me.Close()
     End Sub
     Private Sub btnSection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSection.Click
-        Dim fes As frmSection
+        Dim frmSec As frmSection
         Dim i As Integer
 
-        fes = New frmSection
+        frmSec = New frmSection
         ' job_flg follows the same dati(0) codes as show_dat: 4, 5, and 3 for any other value.
         If dati(0) = 4 Then
             job_flg = 4
@@ -654,14 +654,14 @@ Partial Public Class frmColS
         For i = 0 To 4
             svf1(i) = datf2(i)
         Next
-        If fes.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If frmSec.ShowDialog() = Windows.Forms.DialogResult.OK Then
             For i = 0 To 4
                 datf2(i) = svf1(i)
             Next
             ' Only the data side is redrawn; the results are not recalculated here.
             show_dat()
         End If
-        fes.Dispose()
+        frmSec.Dispose()
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage

@@ -4,7 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class frmColSRC
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmColSRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         job_name = "柱の設計(SRC)"

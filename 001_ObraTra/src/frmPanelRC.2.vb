@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmPanelRC
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPanelRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
 
@@ -480,7 +480,7 @@ Partial Public Class frmPanelRC
 
     Private Sub preview_begin()
 
-        Dim ctx As New frmPreview
+        Dim frmPre As New frmPreview
 
         get_val()
         Dim ret_val As Integer
@@ -493,12 +493,12 @@ Partial Public Class frmPanelRC
 
         PrintDocument1.DocumentName = job_name
 
-        ctx.PrintPreviewControl1.Document = PrintDocument1
+        frmPre.PrintPreviewControl1.Document = PrintDocument1
 
-        If ctx.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If frmPre.ShowDialog() = Windows.Forms.DialogResult.OK Then
             print_begin()
         End If
-        ctx.Dispose()
+        frmPre.Dispose()
 
 
     End Sub

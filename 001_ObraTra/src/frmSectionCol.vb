@@ -10,7 +10,7 @@ Imports System.Windows.Forms
 Public Class frmSectionCol
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmSection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSectionCol_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim str1 As String
         ' A direction whose first value is 0.1 or less has no section. Its box is left empty and

@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class frmWallOpen
 	Inherits System.Windows.Forms.Form
     '******************************************
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWallOpen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         job_name = "壁の開口補強筋の計算"

@@ -1,7 +1,7 @@
 Partial Public Class frmWallRC
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWallRC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         job_name = "耐震壁の設計(RC)"

@@ -17,7 +17,7 @@ Partial Public Class frmBeamS
         Dim i As Single, w As Single, j As Single
         Dim shape() As Single = New Single(7) {}
         Dim buf(5) As String, h As String
-        Dim cc As Font = New Font(pr_font_name, pr_font_size1)
+        Dim pr_font As Font = New Font(pr_font_name, pr_font_size1)
         Dim row1 As Single, row2 As Single, row3 As Single, row4 As Single
         Dim row5 As Single
         row1 = 15
@@ -28,7 +28,7 @@ Partial Public Class frmBeamS
         row5 = row4 + 13
         buf(0) = Trim(title)
         If dati(15) > 0 Then buf(0) = buf(0) + "（片持梁）"
-        pr_print1(g, cc, 0, 2, buf(0))
+        pr_print1(g, pr_font, 0, 2, buf(0))
         For i = 0 To 1
             For w = 0 To 7
                 shape(w) = datf2(i, w)
@@ -56,18 +56,18 @@ Partial Public Class frmBeamS
             ' The bolt diameter is shown only when dati(10) is zero.
             If dati(10) = 0 Then buf(3) = "継手部のボルト径：" + blt_c(opt(4))
         End If
-        pr_print3(g, cc, 1, 1, "部材断面", _
+        pr_print3(g, pr_font, 1, 1, "部材断面", _
             row1 + 1, "端部  " + buf(0), 50, buf(2))
-        pr_print2(g, cc, 2, row1 + 1, "中央  " + buf(1), 50, buf(3))
-        pr_print5(g, cc, 3, row1 + 8, "端", row1 + 17, "左継手", row1 + 30, "中  央", _
+        pr_print2(g, pr_font, 2, row1 + 1, "中央  " + buf(1), 50, buf(3))
+        pr_print5(g, pr_font, 3, row1 + 8, "端", row1 + 17, "左継手", row1 + 30, "中  央", _
             row1 + 43, "右継手", row1 + 60, "端")
-        pr_print2(g, cc, 3, row1 + 4, l_name, row5 + 4, r_name)
+        pr_print2(g, pr_font, 3, row1 + 4, l_name, row5 + 4, r_name)
         For i = 0 To 4
             num_out_51(resf(51 + i), h)
             buf(i) = h
         Next i
-        pr_print4(g, cc, 4, 1, "Ze", row1 + 5, buf(0), row2 + 5, buf(1), row3 + 5, buf(2))
-        pr_print2(g, cc, 4, row4 + 5, buf(3), row5 + 5, buf(4))
+        pr_print4(g, pr_font, 4, 1, "Ze", row1 + 5, buf(0), row2 + 5, buf(1), row3 + 5, buf(2))
+        pr_print2(g, pr_font, 4, row4 + 5, buf(3), row5 + 5, buf(4))
         For i = 0 To 4
             If i <= 2 Then
                 ' Integer division maps columns 0 and 1 to datf1(3) and column 2 to datf1(4);
@@ -79,8 +79,8 @@ Partial Public Class frmBeamS
             num_out_32(datf1(3 + w), h)
             buf(i) = h
         Next i
-        pr_print4(g, cc, 5, 1, "lb", row1 + 6, buf(0), row2 + 6, buf(1), row3 + 6, buf(2))
-        pr_print2(g, cc, 5, row4 + 6, buf(3), row5 + 6, buf(4))
+        pr_print4(g, pr_font, 5, 1, "lb", row1 + 6, buf(0), row2 + 6, buf(1), row3 + 6, buf(2))
+        pr_print2(g, pr_font, 5, row4 + 6, buf(3), row5 + 6, buf(4))
         For i = 0 To 4
             buf(i) = beam_182(t_to_kn(resf(56 + i)))
             ' Long-term shear is printed only beside the four joint and end columns: resf(61),
@@ -91,8 +91,8 @@ Partial Public Class frmBeamS
                 buf(i) = buf(i) + beam_182(t_to_kn(resf(60 + i)))
             End If
         Next i
-        pr_print4(g, cc, 6, 1, "長期 M  Q", row1, buf(0), row2, buf(1), row3, buf(2))
-        pr_print2(g, cc, 6, row4, buf(3), row5, buf(4))
+        pr_print4(g, pr_font, 6, 1, "長期 M  Q", row1, buf(0), row2, buf(1), row3, buf(2))
+        pr_print2(g, pr_font, 6, row4, buf(3), row5, buf(4))
         ' i becomes the print row, starting at the long-term row 6. It is incremented before each
         ' print, so each direction fills three rows from row 7.
         i = 6
@@ -116,8 +116,8 @@ Partial Public Class frmBeamS
                 End If
             Next j
             i = i + 1
-            pr_print4(g, cc, i, 1, buf(5) + "  M (検定)", row1, buf(0), row2, buf(1), row3, buf(2))
-            pr_print2(g, cc, i, row4, buf(3), row5, buf(4))
+            pr_print4(g, pr_font, i, 1, buf(5) + "  M (検定)", row1, buf(0), row2, buf(1), row3, buf(2))
+            pr_print2(g, pr_font, i, row4, buf(3), row5, buf(4))
             ' Shears have four values, printed in the two left and two right columns with the
             ' centre left blank. For example, w = 1 gives resf(79..82) and ratios resf(14..17).
             For j = 0 To 3
@@ -127,15 +127,15 @@ Partial Public Class frmBeamS
                 End If
             Next j
             i = i + 1
-            pr_print3(g, cc, i, 6, "Q (検定)", row1, buf(0), row2, buf(1))
-            pr_print2(g, cc, i, row4, buf(2), row5, buf(3))
+            pr_print3(g, pr_font, i, 6, "Q (検定)", row1, buf(0), row2, buf(1))
+            pr_print2(g, pr_font, i, row4, buf(2), row5, buf(3))
             For j = 0 To 2
                 ' Three allowable bending stresses per direction, from resf(39..50), under the
                 ' end, centre and end columns.
                 buf(j) = num_out_f(resf(39 + 3 * w + j))
             Next j
             i = i + 1
-            pr_print4(g, cc, i, 6, "fb", row1 + 3, buf(0), row3 + 3, buf(1), row5 + 3, buf(2))
+            pr_print4(g, pr_font, i, 6, "fb", row1 + 3, buf(0), row3 + 3, buf(1), row5 + 3, buf(2))
         Next w
         ' ＢＯＸ
         pr_box(g, 0, line_h, pr_xw * chrx, (pr_yw - 1) * line_h, 1)
@@ -154,7 +154,7 @@ Partial Public Class frmBeamS
         pr_line(g, (row3 + 0.5) * chrx, 3 * line_h, (row3 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, (row4 + 0.5) * chrx, 3 * line_h, (row4 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
         pr_line(g, (row5 + 0.5) * chrx, 3 * line_h, (row5 + 0.5) * chrx, (pr_yw - 1) * line_h, 0, 1)
-        cc.Dispose()
+        pr_font.Dispose()
     End Sub
 
     Private Function beam_182(ByVal w As Single) As String

@@ -465,7 +465,7 @@ Partial Public Class frmBeamWRC
     Private Sub preview_begin()
 
         Dim i_res As Integer
-        Dim PVCFORMFLG As New frmPreview
+        Dim frmPre As New frmPreview
 
         Call get_val()
         i_res = beam_170(datf, dati, resf, opt, ud, title, kei_mat, current)
@@ -475,10 +475,10 @@ Partial Public Class frmBeamWRC
 
         PrintDocument1.DocumentName = job_name
 
-        PVCFORMFLG.PrintPreviewControl1.Document = PrintDocument1
+        frmPre.PrintPreviewControl1.Document = PrintDocument1
         ' OK in the preview goes on to the print dialog.
-        If PVCFORMFLG.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
-        PVCFORMFLG.Dispose()
+        If frmPre.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Call print_begin()
+        frmPre.Dispose()
 
     End Sub
 
