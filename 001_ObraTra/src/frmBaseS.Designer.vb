@@ -437,7 +437,7 @@ Partial Class frmBaseS
         Me.Label64.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label64.Location = New System.Drawing.Point(8, 232)
         Me.Label64.Name = "Label64"
-        Me.Label64.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.Label64.Size = New System.Drawing.Size(43, 14)
         Me.Label64.TabIndex = 63
         Me.Label64.Text = "負荷重"
         '
@@ -569,7 +569,7 @@ Partial Class frmBaseS
         Me.LabelShyukyoku2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelShyukyoku2.Location = New System.Drawing.Point(8, 216)
         Me.LabelShyukyoku2.Name = "LabelShyukyoku2"
-        Me.LabelShyukyoku2.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.LabelShyukyoku2.Size = New System.Drawing.Size(43, 14)
         Me.LabelShyukyoku2.TabIndex = 72
         Me.LabelShyukyoku2.Text = "終局時"
         '
@@ -581,7 +581,7 @@ Partial Class frmBaseS
         Me.LabelNd3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelNd3.Location = New System.Drawing.Point(56, 152)
         Me.LabelNd3.Name = "LabelNd3"
-        Me.LabelNd3.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelNd3.Size = New System.Drawing.Size(26, 14)
         Me.LabelNd3.TabIndex = 55
         Me.LabelNd3.Text = " Nd"
         '
@@ -593,7 +593,7 @@ Partial Class frmBaseS
         Me.LabelQa2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQa2.Location = New System.Drawing.Point(56, 128)
         Me.LabelQa2.Name = "LabelQa2"
-        Me.LabelQa2.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelQa2.Size = New System.Drawing.Size(26, 14)
         Me.LabelQa2.TabIndex = 50
         Me.LabelQa2.Text = " Qa"
         '
@@ -605,7 +605,7 @@ Partial Class frmBaseS
         Me.Label41.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label41.Location = New System.Drawing.Point(8, 168)
         Me.Label41.Name = "Label41"
-        Me.Label41.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.Label41.Size = New System.Drawing.Size(43, 14)
         Me.Label41.TabIndex = 71
         Me.Label41.Text = "正荷重"
         '
@@ -617,7 +617,7 @@ Partial Class frmBaseS
         Me.LabelShyukyoku1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelShyukyoku1.Location = New System.Drawing.Point(8, 152)
         Me.LabelShyukyoku1.Name = "LabelShyukyoku1"
-        Me.LabelShyukyoku1.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.LabelShyukyoku1.Size = New System.Drawing.Size(43, 14)
         Me.LabelShyukyoku1.TabIndex = 71
         Me.LabelShyukyoku1.Text = "終局時"
         '
@@ -629,7 +629,7 @@ Partial Class frmBaseS
         Me.LabelQd2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQd2.Location = New System.Drawing.Point(88, 128)
         Me.LabelQd2.Name = "LabelQd2"
-        Me.LabelQd2.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQd2.Size = New System.Drawing.Size(27, 14)
         Me.LabelQd2.TabIndex = 47
         Me.LabelQd2.Text = " QS"
         '
@@ -641,7 +641,7 @@ Partial Class frmBaseS
         Me.LabelMa2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMa2.Location = New System.Drawing.Point(56, 108)
         Me.LabelMa2.Name = "LabelMa2"
-        Me.LabelMa2.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelMa2.Size = New System.Drawing.Size(26, 14)
         Me.LabelMa2.TabIndex = 42
         Me.LabelMa2.Text = " Ma"
         '
@@ -653,7 +653,7 @@ Partial Class frmBaseS
         Me.Label27.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label27.Location = New System.Drawing.Point(88, 236)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(27, Sn)
+        Me.Label27.Size = New System.Drawing.Size(27, 14)
         Me.Label27.TabIndex = 6
         Me.Label27.Text = " Md"
         '
@@ -665,7 +665,7 @@ Partial Class frmBaseS
         Me.LabelMa4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMa4.Location = New System.Drawing.Point(56, 236)
         Me.LabelMa4.Name = "LabelMa4"
-        Me.LabelMa4.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelMa4.Size = New System.Drawing.Size(27, 14)
         Me.LabelMa4.TabIndex = 4
         Me.LabelMa4.Text = " Mu"
         '
@@ -699,7 +699,7 @@ Partial Class frmBaseS
         Me.LabelQa3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQa3.Location = New System.Drawing.Point(56, 192)
         Me.LabelQa3.Name = "LabelQa3"
-        Me.LabelQa3.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQa3.Size = New System.Drawing.Size(27, 14)
         Me.LabelQa3.TabIndex = 5
         Me.LabelQa3.Text = " Qu"
         '
@@ -767,7 +767,7 @@ Partial Class frmBaseS
         Me.Label37.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label37.Location = New System.Drawing.Point(8, 40)
         Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.Label37.Size = New System.Drawing.Size(43, 14)
         Me.Label37.TabIndex = 0
         Me.Label37.Text = "正荷重"
         '
@@ -779,7 +779,7 @@ Partial Class frmBaseS
         Me.LabelTanki1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelTanki1.Location = New System.Drawing.Point(8, 24)
         Me.LabelTanki1.Name = "LabelTanki1"
-        Me.LabelTanki1.Size = New System.Drawing.Size(31, Sn)
+        Me.LabelTanki1.Size = New System.Drawing.Size(31, 14)
         Me.LabelTanki1.TabIndex = 0
         Me.LabelTanki1.Text = "短期"
         '
@@ -791,7 +791,7 @@ Partial Class frmBaseS
         Me.LabelMd3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMd3.Location = New System.Drawing.Point(88, 172)
         Me.LabelMd3.Name = "LabelMd3"
-        Me.LabelMd3.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelMd3.Size = New System.Drawing.Size(27, 14)
         Me.LabelMd3.TabIndex = 3
         Me.LabelMd3.Text = " Md"
         '
@@ -803,7 +803,7 @@ Partial Class frmBaseS
         Me.Label40.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label40.Location = New System.Drawing.Point(8, 104)
         Me.Label40.Name = "Label40"
-        Me.Label40.Size = New System.Drawing.Size(MAX_RESF, Sn)
+        Me.Label40.Size = New System.Drawing.Size(43, 14)
         Me.Label40.TabIndex = 63
         Me.Label40.Text = "負荷重"
         '
@@ -815,7 +815,7 @@ Partial Class frmBaseS
         Me.LabelTanki2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelTanki2.Location = New System.Drawing.Point(8, 88)
         Me.LabelTanki2.Name = "LabelTanki2"
-        Me.LabelTanki2.Size = New System.Drawing.Size(31, Sn)
+        Me.LabelTanki2.Size = New System.Drawing.Size(31, 14)
         Me.LabelTanki2.TabIndex = 63
         Me.LabelTanki2.Text = "短期"
         '
@@ -827,7 +827,7 @@ Partial Class frmBaseS
         Me.LabelQd4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQd4.Location = New System.Drawing.Point(88, 256)
         Me.LabelQd4.Name = "LabelQd4"
-        Me.LabelQd4.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQd4.Size = New System.Drawing.Size(27, 14)
         Me.LabelQd4.TabIndex = 10
         Me.LabelQd4.Text = " Qd"
         '
@@ -857,10 +857,10 @@ Partial Class frmBaseS
         '
         Me.lblResf3.BackColor = System.Drawing.Color.White
         Me.lblResf3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf3.Location = New System.Drawing.Point(124, Dn)
+        Me.lblResf3.Location = New System.Drawing.Point(124, 64)
         Me.lblResf3.Name = "lblResf3"
         Me.lblResf3.Size = New System.Drawing.Size(52, 16)
-        Me.lblResf3.TabIndex = Sn
+        Me.lblResf3.TabIndex = 14
         Me.lblResf3.Text = "3"
         Me.lblResf3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -870,9 +870,9 @@ Partial Class frmBaseS
         Me.LabelQa1.BackColor = System.Drawing.Color.Transparent
         Me.LabelQa1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelQa1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelQa1.Location = New System.Drawing.Point(56, Dn)
+        Me.LabelQa1.Location = New System.Drawing.Point(56, 64)
         Me.LabelQa1.Name = "LabelQa1"
-        Me.LabelQa1.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelQa1.Size = New System.Drawing.Size(26, 14)
         Me.LabelQa1.TabIndex = 21
         Me.LabelQa1.Text = " Qa"
         '
@@ -884,7 +884,7 @@ Partial Class frmBaseS
         Me.LabelMa1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMa1.Location = New System.Drawing.Point(56, 44)
         Me.LabelMa1.Name = "LabelMa1"
-        Me.LabelMa1.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelMa1.Size = New System.Drawing.Size(26, 14)
         Me.LabelMa1.TabIndex = 11
         Me.LabelMa1.Text = " Ma"
         '
@@ -896,7 +896,7 @@ Partial Class frmBaseS
         Me.LabelQa4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQa4.Location = New System.Drawing.Point(56, 256)
         Me.LabelQa4.Name = "LabelQa4"
-        Me.LabelQa4.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQa4.Size = New System.Drawing.Size(27, 14)
         Me.LabelQa4.TabIndex = 65
         Me.LabelQa4.Text = " Qu"
         '
@@ -937,7 +937,7 @@ Partial Class frmBaseS
         '
         Me.lblResf4.BackColor = System.Drawing.Color.White
         Me.lblResf4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf4.Location = New System.Drawing.Point(180, Dn)
+        Me.lblResf4.Location = New System.Drawing.Point(180, 64)
         Me.lblResf4.Name = "lblResf4"
         Me.lblResf4.Size = New System.Drawing.Size(40, 16)
         Me.lblResf4.TabIndex = 17
@@ -1040,7 +1040,7 @@ Partial Class frmBaseS
         Me.LabelNd1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelNd1.Location = New System.Drawing.Point(56, 24)
         Me.LabelNd1.Name = "LabelNd1"
-        Me.LabelNd1.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelNd1.Size = New System.Drawing.Size(26, 14)
         Me.LabelNd1.TabIndex = 8
         Me.LabelNd1.Text = " NS"
         '
@@ -1052,7 +1052,7 @@ Partial Class frmBaseS
         Me.LabelMd1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMd1.Location = New System.Drawing.Point(88, 44)
         Me.LabelMd1.Name = "LabelMd1"
-        Me.LabelMd1.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelMd1.Size = New System.Drawing.Size(27, 14)
         Me.LabelMd1.TabIndex = 16
         Me.LabelMd1.Text = " MS"
         '
@@ -1062,9 +1062,9 @@ Partial Class frmBaseS
         Me.LabelQd1.BackColor = System.Drawing.Color.Transparent
         Me.LabelQd1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelQd1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelQd1.Location = New System.Drawing.Point(88, Dn)
+        Me.LabelQd1.Location = New System.Drawing.Point(88, 64)
         Me.LabelQd1.Name = "LabelQd1"
-        Me.LabelQd1.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQd1.Size = New System.Drawing.Size(27, 14)
         Me.LabelQd1.TabIndex = 24
         Me.LabelQd1.Text = " QS"
         '
@@ -1098,7 +1098,7 @@ Partial Class frmBaseS
         Me.LabelNd2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelNd2.Location = New System.Drawing.Point(56, 88)
         Me.LabelNd2.Name = "LabelNd2"
-        Me.LabelNd2.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelNd2.Size = New System.Drawing.Size(26, 14)
         Me.LabelNd2.TabIndex = 34
         Me.LabelNd2.Text = " NS"
         '
@@ -1110,7 +1110,7 @@ Partial Class frmBaseS
         Me.LabelMd2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMd2.Location = New System.Drawing.Point(88, 108)
         Me.LabelMd2.Name = "LabelMd2"
-        Me.LabelMd2.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelMd2.Size = New System.Drawing.Size(27, 14)
         Me.LabelMd2.TabIndex = 37
         Me.LabelMd2.Text = " MS"
         '
@@ -1121,7 +1121,7 @@ Partial Class frmBaseS
         Me.lblResf12.Location = New System.Drawing.Point(284, 44)
         Me.lblResf12.Name = "lblResf12"
         Me.lblResf12.Size = New System.Drawing.Size(40, 16)
-        Me.lblResf12.TabIndex = MAX_DATF
+        Me.lblResf12.TabIndex = 35
         Me.lblResf12.Text = "12"
         Me.lblResf12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1129,7 +1129,7 @@ Partial Class frmBaseS
         '
         Me.lblResf14.BackColor = System.Drawing.Color.White
         Me.lblResf14.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf14.Location = New System.Drawing.Point(284, Dn)
+        Me.lblResf14.Location = New System.Drawing.Point(284, 64)
         Me.lblResf14.Name = "lblResf14"
         Me.lblResf14.Size = New System.Drawing.Size(40, 16)
         Me.lblResf14.TabIndex = 36
@@ -1140,7 +1140,7 @@ Partial Class frmBaseS
         '
         Me.lblResf13.BackColor = System.Drawing.Color.White
         Me.lblResf13.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf13.Location = New System.Drawing.Point(228, Dn)
+        Me.lblResf13.Location = New System.Drawing.Point(228, 64)
         Me.lblResf13.Name = "lblResf13"
         Me.lblResf13.Size = New System.Drawing.Size(52, 16)
         Me.lblResf13.TabIndex = 38
@@ -1176,7 +1176,7 @@ Partial Class frmBaseS
         Me.lblResf16.Location = New System.Drawing.Point(228, 108)
         Me.lblResf16.Name = "lblResf16"
         Me.lblResf16.Size = New System.Drawing.Size(52, 16)
-        Me.lblResf16.TabIndex = MAX_RESF
+        Me.lblResf16.TabIndex = 43
         Me.lblResf16.Text = "16"
         Me.lblResf16.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1232,7 +1232,7 @@ Partial Class frmBaseS
         Me.LabelMa3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMa3.Location = New System.Drawing.Point(56, 172)
         Me.LabelMa3.Name = "LabelMa3"
-        Me.LabelMa3.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelMa3.Size = New System.Drawing.Size(27, 14)
         Me.LabelMa3.TabIndex = 60
         Me.LabelMa3.Text = " Mu"
         '
@@ -1266,7 +1266,7 @@ Partial Class frmBaseS
         Me.LabelQd3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQd3.Location = New System.Drawing.Point(88, 192)
         Me.LabelQd3.Name = "LabelQd3"
-        Me.LabelQd3.Size = New System.Drawing.Size(27, Sn)
+        Me.LabelQd3.Size = New System.Drawing.Size(27, 14)
         Me.LabelQd3.TabIndex = 66
         Me.LabelQd3.Text = " Qd"
         '
@@ -1300,7 +1300,7 @@ Partial Class frmBaseS
         Me.LabelNd4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelNd4.Location = New System.Drawing.Point(56, 216)
         Me.LabelNd4.Name = "LabelNd4"
-        Me.LabelNd4.Size = New System.Drawing.Size(26, Sn)
+        Me.LabelNd4.Size = New System.Drawing.Size(26, 14)
         Me.LabelNd4.TabIndex = 69
         Me.LabelNd4.Text = " Nd"
         '
@@ -1374,7 +1374,7 @@ Partial Class frmBaseS
         Me.Label63.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label63.Location = New System.Drawing.Point(156, 408)
         Me.Label63.Name = "Label63"
-        Me.Label63.Size = New System.Drawing.Size(49, Sn)
+        Me.Label63.Size = New System.Drawing.Size(49, 14)
         Me.Label63.TabIndex = 103
         Me.Label63.Text = "α・Mp ="
         '
@@ -1393,7 +1393,7 @@ Partial Class frmBaseS
         Me.Label62.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label62.Location = New System.Drawing.Point(156, 428)
         Me.Label62.Name = "Label62"
-        Me.Label62.Size = New System.Drawing.Size(49, Sn)
+        Me.Label62.Size = New System.Drawing.Size(49, 14)
         Me.Label62.TabIndex = 102
         Me.Label62.Text = "α・Mp ="
         '
@@ -1412,9 +1412,9 @@ Partial Class frmBaseS
         '
         Me.Label61.AutoSize = True
         Me.Label61.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label61.Location = New System.Drawing.Point(Dn, 408)
+        Me.Label61.Location = New System.Drawing.Point(64, 408)
         Me.Label61.Name = "Label61"
-        Me.Label61.Size = New System.Drawing.Size(36, Sn)
+        Me.Label61.Size = New System.Drawing.Size(36, 14)
         Me.Label61.TabIndex = 101
         Me.Label61.Text = "Mu ="
         '
@@ -1671,7 +1671,7 @@ Partial Class frmBaseS
         Me.Label7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.Location = New System.Drawing.Point(16, 236)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(22, Sn)
+        Me.Label7.Size = New System.Drawing.Size(22, 14)
         Me.Label7.TabIndex = 96
         Me.Label7.Text = "NE"
         '
@@ -1725,8 +1725,8 @@ Partial Class frmBaseS
         Me.Label33.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.Location = New System.Drawing.Point(126, 432)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(27, Sn)
-        Me.Label33.TabIndex = Dn
+        Me.Label33.Size = New System.Drawing.Size(27, 14)
+        Me.Label33.TabIndex = 64
         Me.Label33.Text = "α ="
         '
         'Label55
@@ -1735,7 +1735,7 @@ Partial Class frmBaseS
         Me.Label55.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label55.Location = New System.Drawing.Point(126, 368)
         Me.Label55.Name = "Label55"
-        Me.Label55.Size = New System.Drawing.Size(26, Sn)
+        Me.Label55.Size = New System.Drawing.Size(26, 14)
         Me.Label55.TabIndex = 90
         Me.Label55.Text = "γ ="
         '
@@ -1745,7 +1745,7 @@ Partial Class frmBaseS
         Me.Label32.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label32.Location = New System.Drawing.Point(126, 412)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(27, Sn)
+        Me.Label32.Size = New System.Drawing.Size(27, 14)
         Me.Label32.TabIndex = 63
         Me.Label32.Text = "α ="
         '
@@ -1774,7 +1774,7 @@ Partial Class frmBaseS
         Me.Label53.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label53.Location = New System.Drawing.Point(126, 348)
         Me.Label53.Name = "Label53"
-        Me.Label53.Size = New System.Drawing.Size(26, Sn)
+        Me.Label53.Size = New System.Drawing.Size(26, 14)
         Me.Label53.TabIndex = 86
         Me.Label53.Text = "γ ="
         '
@@ -1902,7 +1902,7 @@ Partial Class frmBaseS
         Me.LabelDatf10.Location = New System.Drawing.Point(232, 104)
         Me.LabelDatf10.Name = "LabelDatf10"
         Me.LabelDatf10.Size = New System.Drawing.Size(44, 16)
-        Me.LabelDatf10.TabIndex = MAX_DATF
+        Me.LabelDatf10.TabIndex = 35
         Me.LabelDatf10.Text = "Datf10"
         Me.LabelDatf10.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1962,7 +1962,7 @@ Partial Class frmBaseS
         Me.Label48.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label48.Location = New System.Drawing.Point(16, 284)
         Me.Label48.Name = "Label48"
-        Me.Label48.Size = New System.Drawing.Size(23, Sn)
+        Me.Label48.Size = New System.Drawing.Size(23, 14)
         Me.Label48.TabIndex = 77
         Me.Label48.Text = "QE"
         '
@@ -1982,7 +1982,7 @@ Partial Class frmBaseS
         Me.Label47.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label47.Location = New System.Drawing.Point(16, 268)
         Me.Label47.Name = "Label47"
-        Me.Label47.Size = New System.Drawing.Size(30, Sn)
+        Me.Label47.Size = New System.Drawing.Size(30, 14)
         Me.Label47.TabIndex = 76
         Me.Label47.Text = "ME ’"
         '
@@ -1993,7 +1993,7 @@ Partial Class frmBaseS
         Me.Label5.Location = New System.Drawing.Point(48, 254)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(33, 12)
-        Me.Label5.TabIndex = Rn
+        Me.Label5.TabIndex = 59
         Me.Label5.Text = "kN･m"
         '
         'Label46
@@ -2002,7 +2002,7 @@ Partial Class frmBaseS
         Me.Label46.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label46.Location = New System.Drawing.Point(16, 252)
         Me.Label46.Name = "Label46"
-        Me.Label46.Size = New System.Drawing.Size(23, Sn)
+        Me.Label46.Size = New System.Drawing.Size(23, 14)
         Me.Label46.TabIndex = 75
         Me.Label46.Text = "ME"
         '
@@ -2012,7 +2012,7 @@ Partial Class frmBaseS
         Me.Label45.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label45.Location = New System.Drawing.Point(16, 220)
         Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(22, Sn)
+        Me.Label45.Size = New System.Drawing.Size(22, 14)
         Me.Label45.TabIndex = 74
         Me.Label45.Text = "QL"
         '
@@ -2022,7 +2022,7 @@ Partial Class frmBaseS
         Me.Label44.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label44.Location = New System.Drawing.Point(16, 204)
         Me.Label44.Name = "Label44"
-        Me.Label44.Size = New System.Drawing.Size(22, Sn)
+        Me.Label44.Size = New System.Drawing.Size(22, 14)
         Me.Label44.TabIndex = 73
         Me.Label44.Text = "ML"
         '
@@ -2043,7 +2043,7 @@ Partial Class frmBaseS
         Me.Label43.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label43.Location = New System.Drawing.Point(16, 188)
         Me.Label43.Name = "Label43"
-        Me.Label43.Size = New System.Drawing.Size(21, Sn)
+        Me.Label43.Size = New System.Drawing.Size(21, 14)
         Me.Label43.TabIndex = 71
         Me.Label43.Text = "NL"
         '
@@ -2063,7 +2063,7 @@ Partial Class frmBaseS
         Me.LabelDatf24.Location = New System.Drawing.Point(144, 268)
         Me.LabelDatf24.Name = "LabelDatf24"
         Me.LabelDatf24.Size = New System.Drawing.Size(44, 16)
-        Me.LabelDatf24.TabIndex = Sn
+        Me.LabelDatf24.TabIndex = 14
         Me.LabelDatf24.Text = "Datf24"
         Me.LabelDatf24.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2121,7 +2121,7 @@ Partial Class frmBaseS
         Me.Label20.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.Location = New System.Drawing.Point(16, 104)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(37, Sn)
+        Me.Label20.Size = New System.Drawing.Size(37, 14)
         Me.Label20.TabIndex = 13
         Me.Label20.Text = "Nmax"
         '
@@ -2131,7 +2131,7 @@ Partial Class frmBaseS
         Me.Label19.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.Location = New System.Drawing.Point(16, 120)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(34, Sn)
+        Me.Label19.Size = New System.Drawing.Size(34, 14)
         Me.Label19.TabIndex = 7
         Me.Label19.Text = "Nmin"
         '
@@ -2151,7 +2151,7 @@ Partial Class frmBaseS
         Me.Label16.Location = New System.Drawing.Point(48, 206)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(33, 12)
-        Me.Label16.TabIndex = MAX_RESF
+        Me.Label16.TabIndex = 43
         Me.Label16.Text = "kN･m"
         '
         'Label17
@@ -2259,7 +2259,7 @@ Partial Class frmBaseS
         Me.Label26.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label26.Location = New System.Drawing.Point(16, 136)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(38, Sn)
+        Me.Label26.Size = New System.Drawing.Size(38, 14)
         Me.Label26.TabIndex = 15
         Me.Label26.Text = "Mmax"
         '
@@ -2355,9 +2355,9 @@ Partial Class frmBaseS
         '
         Me.Label60.AutoSize = True
         Me.Label60.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label60.Location = New System.Drawing.Point(Dn, 428)
+        Me.Label60.Location = New System.Drawing.Point(64, 428)
         Me.Label60.Name = "Label60"
-        Me.Label60.Size = New System.Drawing.Size(36, Sn)
+        Me.Label60.Size = New System.Drawing.Size(36, 14)
         Me.Label60.TabIndex = 100
         Me.Label60.Text = "Mu ="
         '

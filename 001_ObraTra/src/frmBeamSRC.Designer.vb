@@ -259,7 +259,7 @@ Partial Class frmBeamSRC
         Me.btnPrint.Image = CType(resources.GetObject("btnPrint.Image"), System.Drawing.Image)
         Me.btnPrint.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPrint.Name = "btnPrint"
-        Me.btnPrint.Size = New System.Drawing.Size(OptMax, 22)
+        Me.btnPrint.Size = New System.Drawing.Size(23, 22)
         Me.btnPrint.Text = "ToolStripButton1"
         '
         'btnPreview
@@ -268,7 +268,7 @@ Partial Class frmBeamSRC
         Me.btnPreview.Image = CType(resources.GetObject("btnPreview.Image"), System.Drawing.Image)
         Me.btnPreview.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPreview.Name = "btnPreview"
-        Me.btnPreview.Size = New System.Drawing.Size(OptMax, 22)
+        Me.btnPreview.Size = New System.Drawing.Size(23, 22)
         Me.btnPreview.Text = "ToolStripButton2"
         '
         'ToolStripSeparator1
@@ -321,7 +321,7 @@ Partial Class frmBeamSRC
         Me.LabelCurData.Location = New System.Drawing.Point(632, 40)
         Me.LabelCurData.Name = "LabelCurData"
         Me.LabelCurData.Size = New System.Drawing.Size(64, 16)
-        Me.LabelCurData.TabIndex = Dn1maxOld
+        Me.LabelCurData.TabIndex = 29
         Me.LabelCurData.Text = "-"
         '
         'Label39
@@ -438,7 +438,7 @@ Partial Class frmBeamSRC
         'Label44
         '
         Me.Label44.AutoSize = True
-        Me.Label44.Location = New System.Drawing.Point(Dn1, 382)
+        Me.Label44.Location = New System.Drawing.Point(10, 382)
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(101, 12)
         Me.Label44.TabIndex = 92
@@ -456,7 +456,7 @@ Partial Class frmBeamSRC
         'lblDatSpan
         '
         Me.lblDatSpan.AutoSize = True
-        Me.lblDatSpan.Location = New System.Drawing.Point(Dn1, 362)
+        Me.lblDatSpan.Location = New System.Drawing.Point(10, 362)
         Me.lblDatSpan.Name = "lblDatSpan"
         Me.lblDatSpan.Size = New System.Drawing.Size(41, 12)
         Me.lblDatSpan.TabIndex = 42
@@ -476,7 +476,7 @@ Partial Class frmBeamSRC
         Me.Label49.AutoSize = True
         Me.Label49.Location = New System.Drawing.Point(190, 342)
         Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label49.Size = New System.Drawing.Size(29, 12)
         Me.Label49.TabIndex = 89
         Me.Label49.Text = "右端"
         '
@@ -494,7 +494,7 @@ Partial Class frmBeamSRC
         Me.Label48.AutoSize = True
         Me.Label48.Location = New System.Drawing.Point(102, 342)
         Me.Label48.Name = "Label48"
-        Me.Label48.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label48.Size = New System.Drawing.Size(29, 12)
         Me.Label48.TabIndex = 87
         Me.Label48.Text = "左端"
         '
@@ -511,7 +511,7 @@ Partial Class frmBeamSRC
         'Label46
         '
         Me.Label46.AutoSize = True
-        Me.Label46.Location = New System.Drawing.Point(Dn1, 342)
+        Me.Label46.Location = New System.Drawing.Point(10, 342)
         Me.Label46.Name = "Label46"
         Me.Label46.Size = New System.Drawing.Size(65, 12)
         Me.Label46.TabIndex = 85
@@ -531,7 +531,7 @@ Partial Class frmBeamSRC
         Me.Label36.AutoSize = True
         Me.Label36.Location = New System.Drawing.Point(64, 320)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label36.Size = New System.Drawing.Size(29, 12)
         Me.Label36.TabIndex = 83
         Me.Label36.Text = "中央"
         '
@@ -549,7 +549,7 @@ Partial Class frmBeamSRC
         Me.Label24.AutoSize = True
         Me.Label24.Location = New System.Drawing.Point(64, 302)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label24.Size = New System.Drawing.Size(29, 12)
         Me.Label24.TabIndex = 81
         Me.Label24.Text = "端部"
         '
@@ -577,8 +577,8 @@ Partial Class frmBeamSRC
         Me.Label14.AutoSize = True
         Me.Label14.Location = New System.Drawing.Point(8, 172)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(Dn1maxOld, 12)
-        Me.Label14.TabIndex = Dn1max
+        Me.Label14.Size = New System.Drawing.Size(29, 12)
+        Me.Label14.TabIndex = 48
         Me.Label14.Text = "主筋"
         '
         'cboBar1
@@ -671,7 +671,7 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf1.Location = New System.Drawing.Point(100, Dn1max)
+        Me.LabelDatf1.Location = New System.Drawing.Point(100, 48)
         Me.LabelDatf1.Name = "LabelDatf1"
         Me.LabelDatf1.Size = New System.Drawing.Size(60, 16)
         Me.LabelDatf1.TabIndex = 13
@@ -733,7 +733,7 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf2.Location = New System.Drawing.Point(184, Rn)
+        Me.LabelDatf2.Location = New System.Drawing.Point(184, 28)
         Me.LabelDatf2.Name = "LabelDatf2"
         Me.LabelDatf2.Size = New System.Drawing.Size(60, 16)
         Me.LabelDatf2.TabIndex = 9
@@ -805,7 +805,7 @@ Partial Class frmBeamSRC
         Me.Label20.AutoSize = True
         Me.Label20.Location = New System.Drawing.Point(100, 248)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(MAX_RESF, 12)
+        Me.Label20.Size = New System.Drawing.Size(67, 12)
         Me.Label20.TabIndex = 71
         Me.Label20.Text = "本数 - 間隔"
         '
@@ -833,7 +833,7 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf3.Location = New System.Drawing.Point(184, Dn1max)
+        Me.LabelDatf3.Location = New System.Drawing.Point(184, 48)
         Me.LabelDatf3.Name = "LabelDatf3"
         Me.LabelDatf3.Size = New System.Drawing.Size(60, 16)
         Me.LabelDatf3.TabIndex = 14
@@ -867,7 +867,7 @@ Partial Class frmBeamSRC
         Me.Label11.ForeColor = System.Drawing.Color.Gray
         Me.Label11.Location = New System.Drawing.Point(172, 248)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(OptMax, 12)
+        Me.Label11.Size = New System.Drawing.Size(23, 12)
         Me.Label11.TabIndex = 72
         Me.Label11.Text = "mm"
         '
@@ -877,7 +877,7 @@ Partial Class frmBeamSRC
         Me.Label4.ForeColor = System.Drawing.Color.Gray
         Me.Label4.Location = New System.Drawing.Point(64, 30)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(OptMax, 12)
+        Me.Label4.Size = New System.Drawing.Size(23, 12)
         Me.Label4.TabIndex = 7
         Me.Label4.Text = "mm"
         '
@@ -898,7 +898,7 @@ Partial Class frmBeamSRC
         Me.Label9.Location = New System.Drawing.Point(62, 90)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(33, 12)
-        Me.Label9.TabIndex = OptMax
+        Me.Label9.TabIndex = 23
         Me.Label9.Text = "kN･m"
         '
         'Label5
@@ -907,7 +907,7 @@ Partial Class frmBeamSRC
         Me.Label5.ForeColor = System.Drawing.Color.Gray
         Me.Label5.Location = New System.Drawing.Point(64, 50)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(OptMax, 12)
+        Me.Label5.Size = New System.Drawing.Size(23, 12)
         Me.Label5.TabIndex = 12
         Me.Label5.Text = "mm"
         '
@@ -918,7 +918,7 @@ Partial Class frmBeamSRC
         Me.Label8.Location = New System.Drawing.Point(62, 110)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(19, 12)
-        Me.Label8.TabIndex = Rn
+        Me.Label8.TabIndex = 28
         Me.Label8.Text = "kN"
         '
         'Label7
@@ -954,7 +954,7 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf0.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf0.Location = New System.Drawing.Point(100, Rn)
+        Me.LabelDatf0.Location = New System.Drawing.Point(100, 28)
         Me.LabelDatf0.Name = "LabelDatf0"
         Me.LabelDatf0.Size = New System.Drawing.Size(60, 16)
         Me.LabelDatf0.TabIndex = 8
@@ -1006,10 +1006,10 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf4.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf4.Location = New System.Drawing.Point(264, Rn)
+        Me.LabelDatf4.Location = New System.Drawing.Point(264, 28)
         Me.LabelDatf4.Name = "LabelDatf4"
         Me.LabelDatf4.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf4.TabIndex = Dn1
+        Me.LabelDatf4.TabIndex = 10
         Me.LabelDatf4.Text = "Datf4"
         Me.LabelDatf4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1017,7 +1017,7 @@ Partial Class frmBeamSRC
         '
         Me.LabelDatf5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf5.Location = New System.Drawing.Point(264, Dn1max)
+        Me.LabelDatf5.Location = New System.Drawing.Point(264, 48)
         Me.LabelDatf5.Name = "LabelDatf5"
         Me.LabelDatf5.Size = New System.Drawing.Size(60, 16)
         Me.LabelDatf5.TabIndex = 15
@@ -1052,7 +1052,7 @@ Partial Class frmBeamSRC
         Me.txtDati13.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
         Me.txtDati13.Name = "txtDati13"
         Me.txtDati13.Size = New System.Drawing.Size(36, 22)
-        Me.txtDati13.TabIndex = MAX_RESF
+        Me.txtDati13.TabIndex = 67
         Me.txtDati13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label31
@@ -1089,7 +1089,7 @@ Partial Class frmBeamSRC
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(8, 30)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label28.Size = New System.Drawing.Size(29, 12)
         Me.Label28.TabIndex = 5
         Me.Label28.Text = "断面"
         '
@@ -1111,7 +1111,7 @@ Partial Class frmBeamSRC
         Me.LabelDatf12.Location = New System.Drawing.Point(100, 108)
         Me.LabelDatf12.Name = "LabelDatf12"
         Me.LabelDatf12.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf12.TabIndex = Dn1maxOld
+        Me.LabelDatf12.TabIndex = 29
         Me.LabelDatf12.Text = "Datf12"
         Me.LabelDatf12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1241,7 +1241,7 @@ Partial Class frmBeamSRC
         '
         Me.lblDatfB.AutoSize = True
         Me.lblDatfB.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfB.Location = New System.Drawing.Point(44, Rn)
+        Me.lblDatfB.Location = New System.Drawing.Point(44, 28)
         Me.lblDatfB.Name = "lblDatfB"
         Me.lblDatfB.Size = New System.Drawing.Size(14, 14)
         Me.lblDatfB.TabIndex = 6
@@ -1251,7 +1251,7 @@ Partial Class frmBeamSRC
         '
         Me.lblDatfD.AutoSize = True
         Me.lblDatfD.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfD.Location = New System.Drawing.Point(44, Dn1max)
+        Me.lblDatfD.Location = New System.Drawing.Point(44, 48)
         Me.lblDatfD.Name = "lblDatfD"
         Me.lblDatfD.Size = New System.Drawing.Size(15, 14)
         Me.lblDatfD.TabIndex = 11
@@ -1263,7 +1263,7 @@ Partial Class frmBeamSRC
         Me.lblDatfQE.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDatfQE.Location = New System.Drawing.Point(40, 128)
         Me.lblDatfQE.Name = "lblDatfQE"
-        Me.lblDatfQE.Size = New System.Drawing.Size(OptMax, 14)
+        Me.lblDatfQE.Size = New System.Drawing.Size(23, 14)
         Me.lblDatfQE.TabIndex = 32
         Me.lblDatfQE.Text = "QE"
         '
@@ -1334,7 +1334,7 @@ Partial Class frmBeamSRC
         Me.lblDatfME.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDatfME.Location = New System.Drawing.Point(40, 88)
         Me.lblDatfME.Name = "lblDatfME"
-        Me.lblDatfME.Size = New System.Drawing.Size(OptMax, 14)
+        Me.lblDatfME.Size = New System.Drawing.Size(23, 14)
         Me.lblDatfME.TabIndex = 22
         Me.lblDatfME.Text = "ME"
         '
@@ -1343,7 +1343,7 @@ Partial Class frmBeamSRC
         Me.Label26.AutoSize = True
         Me.Label26.Location = New System.Drawing.Point(8, 70)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label26.Size = New System.Drawing.Size(29, 12)
         Me.Label26.TabIndex = 16
         Me.Label26.Text = "応力"
         '
@@ -1393,7 +1393,7 @@ Partial Class frmBeamSRC
         Me.cboTitle.Location = New System.Drawing.Point(392, 36)
         Me.cboTitle.Name = "cboTitle"
         Me.cboTitle.Size = New System.Drawing.Size(232, 22)
-        Me.cboTitle.TabIndex = Rn
+        Me.cboTitle.TabIndex = 28
         '
         'Label2
         '
@@ -1533,7 +1533,7 @@ Partial Class frmBeamSRC
         Me.Label51.ForeColor = System.Drawing.Color.Gray
         Me.Label51.Location = New System.Drawing.Point(68, 312)
         Me.Label51.Name = "Label51"
-        Me.Label51.Size = New System.Drawing.Size(OptMax, 12)
+        Me.Label51.Size = New System.Drawing.Size(23, 12)
         Me.Label51.TabIndex = 96
         Me.Label51.Text = "mm"
         '
@@ -1798,7 +1798,7 @@ Partial Class frmBeamSRC
         Me.lblResf44.Location = New System.Drawing.Point(312, 208)
         Me.lblResf44.Name = "lblResf44"
         Me.lblResf44.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf44.TabIndex = MAX_RESF
+        Me.lblResf44.TabIndex = 67
         Me.lblResf44.Text = "44"
         Me.lblResf44.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1909,7 +1909,7 @@ Partial Class frmBeamSRC
         Me.LabelQLRCR.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelQLRCR.Location = New System.Drawing.Point(68, 168)
         Me.LabelQLRCR.Name = "LabelQLRCR"
-        Me.LabelQLRCR.Size = New System.Drawing.Size(Dn1max, 14)
+        Me.LabelQLRCR.Size = New System.Drawing.Size(48, 14)
         Me.LabelQLRCR.TabIndex = 50
         Me.LabelQLRCR.Text = "QL - RC"
         '
@@ -2080,7 +2080,7 @@ Partial Class frmBeamSRC
         Me.LabelsM0.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelsM0.Location = New System.Drawing.Point(68, 228)
         Me.LabelsM0.Name = "LabelsM0"
-        Me.LabelsM0.Size = New System.Drawing.Size(Rn, 14)
+        Me.LabelsM0.Size = New System.Drawing.Size(28, 14)
         Me.LabelsM0.TabIndex = 69
         Me.LabelsM0.Text = "sMo"
         '
@@ -2146,7 +2146,7 @@ Partial Class frmBeamSRC
         Me.lblResf28.Location = New System.Drawing.Point(264, 148)
         Me.lblResf28.Name = "lblResf28"
         Me.lblResf28.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf28.TabIndex = Dn1max
+        Me.lblResf28.TabIndex = 48
         Me.lblResf28.Text = "28"
         Me.lblResf28.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2223,7 +2223,7 @@ Partial Class frmBeamSRC
         Me.lblResf16.Location = New System.Drawing.Point(168, 88)
         Me.lblResf16.Name = "lblResf16"
         Me.lblResf16.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf16.TabIndex = Rn
+        Me.lblResf16.TabIndex = 28
         Me.lblResf16.Text = "16"
         Me.lblResf16.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2234,7 +2234,7 @@ Partial Class frmBeamSRC
         Me.lblResf17.Location = New System.Drawing.Point(216, 88)
         Me.lblResf17.Name = "lblResf17"
         Me.lblResf17.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf17.TabIndex = Dn1maxOld
+        Me.lblResf17.TabIndex = 29
         Me.lblResf17.Text = "17"
         Me.lblResf17.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2245,7 +2245,7 @@ Partial Class frmBeamSRC
         Me.lblResf12.Location = New System.Drawing.Point(216, 68)
         Me.lblResf12.Name = "lblResf12"
         Me.lblResf12.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf12.TabIndex = OptMax
+        Me.lblResf12.TabIndex = 23
         Me.lblResf12.Text = "12"
         Me.lblResf12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2253,7 +2253,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf9.BackColor = System.Drawing.Color.White
         Me.lblResf9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf9.Location = New System.Drawing.Point(312, Dn1max)
+        Me.lblResf9.Location = New System.Drawing.Point(312, 48)
         Me.lblResf9.Name = "lblResf9"
         Me.lblResf9.Size = New System.Drawing.Size(44, 16)
         Me.lblResf9.TabIndex = 18
@@ -2264,7 +2264,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf3.BackColor = System.Drawing.Color.White
         Me.lblResf3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf3.Location = New System.Drawing.Point(264, Rn)
+        Me.lblResf3.Location = New System.Drawing.Point(264, 28)
         Me.lblResf3.Name = "lblResf3"
         Me.lblResf3.Size = New System.Drawing.Size(44, 16)
         Me.lblResf3.TabIndex = 11
@@ -2325,9 +2325,9 @@ Partial Class frmBeamSRC
         Me.LabelQS.BackColor = System.Drawing.Color.Transparent
         Me.LabelQS.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelQS.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelQS.Location = New System.Drawing.Point(68, Dn1max)
+        Me.LabelQS.Location = New System.Drawing.Point(68, 48)
         Me.LabelQS.Name = "LabelQS"
-        Me.LabelQS.Size = New System.Drawing.Size(OptMax, 14)
+        Me.LabelQS.Size = New System.Drawing.Size(23, 14)
         Me.LabelQS.TabIndex = 13
         Me.LabelQS.Text = "QS"
         '
@@ -2337,9 +2337,9 @@ Partial Class frmBeamSRC
         Me.LabelMS.BackColor = System.Drawing.Color.Transparent
         Me.LabelMS.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelMS.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelMS.Location = New System.Drawing.Point(68, Rn)
+        Me.LabelMS.Location = New System.Drawing.Point(68, 28)
         Me.LabelMS.Name = "LabelMS"
-        Me.LabelMS.Size = New System.Drawing.Size(OptMax, 14)
+        Me.LabelMS.Size = New System.Drawing.Size(23, 14)
         Me.LabelMS.TabIndex = 7
         Me.LabelMS.Text = "MS"
         '
@@ -2400,7 +2400,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf4.BackColor = System.Drawing.Color.White
         Me.lblResf4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf4.Location = New System.Drawing.Point(312, Rn)
+        Me.lblResf4.Location = New System.Drawing.Point(312, 28)
         Me.lblResf4.Name = "lblResf4"
         Me.lblResf4.Size = New System.Drawing.Size(44, 16)
         Me.lblResf4.TabIndex = 12
@@ -2411,10 +2411,10 @@ Partial Class frmBeamSRC
         '
         Me.lblResf2.BackColor = System.Drawing.Color.White
         Me.lblResf2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf2.Location = New System.Drawing.Point(216, Rn)
+        Me.lblResf2.Location = New System.Drawing.Point(216, 28)
         Me.lblResf2.Name = "lblResf2"
         Me.lblResf2.Size = New System.Drawing.Size(44, 16)
-        Me.lblResf2.TabIndex = Dn1
+        Me.lblResf2.TabIndex = 10
         Me.lblResf2.Text = "2"
         Me.lblResf2.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2422,7 +2422,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf1.BackColor = System.Drawing.Color.White
         Me.lblResf1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf1.Location = New System.Drawing.Point(168, Rn)
+        Me.lblResf1.Location = New System.Drawing.Point(168, 28)
         Me.lblResf1.Name = "lblResf1"
         Me.lblResf1.Size = New System.Drawing.Size(44, 16)
         Me.lblResf1.TabIndex = 9
@@ -2433,7 +2433,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf0.BackColor = System.Drawing.Color.White
         Me.lblResf0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf0.Location = New System.Drawing.Point(120, Rn)
+        Me.lblResf0.Location = New System.Drawing.Point(120, 28)
         Me.lblResf0.Name = "lblResf0"
         Me.lblResf0.Size = New System.Drawing.Size(44, 16)
         Me.lblResf0.TabIndex = 8
@@ -2444,7 +2444,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf5.BackColor = System.Drawing.Color.White
         Me.lblResf5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf5.Location = New System.Drawing.Point(120, Dn1max)
+        Me.lblResf5.Location = New System.Drawing.Point(120, 48)
         Me.lblResf5.Name = "lblResf5"
         Me.lblResf5.Size = New System.Drawing.Size(44, 16)
         Me.lblResf5.TabIndex = 14
@@ -2455,7 +2455,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf6.BackColor = System.Drawing.Color.White
         Me.lblResf6.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf6.Location = New System.Drawing.Point(168, Dn1max)
+        Me.lblResf6.Location = New System.Drawing.Point(168, 48)
         Me.lblResf6.Name = "lblResf6"
         Me.lblResf6.Size = New System.Drawing.Size(44, 16)
         Me.lblResf6.TabIndex = 15
@@ -2466,7 +2466,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf8.BackColor = System.Drawing.Color.White
         Me.lblResf8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf8.Location = New System.Drawing.Point(264, Dn1max)
+        Me.lblResf8.Location = New System.Drawing.Point(264, 48)
         Me.lblResf8.Name = "lblResf8"
         Me.lblResf8.Size = New System.Drawing.Size(44, 16)
         Me.lblResf8.TabIndex = 17
@@ -2477,7 +2477,7 @@ Partial Class frmBeamSRC
         '
         Me.lblResf7.BackColor = System.Drawing.Color.White
         Me.lblResf7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf7.Location = New System.Drawing.Point(216, Dn1max)
+        Me.lblResf7.Location = New System.Drawing.Point(216, 48)
         Me.lblResf7.Name = "lblResf7"
         Me.lblResf7.Size = New System.Drawing.Size(44, 16)
         Me.lblResf7.TabIndex = 16
@@ -2597,7 +2597,7 @@ Partial Class frmBeamSRC
         Me.Label35.Location = New System.Drawing.Point(460, 72)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(61, 12)
-        Me.Label35.TabIndex = OptMax
+        Me.Label35.TabIndex = 23
         Me.Label35.Text = "梁の種別 ："
         '
         'LabelMode

@@ -250,7 +250,7 @@ Partial Class frmColS
         Me.LabelCurData.Location = New System.Drawing.Point(560, 36)
         Me.LabelCurData.Name = "LabelCurData"
         Me.LabelCurData.Size = New System.Drawing.Size(84, 16)
-        Me.LabelCurData.TabIndex = MAX_DATF
+        Me.LabelCurData.TabIndex = 26
         Me.LabelCurData.Text = "-"
         '
         'Label39
@@ -260,8 +260,8 @@ Partial Class frmColS
         Me.Label39.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label39.Location = New System.Drawing.Point(360, 64)
         Me.Label39.Name = "Label39"
-        Me.Label39.Size = New System.Drawing.Size(62, Sn)
-        Me.Label39.TabIndex = DnOld
+        Me.Label39.Size = New System.Drawing.Size(62, 12)
+        Me.Label39.TabIndex = 21
         Me.Label39.Text = "基本データ"
         '
         'PanelData
@@ -339,9 +339,9 @@ Partial Class frmColS
         '
         Me.Label29.AutoSize = True
         Me.Label29.ForeColor = System.Drawing.Color.Gray
-        Me.Label29.Location = New System.Drawing.Point(MAX_RESF, 194)
+        Me.Label29.Location = New System.Drawing.Point(44, 194)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(19, Sn)
+        Me.Label29.Size = New System.Drawing.Size(19, 12)
         Me.Label29.TabIndex = 63
         Me.Label29.Text = "kN"
         '
@@ -349,7 +349,7 @@ Partial Class frmColS
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.Location = New System.Drawing.Point(Sn, 192)
+        Me.Label10.Location = New System.Drawing.Point(12, 192)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(34, 14)
         Me.Label10.TabIndex = 62
@@ -383,7 +383,7 @@ Partial Class frmColS
         Me.Label5.ForeColor = System.Drawing.Color.Gray
         Me.Label5.Location = New System.Drawing.Point(28, 88)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(14, Sn)
+        Me.Label5.Size = New System.Drawing.Size(14, 12)
         Me.Label5.TabIndex = 59
         Me.Label5.Text = "m"
         '
@@ -393,7 +393,7 @@ Partial Class frmColS
         Me.Label4.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label4.Location = New System.Drawing.Point(8, 88)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(17, Sn)
+        Me.Label4.Size = New System.Drawing.Size(17, 12)
         Me.Label4.TabIndex = 58
         Me.Label4.Text = "lb"
         '
@@ -401,10 +401,10 @@ Partial Class frmColS
         '
         Me.LabelReikan2.AutoSize = True
         Me.LabelReikan2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelReikan2.Location = New System.Drawing.Point(Sn, 336)
+        Me.LabelReikan2.Location = New System.Drawing.Point(12, 336)
         Me.LabelReikan2.Name = "LabelReikan2"
         Me.LabelReikan2.Size = New System.Drawing.Size(11, 14)
-        Me.LabelReikan2.TabIndex = Rn
+        Me.LabelReikan2.TabIndex = 57
         Me.LabelReikan2.Text = "-"
         '
         'LabelReikan1
@@ -412,7 +412,7 @@ Partial Class frmColS
         Me.LabelReikan1.AutoSize = True
         Me.LabelReikan1.Location = New System.Drawing.Point(8, 320)
         Me.LabelReikan1.Name = "LabelReikan1"
-        Me.LabelReikan1.Size = New System.Drawing.Size(171, Sn)
+        Me.LabelReikan1.Size = New System.Drawing.Size(171, 12)
         Me.LabelReikan1.TabIndex = 56
         Me.LabelReikan1.Text = "冷間成形角形鋼管の応力割増率"
         '
@@ -451,7 +451,7 @@ Partial Class frmColS
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(8, 68)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(65, Sn)
+        Me.Label15.Size = New System.Drawing.Size(65, 12)
         Me.Label15.TabIndex = 10
         Me.Label15.Text = "座屈長倍率"
         '
@@ -470,7 +470,7 @@ Partial Class frmColS
         Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(8, 48)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(41, Sn)
+        Me.Label11.Size = New System.Drawing.Size(41, 12)
         Me.Label11.TabIndex = 3
         Me.Label11.Text = "座屈長"
         '
@@ -524,7 +524,7 @@ Partial Class frmColS
         Me.lblDatfMETD.Location = New System.Drawing.Point(240, 132)
         Me.lblDatfMETD.Name = "lblDatfMETD"
         Me.lblDatfMETD.Size = New System.Drawing.Size(48, 16)
-        Me.lblDatfMETD.TabIndex = DnOld
+        Me.lblDatfMETD.TabIndex = 21
         Me.lblDatfMETD.Text = "柱脚"
         Me.lblDatfMETD.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -532,9 +532,9 @@ Partial Class frmColS
         '
         Me.Label16.AutoSize = True
         Me.Label16.ForeColor = System.Drawing.Color.Gray
-        Me.Label16.Location = New System.Drawing.Point(MAX_RESF, 254)
+        Me.Label16.Location = New System.Drawing.Point(44, 254)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(33, Sn)
+        Me.Label16.Size = New System.Drawing.Size(33, 12)
         Me.Label16.TabIndex = 43
         Me.Label16.Text = "kN･m"
         '
@@ -542,9 +542,9 @@ Partial Class frmColS
         '
         Me.Label17.AutoSize = True
         Me.Label17.ForeColor = System.Drawing.Color.Gray
-        Me.Label17.Location = New System.Drawing.Point(MAX_RESF, 174)
+        Me.Label17.Location = New System.Drawing.Point(44, 174)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(19, Sn)
+        Me.Label17.Size = New System.Drawing.Size(19, 12)
         Me.Label17.TabIndex = 27
         Me.Label17.Text = "kN"
         '
@@ -552,9 +552,9 @@ Partial Class frmColS
         '
         Me.Label13.AutoSize = True
         Me.Label13.ForeColor = System.Drawing.Color.Gray
-        Me.Label13.Location = New System.Drawing.Point(MAX_RESF, 154)
+        Me.Label13.Location = New System.Drawing.Point(44, 154)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(19, Sn)
+        Me.Label13.Size = New System.Drawing.Size(19, 12)
         Me.Label13.TabIndex = 23
         Me.Label13.Text = "kN"
         '
@@ -562,9 +562,9 @@ Partial Class frmColS
         '
         Me.lblDatfNL.AutoSize = True
         Me.lblDatfNL.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfNL.Location = New System.Drawing.Point(Sn, 152)
+        Me.lblDatfNL.Location = New System.Drawing.Point(12, 152)
         Me.lblDatfNL.Name = "lblDatfNL"
-        Me.lblDatfNL.Size = New System.Drawing.Size(DnOld, 14)
+        Me.lblDatfNL.Size = New System.Drawing.Size(21, 14)
         Me.lblDatfNL.TabIndex = 22
         Me.lblDatfNL.Text = "NL"
         '
@@ -572,7 +572,7 @@ Partial Class frmColS
         '
         Me.lblDatfQL.AutoSize = True
         Me.lblDatfQL.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfQL.Location = New System.Drawing.Point(Sn, 272)
+        Me.lblDatfQL.Location = New System.Drawing.Point(12, 272)
         Me.lblDatfQL.Name = "lblDatfQL"
         Me.lblDatfQL.Size = New System.Drawing.Size(22, 14)
         Me.lblDatfQL.TabIndex = 48
@@ -582,10 +582,10 @@ Partial Class frmColS
         '
         Me.lblDatfNE.AutoSize = True
         Me.lblDatfNE.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfNE.Location = New System.Drawing.Point(Sn, 172)
+        Me.lblDatfNE.Location = New System.Drawing.Point(12, 172)
         Me.lblDatfNE.Name = "lblDatfNE"
         Me.lblDatfNE.Size = New System.Drawing.Size(34, 14)
-        Me.lblDatfNE.TabIndex = MAX_DATF
+        Me.lblDatfNE.TabIndex = 26
         Me.lblDatfNE.Text = "NE＋"
         '
         'LabelDatf17
@@ -614,19 +614,19 @@ Partial Class frmColS
         '
         Me.Label22.AutoSize = True
         Me.Label22.ForeColor = System.Drawing.Color.Gray
-        Me.Label22.Location = New System.Drawing.Point(MAX_RESF, 294)
+        Me.Label22.Location = New System.Drawing.Point(44, 294)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(19, Sn)
-        Me.Label22.TabIndex = RnOld
+        Me.Label22.Size = New System.Drawing.Size(19, 12)
+        Me.Label22.TabIndex = 53
         Me.Label22.Text = "kN"
         '
         'Label9
         '
         Me.Label9.AutoSize = True
         Me.Label9.ForeColor = System.Drawing.Color.Gray
-        Me.Label9.Location = New System.Drawing.Point(MAX_RESF, 234)
+        Me.Label9.Location = New System.Drawing.Point(44, 234)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(33, Sn)
+        Me.Label9.Size = New System.Drawing.Size(33, 12)
         Me.Label9.TabIndex = 37
         Me.Label9.Text = "kN･m"
         '
@@ -634,9 +634,9 @@ Partial Class frmColS
         '
         Me.Label8.AutoSize = True
         Me.Label8.ForeColor = System.Drawing.Color.Gray
-        Me.Label8.Location = New System.Drawing.Point(MAX_RESF, 274)
+        Me.Label8.Location = New System.Drawing.Point(44, 274)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(19, Sn)
+        Me.Label8.Size = New System.Drawing.Size(19, 12)
         Me.Label8.TabIndex = 49
         Me.Label8.Text = "kN"
         '
@@ -644,9 +644,9 @@ Partial Class frmColS
         '
         Me.Label7.AutoSize = True
         Me.Label7.ForeColor = System.Drawing.Color.Gray
-        Me.Label7.Location = New System.Drawing.Point(MAX_RESF, 214)
+        Me.Label7.Location = New System.Drawing.Point(44, 214)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(33, Sn)
+        Me.Label7.Size = New System.Drawing.Size(33, 12)
         Me.Label7.TabIndex = 31
         Me.Label7.Text = "kN･m"
         '
@@ -745,7 +745,7 @@ Partial Class frmColS
         Me.LabelDatf19.Location = New System.Drawing.Point(80, 252)
         Me.LabelDatf19.Name = "LabelDatf19"
         Me.LabelDatf19.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf19.TabIndex = MAX_RESF
+        Me.LabelDatf19.TabIndex = 44
         Me.LabelDatf19.Text = "Datf19"
         Me.LabelDatf19.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -789,7 +789,7 @@ Partial Class frmColS
         Me.LabelDatf12.Location = New System.Drawing.Point(188, 232)
         Me.LabelDatf12.Name = "LabelDatf12"
         Me.LabelDatf12.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf12.TabIndex = Dn
+        Me.LabelDatf12.TabIndex = 40
         Me.LabelDatf12.Text = "Datf12"
         Me.LabelDatf12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -830,7 +830,7 @@ Partial Class frmColS
         '
         Me.lblDatfMET.AutoSize = True
         Me.lblDatfMET.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfMET.Location = New System.Drawing.Point(Sn, 252)
+        Me.lblDatfMET.Location = New System.Drawing.Point(12, 252)
         Me.lblDatfMET.Name = "lblDatfMET"
         Me.lblDatfMET.Size = New System.Drawing.Size(30, 14)
         Me.lblDatfMET.TabIndex = 42
@@ -840,7 +840,7 @@ Partial Class frmColS
         '
         Me.lblDatfQE.AutoSize = True
         Me.lblDatfQE.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfQE.Location = New System.Drawing.Point(Sn, 292)
+        Me.lblDatfQE.Location = New System.Drawing.Point(12, 292)
         Me.lblDatfQE.Name = "lblDatfQE"
         Me.lblDatfQE.Size = New System.Drawing.Size(23, 14)
         Me.lblDatfQE.TabIndex = 52
@@ -881,7 +881,7 @@ Partial Class frmColS
         '
         Me.lblDatfML.AutoSize = True
         Me.lblDatfML.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfML.Location = New System.Drawing.Point(Sn, 212)
+        Me.lblDatfML.Location = New System.Drawing.Point(12, 212)
         Me.lblDatfML.Name = "lblDatfML"
         Me.lblDatfML.Size = New System.Drawing.Size(22, 14)
         Me.lblDatfML.TabIndex = 30
@@ -891,7 +891,7 @@ Partial Class frmColS
         '
         Me.lblDatfME.AutoSize = True
         Me.lblDatfME.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfME.Location = New System.Drawing.Point(Sn, 232)
+        Me.lblDatfME.Location = New System.Drawing.Point(12, 232)
         Me.lblDatfME.Name = "lblDatfME"
         Me.lblDatfME.Size = New System.Drawing.Size(23, 14)
         Me.lblDatfME.TabIndex = 36
@@ -913,7 +913,7 @@ Partial Class frmColS
         Me.Label26.AutoSize = True
         Me.Label26.Location = New System.Drawing.Point(8, 114)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(RnOld, Sn)
+        Me.Label26.Size = New System.Drawing.Size(53, 12)
         Me.Label26.TabIndex = 15
         Me.Label26.Text = "設計応力"
         '
@@ -922,7 +922,7 @@ Partial Class frmColS
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(8, 8)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(RnOld, Sn)
+        Me.Label28.Size = New System.Drawing.Size(53, 12)
         Me.Label28.TabIndex = 0
         Me.Label28.Text = "断面形状"
         '
@@ -932,7 +932,7 @@ Partial Class frmColS
         Me.Label12.ForeColor = System.Drawing.Color.Gray
         Me.Label12.Location = New System.Drawing.Point(52, 48)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(14, Sn)
+        Me.Label12.Size = New System.Drawing.Size(14, 12)
         Me.Label12.TabIndex = 4
         Me.Label12.Text = "m"
         '
@@ -941,7 +941,7 @@ Partial Class frmColS
         Me.LabelDatf0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf0.Location = New System.Drawing.Point(120, 48)
         Me.LabelDatf0.Name = "LabelDatf0"
-        Me.LabelDatf0.Size = New System.Drawing.Size(MAX_RESF, 16)
+        Me.LabelDatf0.Size = New System.Drawing.Size(44, 16)
         Me.LabelDatf0.TabIndex = 6
         Me.LabelDatf0.Text = "Datf0"
         '
@@ -950,7 +950,7 @@ Partial Class frmColS
         Me.LabelDatf1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf1.Location = New System.Drawing.Point(212, 48)
         Me.LabelDatf1.Name = "LabelDatf1"
-        Me.LabelDatf1.Size = New System.Drawing.Size(MAX_RESF, 16)
+        Me.LabelDatf1.Size = New System.Drawing.Size(44, 16)
         Me.LabelDatf1.TabIndex = 8
         Me.LabelDatf1.Text = "Datf1"
         '
@@ -959,7 +959,7 @@ Partial Class frmColS
         Me.LabelDatf2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf2.Location = New System.Drawing.Point(52, 86)
         Me.LabelDatf2.Name = "LabelDatf2"
-        Me.LabelDatf2.Size = New System.Drawing.Size(MAX_RESF, 16)
+        Me.LabelDatf2.Size = New System.Drawing.Size(44, 16)
         Me.LabelDatf2.TabIndex = 9
         Me.LabelDatf2.Text = "Datf2"
         '
@@ -968,8 +968,8 @@ Partial Class frmColS
         Me.LabelDatf23.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf23.Location = New System.Drawing.Point(120, 68)
         Me.LabelDatf23.Name = "LabelDatf23"
-        Me.LabelDatf23.Size = New System.Drawing.Size(MAX_RESF, 16)
-        Me.LabelDatf23.TabIndex = Sn
+        Me.LabelDatf23.Size = New System.Drawing.Size(44, 16)
+        Me.LabelDatf23.TabIndex = 12
         Me.LabelDatf23.Text = "Datf23"
         '
         'LabelDatf24
@@ -977,7 +977,7 @@ Partial Class frmColS
         Me.LabelDatf24.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf24.Location = New System.Drawing.Point(212, 68)
         Me.LabelDatf24.Name = "LabelDatf24"
-        Me.LabelDatf24.Size = New System.Drawing.Size(MAX_RESF, 16)
+        Me.LabelDatf24.Size = New System.Drawing.Size(44, 16)
         Me.LabelDatf24.TabIndex = 14
         Me.LabelDatf24.Text = "Datf24"
         '
@@ -994,7 +994,7 @@ Partial Class frmColS
         Me.Label38.AutoSize = True
         Me.Label38.Location = New System.Drawing.Point(76, 64)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(39, Sn)
+        Me.Label38.Size = New System.Drawing.Size(39, 12)
         Me.Label38.TabIndex = 19
         Me.Label38.Text = "警告 ："
         '
@@ -1005,7 +1005,7 @@ Partial Class frmColS
         Me.Label37.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label37.Location = New System.Drawing.Point(16, 64)
         Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(Rn, Sn)
+        Me.Label37.Size = New System.Drawing.Size(57, 12)
         Me.Label37.TabIndex = 18
         Me.Label37.Text = "計算結果"
         '
@@ -1023,7 +1023,7 @@ Partial Class frmColS
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(288, 36)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(90, Sn)
+        Me.Label2.Size = New System.Drawing.Size(90, 12)
         Me.Label2.TabIndex = 24
         Me.Label2.Text = "表示している部材"
         '
@@ -1042,7 +1042,7 @@ Partial Class frmColS
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(16, 36)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(106, Sn)
+        Me.Label1.Size = New System.Drawing.Size(106, 12)
         Me.Label1.TabIndex = 22
         Me.Label1.Text = "表示する部材の種類"
         '
@@ -1133,7 +1133,7 @@ Partial Class frmColS
         Me.Label31.AutoSize = True
         Me.Label31.Location = New System.Drawing.Point(90, 194)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(27, Sn)
+        Me.Label31.Size = New System.Drawing.Size(27, 12)
         Me.Label31.TabIndex = 71
         Me.Label31.Text = "( + )"
         '
@@ -1142,7 +1142,7 @@ Partial Class frmColS
         Me.Label30.AutoSize = True
         Me.Label30.Location = New System.Drawing.Point(90, 254)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(27, Sn)
+        Me.Label30.Size = New System.Drawing.Size(27, 12)
         Me.Label30.TabIndex = 71
         Me.Label30.Text = "( - )"
         '
@@ -1234,7 +1234,7 @@ Partial Class frmColS
         Me.lblResf42.Location = New System.Drawing.Point(232, 128)
         Me.lblResf42.Name = "lblResf42"
         Me.lblResf42.Size = New System.Drawing.Size(100, 16)
-        Me.lblResf42.TabIndex = MAX_DATF
+        Me.lblResf42.TabIndex = 26
         Me.lblResf42.Text = "42"
         Me.lblResf42.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1297,7 +1297,7 @@ Partial Class frmColS
         Me.lblResf39.Location = New System.Drawing.Point(176, 292)
         Me.lblResf39.Name = "lblResf39"
         Me.lblResf39.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf39.TabIndex = Rn
+        Me.lblResf39.TabIndex = 57
         Me.lblResf39.Text = "39"
         Me.lblResf39.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1341,7 +1341,7 @@ Partial Class frmColS
         Me.lblResf35.Location = New System.Drawing.Point(176, 232)
         Me.lblResf35.Name = "lblResf35"
         Me.lblResf35.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf35.TabIndex = MAX_RESF
+        Me.lblResf35.TabIndex = 44
         Me.lblResf35.Text = "35"
         Me.lblResf35.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1385,7 +1385,7 @@ Partial Class frmColS
         Me.LabelChoki.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelChoki.Location = New System.Drawing.Point(8, 50)
         Me.LabelChoki.Name = "LabelChoki"
-        Me.LabelChoki.Size = New System.Drawing.Size(65, Sn)
+        Me.LabelChoki.Size = New System.Drawing.Size(65, 12)
         Me.LabelChoki.TabIndex = 7
         Me.LabelChoki.Text = "長期検定比"
         '
@@ -1453,7 +1453,7 @@ Partial Class frmColS
         Me.LabelQLR.Location = New System.Drawing.Point(76, 108)
         Me.LabelQLR.Name = "LabelQLR"
         Me.LabelQLR.Size = New System.Drawing.Size(22, 14)
-        Me.LabelQLR.TabIndex = DnOld
+        Me.LabelQLR.TabIndex = 21
         Me.LabelQLR.Text = "QL"
         '
         'LabelMLR
@@ -1519,7 +1519,7 @@ Partial Class frmColS
         Me.lblResf1.Location = New System.Drawing.Point(124, 68)
         Me.lblResf1.Name = "lblResf1"
         Me.lblResf1.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf1.TabIndex = Sn
+        Me.lblResf1.TabIndex = 12
         Me.lblResf1.Text = "1"
         Me.lblResf1.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1654,7 +1654,7 @@ Partial Class frmColS
         Me.LabelTanki.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelTanki.Location = New System.Drawing.Point(8, 194)
         Me.LabelTanki.Name = "LabelTanki"
-        Me.LabelTanki.Size = New System.Drawing.Size(65, Sn)
+        Me.LabelTanki.Size = New System.Drawing.Size(65, 12)
         Me.LabelTanki.TabIndex = 33
         Me.LabelTanki.Text = "短期検定比"
         '
@@ -1733,7 +1733,7 @@ Partial Class frmColS
         Me.lblResf15.Location = New System.Drawing.Point(232, 212)
         Me.lblResf15.Name = "lblResf15"
         Me.lblResf15.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf15.TabIndex = Dn
+        Me.lblResf15.TabIndex = 40
         Me.lblResf15.Text = "15"
         Me.lblResf15.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1788,7 +1788,7 @@ Partial Class frmColS
         Me.lblResf21.Location = New System.Drawing.Point(232, 272)
         Me.lblResf21.Name = "lblResf21"
         Me.lblResf21.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf21.TabIndex = RnOld
+        Me.lblResf21.TabIndex = 53
         Me.lblResf21.Text = "21"
         Me.lblResf21.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1877,9 +1877,9 @@ Partial Class frmColS
         '
         Me.LabelRamda.AutoSize = True
         Me.LabelRamda.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelRamda.Location = New System.Drawing.Point(Dn, 356)
+        Me.LabelRamda.Location = New System.Drawing.Point(40, 356)
         Me.LabelRamda.Name = "LabelRamda"
-        Me.LabelRamda.Size = New System.Drawing.Size(41, Sn)
+        Me.LabelRamda.Size = New System.Drawing.Size(41, 12)
         Me.LabelRamda.TabIndex = 66
         Me.LabelRamda.Text = "細長比"
         '
@@ -1909,9 +1909,9 @@ Partial Class frmColS
         '
         Me.LabelFW.AutoSize = True
         Me.LabelFW.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelFW.Location = New System.Drawing.Point(Dn, 376)
+        Me.LabelFW.Location = New System.Drawing.Point(40, 376)
         Me.LabelFW.Name = "LabelFW"
-        Me.LabelFW.Size = New System.Drawing.Size(41, Sn)
+        Me.LabelFW.Size = New System.Drawing.Size(41, 12)
         Me.LabelFW.TabIndex = 69
         Me.LabelFW.Text = "幅厚比"
         '
@@ -1941,7 +1941,7 @@ Partial Class frmColS
         Me.Label32.ForeColor = System.Drawing.Color.Gray
         Me.Label32.Location = New System.Drawing.Point(76, 150)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(43, Sn)
+        Me.Label32.Size = New System.Drawing.Size(43, 12)
         Me.Label32.TabIndex = 72
         Me.Label32.Text = "N/mm2"
         '
@@ -1951,7 +1951,7 @@ Partial Class frmColS
         Me.Label33.ForeColor = System.Drawing.Color.Gray
         Me.Label33.Location = New System.Drawing.Point(76, 170)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(43, Sn)
+        Me.Label33.Size = New System.Drawing.Size(43, 12)
         Me.Label33.TabIndex = 72
         Me.Label33.Text = "N/mm2"
         '

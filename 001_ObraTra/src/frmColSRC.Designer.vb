@@ -579,7 +579,7 @@ Partial Class frmColSRC
         Me.LabelDatf23.Location = New System.Drawing.Point(276, 184)
         Me.LabelDatf23.Name = "LabelDatf23"
         Me.LabelDatf23.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf23.TabIndex = MAX_RESF
+        Me.LabelDatf23.TabIndex = 47
         Me.LabelDatf23.Text = "Datf23"
         Me.LabelDatf23.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -660,7 +660,7 @@ Partial Class frmColSRC
         Me.Label16.ForeColor = System.Drawing.Color.Gray
         Me.Label16.Location = New System.Drawing.Point(76, 166)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(MAX_DATF, 12)
+        Me.Label16.Size = New System.Drawing.Size(33, 12)
         Me.Label16.TabIndex = 37
         Me.Label16.Text = "kN･m"
         '
@@ -709,7 +709,7 @@ Partial Class frmColSRC
         Me.Label14.AutoSize = True
         Me.Label14.Location = New System.Drawing.Point(8, 296)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label14.Size = New System.Drawing.Size(29, 12)
         Me.Label14.TabIndex = 62
         Me.Label14.Text = "主筋"
         '
@@ -727,7 +727,7 @@ Partial Class frmColSRC
         Me.Label18.AutoSize = True
         Me.Label18.Location = New System.Drawing.Point(112, 296)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label18.Size = New System.Drawing.Size(29, 12)
         Me.Label18.TabIndex = 64
         Me.Label18.Text = "柱頭"
         '
@@ -736,7 +736,7 @@ Partial Class frmColSRC
         Me.Label19.AutoSize = True
         Me.Label19.Location = New System.Drawing.Point(112, 324)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label19.Size = New System.Drawing.Size(29, 12)
         Me.Label19.TabIndex = 66
         Me.Label19.Text = "柱脚"
         '
@@ -778,7 +778,7 @@ Partial Class frmColSRC
         Me.txtDati0.Location = New System.Drawing.Point(148, 292)
         Me.txtDati0.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
         Me.txtDati0.Name = "txtDati0"
-        Me.txtDati0.Size = New System.Drawing.Size(Dn1max, 22)
+        Me.txtDati0.Size = New System.Drawing.Size(44, 22)
         Me.txtDati0.TabIndex = 65
         Me.txtDati0.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -786,10 +786,10 @@ Partial Class frmColSRC
         '
         Me.LabelDatf2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf2.Location = New System.Drawing.Point(224, Dn1max)
+        Me.LabelDatf2.Location = New System.Drawing.Point(224, 44)
         Me.LabelDatf2.Name = "LabelDatf2"
         Me.LabelDatf2.Size = New System.Drawing.Size(100, 16)
-        Me.LabelDatf2.TabIndex = LOAD_IND
+        Me.LabelDatf2.TabIndex = 10
         Me.LabelDatf2.Text = "Datf2"
         Me.LabelDatf2.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -799,7 +799,7 @@ Partial Class frmColSRC
         Me.txtDati6.Location = New System.Drawing.Point(148, 320)
         Me.txtDati6.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
         Me.txtDati6.Name = "txtDati6"
-        Me.txtDati6.Size = New System.Drawing.Size(Dn1max, 22)
+        Me.txtDati6.Size = New System.Drawing.Size(44, 22)
         Me.txtDati6.TabIndex = 67
         Me.txtDati6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -910,7 +910,7 @@ Partial Class frmColSRC
         Me.Label9.ForeColor = System.Drawing.Color.Gray
         Me.Label9.Location = New System.Drawing.Point(76, 146)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(MAX_DATF, 12)
+        Me.Label9.Size = New System.Drawing.Size(33, 12)
         Me.Label9.TabIndex = 31
         Me.Label9.Text = "kN･m"
         '
@@ -940,7 +940,7 @@ Partial Class frmColSRC
         Me.Label7.ForeColor = System.Drawing.Color.Gray
         Me.Label7.Location = New System.Drawing.Point(76, 126)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(MAX_DATF, 12)
+        Me.Label7.Size = New System.Drawing.Size(33, 12)
         Me.Label7.TabIndex = 25
         Me.Label7.Text = "kN･m"
         '
@@ -977,7 +977,7 @@ Partial Class frmColSRC
         '
         Me.LabelDatf0.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.LabelDatf0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDatf0.Location = New System.Drawing.Point(116, Dn1max)
+        Me.LabelDatf0.Location = New System.Drawing.Point(116, 44)
         Me.LabelDatf0.Name = "LabelDatf0"
         Me.LabelDatf0.Size = New System.Drawing.Size(100, 16)
         Me.LabelDatf0.TabIndex = 9
@@ -1046,7 +1046,7 @@ Partial Class frmColSRC
         Me.LabelDatf18.Location = New System.Drawing.Point(168, 164)
         Me.LabelDatf18.Name = "LabelDatf18"
         Me.LabelDatf18.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf18.TabIndex = Rn
+        Me.LabelDatf18.TabIndex = 39
         Me.LabelDatf18.Text = "Datf18"
         Me.LabelDatf18.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1101,7 +1101,7 @@ Partial Class frmColSRC
         Me.LabelDatf11.Location = New System.Drawing.Point(276, 124)
         Me.LabelDatf11.Name = "LabelDatf11"
         Me.LabelDatf11.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf11.TabIndex = Dn1maxOld
+        Me.LabelDatf11.TabIndex = 29
         Me.LabelDatf11.Text = "Datf11"
         Me.LabelDatf11.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1110,7 +1110,7 @@ Partial Class frmColSRC
         Me.lblDatfSpan1.AutoSize = True
         Me.lblDatfSpan1.Location = New System.Drawing.Point(8, 248)
         Me.lblDatfSpan1.Name = "lblDatfSpan1"
-        Me.lblDatfSpan1.Size = New System.Drawing.Size(MAX_RESF, 12)
+        Me.lblDatfSpan1.Size = New System.Drawing.Size(47, 12)
         Me.lblDatfSpan1.TabIndex = 58
         Me.lblDatfSpan1.Text = "内のり高"
         '
@@ -1119,7 +1119,7 @@ Partial Class frmColSRC
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(8, 46)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label28.Size = New System.Drawing.Size(29, 12)
         Me.Label28.TabIndex = 6
         Me.Label28.Text = "断面"
         '
@@ -1130,7 +1130,7 @@ Partial Class frmColSRC
         Me.LabelDatf14.Location = New System.Drawing.Point(168, 144)
         Me.LabelDatf14.Name = "LabelDatf14"
         Me.LabelDatf14.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf14.TabIndex = MAX_DATF
+        Me.LabelDatf14.TabIndex = 33
         Me.LabelDatf14.Text = "Datf14"
         Me.LabelDatf14.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1174,7 +1174,7 @@ Partial Class frmColSRC
         Me.LabelDatf20.Location = New System.Drawing.Point(116, 184)
         Me.LabelDatf20.Name = "LabelDatf20"
         Me.LabelDatf20.Size = New System.Drawing.Size(48, 16)
-        Me.LabelDatf20.TabIndex = Dn1max
+        Me.LabelDatf20.TabIndex = 44
         Me.LabelDatf20.Text = "Datf20"
         Me.LabelDatf20.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1194,7 +1194,7 @@ Partial Class frmColSRC
         Me.txtDati3.Location = New System.Drawing.Point(224, 292)
         Me.txtDati3.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
         Me.txtDati3.Name = "txtDati3"
-        Me.txtDati3.Size = New System.Drawing.Size(Dn1max, 22)
+        Me.txtDati3.Size = New System.Drawing.Size(44, 22)
         Me.txtDati3.TabIndex = 68
         Me.txtDati3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1204,7 +1204,7 @@ Partial Class frmColSRC
         Me.txtDati7.Location = New System.Drawing.Point(224, 320)
         Me.txtDati7.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
         Me.txtDati7.Name = "txtDati7"
-        Me.txtDati7.Size = New System.Drawing.Size(Dn1max, 22)
+        Me.txtDati7.Size = New System.Drawing.Size(44, 22)
         Me.txtDati7.TabIndex = 69
         Me.txtDati7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1212,7 +1212,7 @@ Partial Class frmColSRC
         '
         Me.lblDatfB.AutoSize = True
         Me.lblDatfB.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfB.Location = New System.Drawing.Point(Dn1max, Dn1max)
+        Me.lblDatfB.Location = New System.Drawing.Point(44, 44)
         Me.lblDatfB.Name = "lblDatfB"
         Me.lblDatfB.Size = New System.Drawing.Size(14, 14)
         Me.lblDatfB.TabIndex = 7
@@ -1222,7 +1222,7 @@ Partial Class frmColSRC
         '
         Me.lblDatfD.AutoSize = True
         Me.lblDatfD.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatfD.Location = New System.Drawing.Point(Dn1max, 64)
+        Me.lblDatfD.Location = New System.Drawing.Point(44, 64)
         Me.lblDatfD.Name = "lblDatfD"
         Me.lblDatfD.Size = New System.Drawing.Size(15, 14)
         Me.lblDatfD.TabIndex = 11
@@ -1304,7 +1304,7 @@ Partial Class frmColSRC
         Me.Label26.AutoSize = True
         Me.Label26.Location = New System.Drawing.Point(8, 86)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(Dn1maxOld, 12)
+        Me.Label26.Size = New System.Drawing.Size(29, 12)
         Me.Label26.TabIndex = 15
         Me.Label26.Text = "応力"
         '
@@ -1332,7 +1332,7 @@ Partial Class frmColSRC
         Me.Label38.AutoSize = True
         Me.Label38.Location = New System.Drawing.Point(76, 68)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(Rn, 12)
+        Me.Label38.Size = New System.Drawing.Size(39, 12)
         Me.Label38.TabIndex = 18
         Me.Label38.Text = "警告 ："
         '
@@ -1480,7 +1480,7 @@ Partial Class frmColSRC
         Me.Label36.ForeColor = System.Drawing.Color.Gray
         Me.Label36.Location = New System.Drawing.Point(60, 274)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(MAX_DATF, 12)
+        Me.Label36.Size = New System.Drawing.Size(33, 12)
         Me.Label36.TabIndex = 70
         Me.Label36.Text = "kN･m"
         '
@@ -1652,7 +1652,7 @@ Partial Class frmColSRC
         Me.LabelNS1.BackColor = System.Drawing.Color.Transparent
         Me.LabelNS1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelNS1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LabelNS1.Location = New System.Drawing.Point(64, Dn1max)
+        Me.LabelNS1.Location = New System.Drawing.Point(64, 44)
         Me.LabelNS1.Name = "LabelNS1"
         Me.LabelNS1.Size = New System.Drawing.Size(38, 14)
         Me.LabelNS1.TabIndex = 8
@@ -1813,7 +1813,7 @@ Partial Class frmColSRC
         Me.lblResf29.Location = New System.Drawing.Point(164, 208)
         Me.lblResf29.Name = "lblResf29"
         Me.lblResf29.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf29.TabIndex = MAX_RESF
+        Me.lblResf29.TabIndex = 47
         Me.lblResf29.Text = "29"
         Me.lblResf29.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1857,7 +1857,7 @@ Partial Class frmColSRC
         Me.lblResf27.Location = New System.Drawing.Point(272, 188)
         Me.lblResf27.Name = "lblResf27"
         Me.lblResf27.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf27.TabIndex = Dn1max
+        Me.lblResf27.TabIndex = 44
         Me.lblResf27.Text = "27"
         Me.lblResf27.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1879,7 +1879,7 @@ Partial Class frmColSRC
         Me.lblResf23.Location = New System.Drawing.Point(272, 168)
         Me.lblResf23.Name = "lblResf23"
         Me.lblResf23.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf23.TabIndex = Rn
+        Me.lblResf23.TabIndex = 39
         Me.lblResf23.Text = "23"
         Me.lblResf23.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1980,7 +1980,7 @@ Partial Class frmColSRC
         Me.LabelMSR1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMSR1.Location = New System.Drawing.Point(64, 168)
         Me.LabelMSR1.Name = "LabelMSR1"
-        Me.LabelMSR1.Size = New System.Drawing.Size(Rn, 14)
+        Me.LabelMSR1.Size = New System.Drawing.Size(39, 14)
         Me.LabelMSR1.TabIndex = 35
         Me.LabelMSR1.Text = " MS＋"
         '
@@ -2004,7 +2004,7 @@ Partial Class frmColSRC
         Me.lblResfKentei.Location = New System.Drawing.Point(8, 150)
         Me.lblResfKentei.Name = "lblResfKentei"
         Me.lblResfKentei.Size = New System.Drawing.Size(41, 12)
-        Me.lblResfKentei.TabIndex = Dn1maxOld
+        Me.lblResfKentei.TabIndex = 29
         Me.lblResfKentei.Text = "検定比"
         '
         'LabelRQD
@@ -2061,7 +2061,7 @@ Partial Class frmColSRC
         Me.LabelMSR2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelMSR2.Location = New System.Drawing.Point(64, 188)
         Me.LabelMSR2.Name = "LabelMSR2"
-        Me.LabelMSR2.Size = New System.Drawing.Size(Rn, 14)
+        Me.LabelMSR2.Size = New System.Drawing.Size(39, 14)
         Me.LabelMSR2.TabIndex = 40
         Me.LabelMSR2.Text = " MS－"
         '
@@ -2102,10 +2102,10 @@ Partial Class frmColSRC
         '
         Me.lblResf1.BackColor = System.Drawing.Color.White
         Me.lblResf1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf1.Location = New System.Drawing.Point(220, Dn1max)
+        Me.lblResf1.Location = New System.Drawing.Point(220, 44)
         Me.lblResf1.Name = "lblResf1"
         Me.lblResf1.Size = New System.Drawing.Size(100, 16)
-        Me.lblResf1.TabIndex = LOAD_IND
+        Me.lblResf1.TabIndex = 10
         Me.lblResf1.Text = "1"
         Me.lblResf1.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2113,7 +2113,7 @@ Partial Class frmColSRC
         '
         Me.lblResf0.BackColor = System.Drawing.Color.White
         Me.lblResf0.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblResf0.Location = New System.Drawing.Point(112, Dn1max)
+        Me.lblResf0.Location = New System.Drawing.Point(112, 44)
         Me.lblResf0.Name = "lblResf0"
         Me.lblResf0.Size = New System.Drawing.Size(100, 16)
         Me.lblResf0.TabIndex = 9
@@ -2226,7 +2226,7 @@ Partial Class frmColSRC
         Me.lblResf18.Location = New System.Drawing.Point(220, 148)
         Me.lblResf18.Name = "lblResf18"
         Me.lblResf18.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf18.TabIndex = MAX_DATF
+        Me.lblResf18.TabIndex = 33
         Me.lblResf18.Text = "18"
         Me.lblResf18.TextAlign = System.Drawing.ContentAlignment.TopRight
         '

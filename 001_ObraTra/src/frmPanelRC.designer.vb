@@ -392,7 +392,7 @@ Partial Class frmPanelRC
         '
         Me.Label21.AutoSize = True
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(MAX_DATF, 190)
+        Me.Label21.Location = New System.Drawing.Point(24, 190)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(73, 12)
         Me.Label21.TabIndex = 42
@@ -443,7 +443,7 @@ Partial Class frmPanelRC
         '
         Me.Label13.AutoSize = True
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(MAX_DATF, 214)
+        Me.Label13.Location = New System.Drawing.Point(24, 214)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(85, 12)
         Me.Label13.TabIndex = 38
@@ -557,7 +557,7 @@ Partial Class frmPanelRC
         Me.Label43.ForeColor = System.Drawing.Color.Gray
         Me.Label43.Location = New System.Drawing.Point(244, 82)
         Me.Label43.Name = "Label43"
-        Me.Label43.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label43.Size = New System.Drawing.Size(19, 12)
         Me.Label43.TabIndex = 38
         Me.Label43.Text = "kN"
         '
@@ -567,7 +567,7 @@ Partial Class frmPanelRC
         Me.Label42.ForeColor = System.Drawing.Color.Gray
         Me.Label42.Location = New System.Drawing.Point(148, 82)
         Me.Label42.Name = "Label42"
-        Me.Label42.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label42.Size = New System.Drawing.Size(19, 12)
         Me.Label42.TabIndex = 38
         Me.Label42.Text = "kN"
         '
@@ -577,7 +577,7 @@ Partial Class frmPanelRC
         Me.Label49.ForeColor = System.Drawing.Color.Gray
         Me.Label49.Location = New System.Drawing.Point(136, 214)
         Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label49.Size = New System.Drawing.Size(19, 12)
         Me.Label49.TabIndex = 38
         Me.Label49.Text = "kN"
         '
@@ -587,7 +587,7 @@ Partial Class frmPanelRC
         Me.Label50.ForeColor = System.Drawing.Color.Gray
         Me.Label50.Location = New System.Drawing.Point(236, 238)
         Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label50.Size = New System.Drawing.Size(19, 12)
         Me.Label50.TabIndex = 38
         Me.Label50.Text = "kN"
         '
@@ -597,7 +597,7 @@ Partial Class frmPanelRC
         Me.Label47.ForeColor = System.Drawing.Color.Gray
         Me.Label47.Location = New System.Drawing.Point(136, 190)
         Me.Label47.Name = "Label47"
-        Me.Label47.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label47.Size = New System.Drawing.Size(19, 12)
         Me.Label47.TabIndex = 38
         Me.Label47.Text = "kN"
         '
@@ -607,7 +607,7 @@ Partial Class frmPanelRC
         Me.Label45.ForeColor = System.Drawing.Color.Gray
         Me.Label45.Location = New System.Drawing.Point(118, 110)
         Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label45.Size = New System.Drawing.Size(19, 12)
         Me.Label45.TabIndex = 38
         Me.Label45.Text = "kN"
         '
@@ -617,7 +617,7 @@ Partial Class frmPanelRC
         Me.Label41.ForeColor = System.Drawing.Color.Gray
         Me.Label41.Location = New System.Drawing.Point(118, 34)
         Me.Label41.Name = "Label41"
-        Me.Label41.Size = New System.Drawing.Size(MAX_DATI, 12)
+        Me.Label41.Size = New System.Drawing.Size(19, 12)
         Me.Label41.TabIndex = 38
         Me.Label41.Text = "kN"
         '
@@ -932,7 +932,7 @@ Partial Class frmPanelRC
         Me.LabelDatf4.Location = New System.Drawing.Point(92, 120)
         Me.LabelDatf4.Name = "LabelDatf4"
         Me.LabelDatf4.Size = New System.Drawing.Size(64, 16)
-        Me.LabelDatf4.TabIndex = MAX_RESF
+        Me.LabelDatf4.TabIndex = 10
         Me.LabelDatf4.Text = "Datf4"
         Me.LabelDatf4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1119,7 +1119,7 @@ Partial Class frmPanelRC
         Me.LabelDatf9.Location = New System.Drawing.Point(160, 160)
         Me.LabelDatf9.Name = "LabelDatf9"
         Me.LabelDatf9.Size = New System.Drawing.Size(64, 16)
-        Me.LabelDatf9.TabIndex = MAX_DATF
+        Me.LabelDatf9.TabIndex = 24
         Me.LabelDatf9.Text = "Datf9"
         Me.LabelDatf9.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1198,7 +1198,7 @@ Partial Class frmPanelRC
         Me.LabelDatf6.Location = New System.Drawing.Point(92, 140)
         Me.LabelDatf6.Name = "LabelDatf6"
         Me.LabelDatf6.Size = New System.Drawing.Size(64, 16)
-        Me.LabelDatf6.TabIndex = MAX_DATI
+        Me.LabelDatf6.TabIndex = 19
         Me.LabelDatf6.Text = "Datf6"
         Me.LabelDatf6.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1247,7 +1247,7 @@ Partial Class frmPanelRC
         Me.Label37.Location = New System.Drawing.Point(20, 68)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(57, 12)
-        Me.Label37.TabIndex = MAX_DATF
+        Me.Label37.TabIndex = 24
         Me.Label37.Text = "計算結果"
         '
         'cboTitle
@@ -1284,7 +1284,7 @@ Partial Class frmPanelRC
         Me.Label1.Location = New System.Drawing.Point(20, 36)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(106, 12)
-        Me.Label1.TabIndex = MAX_DATI
+        Me.Label1.TabIndex = 19
         Me.Label1.Text = "表示する部材の種類"
         '
         'btnCalc0
@@ -1292,7 +1292,7 @@ Partial Class frmPanelRC
         Me.btnCalc0.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCalc0.Location = New System.Drawing.Point(20, 364)
         Me.btnCalc0.Name = "btnCalc0"
-        Me.btnCalc0.Size = New System.Drawing.Size(78, MAX_DATF)
+        Me.btnCalc0.Size = New System.Drawing.Size(78, 24)
         Me.btnCalc0.TabIndex = 18
         Me.btnCalc0.Text = "計算"
         '

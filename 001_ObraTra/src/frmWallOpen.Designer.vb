@@ -182,14 +182,14 @@ Partial Class frmWallOpen
         Me.btnPrint.Image = CType(resources.GetObject("btnPrint.Image"), System.Drawing.Image)
         Me.btnPrint.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPrint.Name = "btnPrint"
-        Me.btnPrint.Size = New System.Drawing.Size(23, MAX_DATF)
+        Me.btnPrint.Size = New System.Drawing.Size(23, 22)
         Me.btnPrint.Text = "ToolStripButton1"
         'btnPreview
         Me.btnPreview.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.btnPreview.Image = CType(resources.GetObject("btnPreview.Image"), System.Drawing.Image)
         Me.btnPreview.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPreview.Name = "btnPreview"
-        Me.btnPreview.Size = New System.Drawing.Size(23, MAX_DATF)
+        Me.btnPreview.Size = New System.Drawing.Size(23, 22)
         Me.btnPreview.Text = "ToolStripButton2"
         'ToolStripSeparator1
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
@@ -199,7 +199,7 @@ Partial Class frmWallOpen
         Me.btnBefore.Image = CType(resources.GetObject("btnBefore.Image"), System.Drawing.Image)
         Me.btnBefore.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnBefore.Name = "btnBefore"
-        Me.btnBefore.Size = New System.Drawing.Size(84, MAX_DATF)
+        Me.btnBefore.Size = New System.Drawing.Size(84, 22)
         Me.btnBefore.Text = "前のデータ"
         Me.btnBefore.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         'btnNext
@@ -207,7 +207,7 @@ Partial Class frmWallOpen
         Me.btnNext.Image = CType(resources.GetObject("btnNext.Image"), System.Drawing.Image)
         Me.btnNext.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnNext.Name = "btnNext"
-        Me.btnNext.Size = New System.Drawing.Size(84, MAX_DATF)
+        Me.btnNext.Size = New System.Drawing.Size(84, 22)
         Me.btnNext.Text = "次のデータ"
         Me.btnNext.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         'btnClose
@@ -215,7 +215,7 @@ Partial Class frmWallOpen
         Me.btnClose.Image = CType(resources.GetObject("btnClose.Image"), System.Drawing.Image)
         Me.btnClose.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(68, MAX_DATF)
+        Me.btnClose.Size = New System.Drawing.Size(68, 22)
         Me.btnClose.Text = "閉じる"
         Me.btnClose.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         'LabelCurData
@@ -327,7 +327,7 @@ Partial Class frmWallOpen
         Me.LabelDatf22.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDatf22.Location = New System.Drawing.Point(192, 356)
         Me.LabelDatf22.Name = "LabelDatf22"
-        Me.LabelDatf22.Size = New System.Drawing.Size(Sn, 12)
+        Me.LabelDatf22.Size = New System.Drawing.Size(39, 12)
         Me.LabelDatf22.TabIndex = 71
         Me.LabelDatf22.Text = "Datf22"
         'Label61
@@ -342,16 +342,16 @@ Partial Class frmWallOpen
         'Label44
         Me.Label44.AutoSize = True
         Me.Label44.ForeColor = System.Drawing.Color.Gray
-        Me.Label44.Location = New System.Drawing.Point(200, MAX_RESF)
+        Me.Label44.Location = New System.Drawing.Point(200, 28)
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(23, 12)
         Me.Label44.TabIndex = 70
         Me.Label44.Text = "mm"
         'Label34
         Me.Label34.AutoSize = True
-        Me.Label34.Location = New System.Drawing.Point(8, MAX_RESF)
+        Me.Label34.Location = New System.Drawing.Point(8, 28)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label34.Size = New System.Drawing.Size(29, 12)
         Me.Label34.TabIndex = 69
         Me.Label34.Text = "壁厚"
         'Label62
@@ -372,14 +372,14 @@ Partial Class frmWallOpen
         Me.Label57.AutoSize = True
         Me.Label57.Location = New System.Drawing.Point(136, 212)
         Me.Label57.Name = "Label57"
-        Me.Label57.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label57.Size = New System.Drawing.Size(39, 12)
         Me.Label57.TabIndex = 66
         Me.Label57.Text = "上の梁"
         'Label56
         Me.Label56.AutoSize = True
         Me.Label56.Location = New System.Drawing.Point(20, 212)
         Me.Label56.Name = "Label56"
-        Me.Label56.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label56.Size = New System.Drawing.Size(39, 12)
         Me.Label56.TabIndex = 65
         Me.Label56.Text = "下の梁"
         'LabelDatf21
@@ -387,20 +387,20 @@ Partial Class frmWallOpen
         Me.LabelDatf21.Location = New System.Drawing.Point(248, 328)
         Me.LabelDatf21.Name = "LabelDatf21"
         Me.LabelDatf21.Size = New System.Drawing.Size(40, 16)
-        Me.LabelDatf21.TabIndex = Dn
+        Me.LabelDatf21.TabIndex = 29
         Me.LabelDatf21.Text = "Datf21"
         'Label55
         Me.Label55.AutoSize = True
         Me.Label55.Location = New System.Drawing.Point(136, 192)
         Me.Label55.Name = "Label55"
-        Me.Label55.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label55.Size = New System.Drawing.Size(39, 12)
         Me.Label55.TabIndex = 64
         Me.Label55.Text = "右の柱"
         'Label54
         Me.Label54.AutoSize = True
         Me.Label54.Location = New System.Drawing.Point(20, 192)
         Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label54.Size = New System.Drawing.Size(39, 12)
         Me.Label54.TabIndex = 63
         Me.Label54.Text = "左の柱"
         'Label35
@@ -424,7 +424,7 @@ Partial Class frmWallOpen
         Me.Label43.Location = New System.Drawing.Point(24, 328)
         Me.Label43.Name = "Label43"
         Me.Label43.Size = New System.Drawing.Size(16, 14)
-        Me.Label43.TabIndex = MAX_RESF
+        Me.Label43.TabIndex = 28
         Me.Label43.Text = "lo"
         'Label36
         Me.Label36.AutoSize = True
@@ -432,7 +432,7 @@ Partial Class frmWallOpen
         Me.Label36.Location = New System.Drawing.Point(224, 328)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(21, 14)
-        Me.Label36.TabIndex = MAX_DATF
+        Me.Label36.TabIndex = 22
         Me.Label36.Text = "h1"
         'LabelDatf19
         Me.LabelDatf19.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -498,7 +498,7 @@ Partial Class frmWallOpen
         Me.Label51.AutoSize = True
         Me.Label51.Location = New System.Drawing.Point(44, 112)
         Me.Label51.Name = "Label51"
-        Me.Label51.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label51.Size = New System.Drawing.Size(29, 12)
         Me.Label51.TabIndex = 60
         Me.Label51.Text = "本数"
         'LabelDatf17
@@ -514,7 +514,7 @@ Partial Class frmWallOpen
         Me.cboBar3.FormattingEnabled = True
         Me.cboBar3.Location = New System.Drawing.Point(196, 140)
         Me.cboBar3.Name = "cboBar3"
-        Me.cboBar3.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.cboBar3.Size = New System.Drawing.Size(48, 22)
         Me.cboBar3.TabIndex = 59
         'cboBar2
         Me.cboBar2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -522,7 +522,7 @@ Partial Class frmWallOpen
         Me.cboBar2.FormattingEnabled = True
         Me.cboBar2.Location = New System.Drawing.Point(140, 140)
         Me.cboBar2.Name = "cboBar2"
-        Me.cboBar2.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.cboBar2.Size = New System.Drawing.Size(48, 22)
         Me.cboBar2.TabIndex = 58
         'LabelWari
         Me.LabelWari.AutoSize = True
@@ -537,7 +537,7 @@ Partial Class frmWallOpen
         Me.txtBar3.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
         Me.txtBar3.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.txtBar3.Name = "txtBar3"
-        Me.txtBar3.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.txtBar3.Size = New System.Drawing.Size(48, 22)
         Me.txtBar3.TabIndex = 57
         Me.txtBar3.Value = New Decimal(New Integer() {1, 0, 0, 0})
         'Label13
@@ -552,7 +552,7 @@ Partial Class frmWallOpen
         Me.Label50.AutoSize = True
         Me.Label50.Location = New System.Drawing.Point(200, 92)
         Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label50.Size = New System.Drawing.Size(39, 12)
         Me.Label50.TabIndex = 56
         Me.Label50.Text = "斜め筋"
         'LabelDatf16
@@ -621,21 +621,21 @@ Partial Class frmWallOpen
         Me.txtBar2.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
         Me.txtBar2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.txtBar2.Name = "txtBar2"
-        Me.txtBar2.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.txtBar2.Size = New System.Drawing.Size(48, 22)
         Me.txtBar2.TabIndex = 55
         Me.txtBar2.Value = New Decimal(New Integer() {1, 0, 0, 0})
         'Label47
         Me.Label47.AutoSize = True
         Me.Label47.Location = New System.Drawing.Point(144, 92)
         Me.Label47.Name = "Label47"
-        Me.Label47.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label47.Size = New System.Drawing.Size(29, 12)
         Me.Label47.TabIndex = 54
         Me.Label47.Text = "横筋"
         'Label24
         Me.Label24.AutoSize = True
         Me.Label24.Location = New System.Drawing.Point(92, 92)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label24.Size = New System.Drawing.Size(29, 12)
         Me.Label24.TabIndex = 53
         Me.Label24.Text = "縦筋"
         'LabelDatf13
@@ -650,7 +650,7 @@ Partial Class frmWallOpen
         Me.LabelDatf11.Location = New System.Drawing.Point(180, 210)
         Me.LabelDatf11.Name = "LabelDatf11"
         Me.LabelDatf11.Size = New System.Drawing.Size(64, 16)
-        Me.LabelDatf11.TabIndex = Dn
+        Me.LabelDatf11.TabIndex = 29
         Me.LabelDatf11.Text = "Datf11"
         'LabelDatf7
         Me.LabelDatf7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -684,7 +684,7 @@ Partial Class frmWallOpen
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(44, 68)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label6.Size = New System.Drawing.Size(29, 12)
         Me.Label6.TabIndex = 51
         Me.Label6.Text = "縦筋"
         'LabelDatf12
@@ -698,7 +698,7 @@ Partial Class frmWallOpen
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(76, 48)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label25.Size = New System.Drawing.Size(29, 12)
         Me.Label25.TabIndex = 14
         Me.Label25.Text = "左側"
         'Label15
@@ -717,7 +717,7 @@ Partial Class frmWallOpen
         Me.LabelDatf10.Text = "Datf10"
         'Label14
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(116, MAX_RESF)
+        Me.Label14.Location = New System.Drawing.Point(116, 28)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(81, 12)
         Me.Label14.TabIndex = 36
@@ -743,8 +743,8 @@ Partial Class frmWallOpen
         Me.txtBar1.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
         Me.txtBar1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.txtBar1.Name = "txtBar1"
-        Me.txtBar1.Size = New System.Drawing.Size(48, MAX_DATF)
-        Me.txtBar1.TabIndex = Rn
+        Me.txtBar1.Size = New System.Drawing.Size(48, 22)
+        Me.txtBar1.TabIndex = 49
         Me.txtBar1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         'LabelDatf1
         Me.LabelDatf1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -765,14 +765,14 @@ Partial Class frmWallOpen
         Me.LabelDatf9.Location = New System.Drawing.Point(180, 190)
         Me.LabelDatf9.Name = "LabelDatf9"
         Me.LabelDatf9.Size = New System.Drawing.Size(64, 16)
-        Me.LabelDatf9.TabIndex = Sn
+        Me.LabelDatf9.TabIndex = 39
         Me.LabelDatf9.Text = "Datf9"
         'cboBar1
         Me.cboBar1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboBar1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboBar1.Location = New System.Drawing.Point(84, 140)
         Me.cboBar1.Name = "cboBar1"
-        Me.cboBar1.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.cboBar1.Size = New System.Drawing.Size(48, 22)
         Me.cboBar1.TabIndex = 47
         'Label4
         Me.Label4.AutoSize = True
@@ -800,28 +800,28 @@ Partial Class frmWallOpen
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(164, 48)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label3.Size = New System.Drawing.Size(29, 12)
         Me.Label3.TabIndex = 19
         Me.Label3.Text = "右側"
         'LabelT
         Me.LabelT.AutoSize = True
         Me.LabelT.Location = New System.Drawing.Point(8, 68)
         Me.LabelT.Name = "LabelT"
-        Me.LabelT.Size = New System.Drawing.Size(Dn, 12)
+        Me.LabelT.Size = New System.Drawing.Size(29, 12)
         Me.LabelT.TabIndex = 1
         Me.LabelT.Text = "壁筋"
         'LabelH
         Me.LabelH.AutoSize = True
         Me.LabelH.Location = New System.Drawing.Point(120, 8)
         Me.LabelH.Name = "LabelH"
-        Me.LabelH.Size = New System.Drawing.Size(Dn, 12)
+        Me.LabelH.Size = New System.Drawing.Size(29, 12)
         Me.LabelH.TabIndex = 7
         Me.LabelH.Text = "階高"
         'LabelBar
         Me.LabelBar.AutoSize = True
         Me.LabelBar.Location = New System.Drawing.Point(164, 68)
         Me.LabelBar.Name = "LabelBar"
-        Me.LabelBar.Size = New System.Drawing.Size(Dn, 12)
+        Me.LabelBar.Size = New System.Drawing.Size(29, 12)
         Me.LabelBar.TabIndex = 46
         Me.LabelBar.Text = "横筋"
         'Label10
@@ -850,7 +850,7 @@ Partial Class frmWallOpen
         'Label12
         Me.Label12.AutoSize = True
         Me.Label12.ForeColor = System.Drawing.Color.Gray
-        Me.Label12.Location = New System.Drawing.Point(40, MAX_RESF)
+        Me.Label12.Location = New System.Drawing.Point(40, 28)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(23, 12)
         Me.Label12.TabIndex = 6
@@ -872,7 +872,7 @@ Partial Class frmWallOpen
         Me.Label38.AutoSize = True
         Me.Label38.Location = New System.Drawing.Point(72, 64)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(Sn, 12)
+        Me.Label38.Size = New System.Drawing.Size(39, 12)
         Me.Label38.TabIndex = 18
         Me.Label38.Text = "警告 ："
         'Label37
@@ -889,7 +889,7 @@ Partial Class frmWallOpen
         Me.cboTitle.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboTitle.Location = New System.Drawing.Point(388, 32)
         Me.cboTitle.Name = "cboTitle"
-        Me.cboTitle.Size = New System.Drawing.Size(192, MAX_DATF)
+        Me.cboTitle.Size = New System.Drawing.Size(192, 22)
         Me.cboTitle.TabIndex = 24
         'Label2
         Me.Label2.AutoSize = True
@@ -904,8 +904,8 @@ Partial Class frmWallOpen
         Me.cboMode.Items.AddRange(New Object() {"出力指定がある全部材", "ＮＧ部材のみ"})
         Me.cboMode.Location = New System.Drawing.Point(128, 32)
         Me.cboMode.Name = "cboMode"
-        Me.cboMode.Size = New System.Drawing.Size(144, MAX_DATF)
-        Me.cboMode.TabIndex = MAX_DATF
+        Me.cboMode.Size = New System.Drawing.Size(144, 22)
+        Me.cboMode.TabIndex = 22
         'Label1
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(12, 36)
@@ -1048,7 +1048,7 @@ Partial Class frmWallOpen
         Me.Label65.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label65.Location = New System.Drawing.Point(20, 334)
         Me.Label65.Name = "Label65"
-        Me.Label65.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label65.Size = New System.Drawing.Size(29, 12)
         Me.Label65.TabIndex = 53
         Me.Label65.Text = "耐力"
         'Label64
@@ -1056,7 +1056,7 @@ Partial Class frmWallOpen
         Me.Label64.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label64.Location = New System.Drawing.Point(20, 290)
         Me.Label64.Name = "Label64"
-        Me.Label64.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label64.Size = New System.Drawing.Size(29, 12)
         Me.Label64.TabIndex = 52
         Me.Label64.Text = "耐力"
         'Label74
@@ -1090,8 +1090,8 @@ Partial Class frmWallOpen
         Me.Label45.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label45.Location = New System.Drawing.Point(160, 224)
         Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(Dn, 12)
-        Me.Label45.TabIndex = Rn
+        Me.Label45.Size = New System.Drawing.Size(29, 12)
+        Me.Label45.TabIndex = 49
         Me.Label45.Text = "右下"
         'lblResf23
         Me.lblResf23.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1184,8 +1184,8 @@ Partial Class frmWallOpen
         Me.Label49.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label49.Location = New System.Drawing.Point(160, 204)
         Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(Dn, 12)
-        Me.Label49.TabIndex = Dn
+        Me.Label49.Size = New System.Drawing.Size(29, 12)
+        Me.Label49.TabIndex = 29
         Me.Label49.Text = "左下"
         'Label48
         Me.Label48.AutoSize = True
@@ -1194,7 +1194,7 @@ Partial Class frmWallOpen
         Me.Label48.Location = New System.Drawing.Point(96, 8)
         Me.Label48.Name = "Label48"
         Me.Label48.Size = New System.Drawing.Size(23, 14)
-        Me.Label48.TabIndex = MAX_RESF
+        Me.Label48.TabIndex = 28
         Me.Label48.Text = "lop"
         'Label30
         Me.Label30.AutoSize = True
@@ -1202,7 +1202,7 @@ Partial Class frmWallOpen
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(156, 52)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label30.Size = New System.Drawing.Size(29, 12)
         Me.Label30.TabIndex = 26
         Me.Label30.Text = "壁筋"
         'Label29
@@ -1211,7 +1211,7 @@ Partial Class frmWallOpen
         Me.Label29.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label29.Location = New System.Drawing.Point(68, 204)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label29.Size = New System.Drawing.Size(29, 12)
         Me.Label29.TabIndex = 25
         Me.Label29.Text = "左上"
         'Label28
@@ -1220,7 +1220,7 @@ Partial Class frmWallOpen
         Me.Label28.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label28.Location = New System.Drawing.Point(20, 204)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label28.Size = New System.Drawing.Size(29, 12)
         Me.Label28.TabIndex = 24
         Me.Label28.Text = "耐力"
         'Label26
@@ -1231,7 +1231,7 @@ Partial Class frmWallOpen
         Me.Label26.Location = New System.Drawing.Point(8, 180)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(120, 12)
-        Me.Label26.TabIndex = MAX_DATF
+        Me.Label26.TabIndex = 22
         Me.Label26.Text = "隅角部の付加斜張力"
         'lblResf13
         Me.lblResf13.BackColor = System.Drawing.Color.Transparent
@@ -1325,7 +1325,7 @@ Partial Class frmWallOpen
         Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label16.Location = New System.Drawing.Point(196, 8)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(MAX_RESF, 14)
+        Me.Label16.Size = New System.Drawing.Size(28, 14)
         Me.Label16.TabIndex = 6
         Me.Label16.Text = "hop"
         'Label9
@@ -1334,7 +1334,7 @@ Partial Class frmWallOpen
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(68, 224)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label9.Size = New System.Drawing.Size(29, 12)
         Me.Label9.TabIndex = 3
         Me.Label9.Text = "右上"
         'Label7
@@ -1457,7 +1457,7 @@ Partial Class frmWallOpen
         Me.Label72.ForeColor = System.Drawing.Color.Gray
         Me.Label72.Location = New System.Drawing.Point(208, 32)
         Me.Label72.Name = "Label72"
-        Me.Label72.Size = New System.Drawing.Size(Dn, 12)
+        Me.Label72.Size = New System.Drawing.Size(29, 12)
         Me.Label72.TabIndex = 6
         Me.Label72.Text = "mm2"
         'Label31

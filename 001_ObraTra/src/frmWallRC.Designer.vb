@@ -152,7 +152,7 @@ Partial Class frmWallRC
         Me.btnPrint.Image = CType(resources.GetObject("btnPrint.Image"), System.Drawing.Image)
         Me.btnPrint.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPrint.Name = "btnPrint"
-        Me.btnPrint.Size = New System.Drawing.Size(23, MAX_DATF)
+        Me.btnPrint.Size = New System.Drawing.Size(23, 22)
         Me.btnPrint.Text = "ToolStripButton1"
         '
         'btnPreview
@@ -161,7 +161,7 @@ Partial Class frmWallRC
         Me.btnPreview.Image = CType(resources.GetObject("btnPreview.Image"), System.Drawing.Image)
         Me.btnPreview.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnPreview.Name = "btnPreview"
-        Me.btnPreview.Size = New System.Drawing.Size(23, MAX_DATF)
+        Me.btnPreview.Size = New System.Drawing.Size(23, 22)
         Me.btnPreview.Text = "ToolStripButton2"
         '
         'ToolStripSeparator1
@@ -175,7 +175,7 @@ Partial Class frmWallRC
         Me.btnBefore.Image = CType(resources.GetObject("btnBefore.Image"), System.Drawing.Image)
         Me.btnBefore.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnBefore.Name = "btnBefore"
-        Me.btnBefore.Size = New System.Drawing.Size(84, MAX_DATF)
+        Me.btnBefore.Size = New System.Drawing.Size(84, 22)
         Me.btnBefore.Text = "前のデータ"
         Me.btnBefore.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -185,7 +185,7 @@ Partial Class frmWallRC
         Me.btnNext.Image = CType(resources.GetObject("btnNext.Image"), System.Drawing.Image)
         Me.btnNext.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnNext.Name = "btnNext"
-        Me.btnNext.Size = New System.Drawing.Size(84, MAX_DATF)
+        Me.btnNext.Size = New System.Drawing.Size(84, 22)
         Me.btnNext.Text = "次のデータ"
         Me.btnNext.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -195,14 +195,14 @@ Partial Class frmWallRC
         Me.btnClose.Image = CType(resources.GetObject("btnClose.Image"), System.Drawing.Image)
         Me.btnClose.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(68, MAX_DATF)
+        Me.btnClose.Size = New System.Drawing.Size(68, 22)
         Me.btnClose.Text = "閉じる"
         Me.btnClose.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LabelCurData
         '
         Me.LabelCurData.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelCurData.Location = New System.Drawing.Point(556, Rn)
+        Me.LabelCurData.Location = New System.Drawing.Point(556, 36)
         Me.LabelCurData.Name = "LabelCurData"
         Me.LabelCurData.Size = New System.Drawing.Size(56, 16)
         Me.LabelCurData.TabIndex = 25
@@ -312,7 +312,7 @@ Partial Class frmWallRC
         '
         Me.Label46.AutoSize = True
         Me.Label46.ForeColor = System.Drawing.Color.Gray
-        Me.Label46.Location = New System.Drawing.Point(Rn, 330)
+        Me.Label46.Location = New System.Drawing.Point(36, 330)
         Me.Label46.Name = "Label46"
         Me.Label46.Size = New System.Drawing.Size(14, 12)
         Me.Label46.TabIndex = 32
@@ -343,7 +343,7 @@ Partial Class frmWallRC
         Me.LabelHashira.Location = New System.Drawing.Point(8, 86)
         Me.LabelHashira.Name = "LabelHashira"
         Me.LabelHashira.Size = New System.Drawing.Size(51, 12)
-        Me.LabelHashira.TabIndex = MAX_RESF
+        Me.LabelHashira.TabIndex = 13
         Me.LabelHashira.Text = "柱の断面"
         '
         'Label44
@@ -353,7 +353,7 @@ Partial Class frmWallRC
         Me.Label44.Location = New System.Drawing.Point(140, 310)
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(14, 12)
-        Me.Label44.TabIndex = Sn
+        Me.Label44.TabIndex = 30
         Me.Label44.Text = "m"
         '
         'Label6
@@ -380,7 +380,7 @@ Partial Class frmWallRC
         Me.LabelBDL.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelBDL.Location = New System.Drawing.Point(104, 84)
         Me.LabelBDL.Name = "LabelBDL"
-        Me.LabelBDL.Size = New System.Drawing.Size(Rn, 14)
+        Me.LabelBDL.Size = New System.Drawing.Size(36, 14)
         Me.LabelBDL.TabIndex = 15
         Me.LabelBDL.Text = "B x D"
         '
@@ -390,7 +390,7 @@ Partial Class frmWallRC
         Me.Label43.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label43.Location = New System.Drawing.Point(108, 328)
         Me.Label43.Name = "Label43"
-        Me.Label43.Size = New System.Drawing.Size(MAX_RESF, 14)
+        Me.Label43.Size = New System.Drawing.Size(13, 14)
         Me.Label43.TabIndex = 28
         Me.Label43.Text = "λ"
         '
@@ -437,7 +437,7 @@ Partial Class frmWallRC
         Me.Label5.ForeColor = System.Drawing.Color.Gray
         Me.Label5.Location = New System.Drawing.Point(172, 32)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(MAX_RESF, 12)
+        Me.Label5.Size = New System.Drawing.Size(13, 12)
         Me.Label5.TabIndex = 48
         Me.Label5.Text = "@"
         '
@@ -503,7 +503,7 @@ Partial Class frmWallRC
         Me.Label36.Location = New System.Drawing.Point(20, 308)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(32, 14)
-        Me.Label36.TabIndex = MAX_DATF
+        Me.Label36.TabIndex = 22
         Me.Label36.Text = "Σ ho"
         '
         'txtDati
@@ -513,7 +513,7 @@ Partial Class frmWallRC
         Me.txtDati.Location = New System.Drawing.Point(188, 28)
         Me.txtDati.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati.Name = "txtDati"
-        Me.txtDati.Size = New System.Drawing.Size(48, MAX_DATF)
+        Me.txtDati.Size = New System.Drawing.Size(48, 22)
         Me.txtDati.TabIndex = 49
         '
         'Label40
@@ -522,7 +522,7 @@ Partial Class frmWallRC
         Me.Label40.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label40.Location = New System.Drawing.Point(20, 284)
         Me.Label40.Name = "Label40"
-        Me.Label40.Size = New System.Drawing.Size(63, MAX_RESF)
+        Me.Label40.Size = New System.Drawing.Size(63, 13)
         Me.Label40.TabIndex = 21
         Me.Label40.Text = "r3 の適用 ："
         '
@@ -549,7 +549,7 @@ Partial Class frmWallRC
         Me.Label14.Location = New System.Drawing.Point(80, 168)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(40, 16)
-        Me.Label14.TabIndex = Rn
+        Me.Label14.TabIndex = 36
         Me.Label14.Text = "左側 ："
         '
         'Label35
@@ -588,7 +588,7 @@ Partial Class frmWallRC
         Me.cboBar1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboBar1.Location = New System.Drawing.Point(92, 28)
         Me.cboBar1.Name = "cboBar1"
-        Me.cboBar1.Size = New System.Drawing.Size(72, MAX_DATF)
+        Me.cboBar1.Size = New System.Drawing.Size(72, 22)
         Me.cboBar1.TabIndex = 47
         '
         'LabelDatf16
@@ -671,7 +671,7 @@ Partial Class frmWallRC
         Me.LabelDatf14.Location = New System.Drawing.Point(52, 260)
         Me.LabelDatf14.Name = "LabelDatf14"
         Me.LabelDatf14.Size = New System.Drawing.Size(44, 16)
-        Me.LabelDatf14.TabIndex = MAX_RESF
+        Me.LabelDatf14.TabIndex = 13
         Me.LabelDatf14.Text = "Datf14"
         '
         'LabelHPR
@@ -681,7 +681,7 @@ Partial Class frmWallRC
         Me.LabelHPR.Location = New System.Drawing.Point(104, 144)
         Me.LabelHPR.Name = "LabelHPR"
         Me.LabelHPR.Size = New System.Drawing.Size(40, 14)
-        Me.LabelHPR.TabIndex = MAX_DATF
+        Me.LabelHPR.TabIndex = 22
         Me.LabelHPR.Text = "HOOP"
         '
         'LabelDatf13
@@ -753,7 +753,7 @@ Partial Class frmWallRC
         '
         Me.Label27.AutoSize = True
         Me.Label27.ForeColor = System.Drawing.Color.Gray
-        Me.Label27.Location = New System.Drawing.Point(Rn, 242)
+        Me.Label27.Location = New System.Drawing.Point(36, 242)
         Me.Label27.Name = "Label27"
         Me.Label27.Size = New System.Drawing.Size(14, 12)
         Me.Label27.TabIndex = 12
@@ -785,7 +785,7 @@ Partial Class frmWallRC
         Me.LabelBDR.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelBDR.Location = New System.Drawing.Point(104, 124)
         Me.LabelBDR.Name = "LabelBDR"
-        Me.LabelBDR.Size = New System.Drawing.Size(Rn, 14)
+        Me.LabelBDR.Size = New System.Drawing.Size(36, 14)
         Me.LabelBDR.TabIndex = 20
         Me.LabelBDR.Text = "B x D"
         '
@@ -793,7 +793,7 @@ Partial Class frmWallRC
         '
         Me.Label10.AutoSize = True
         Me.Label10.ForeColor = System.Drawing.Color.Gray
-        Me.Label10.Location = New System.Drawing.Point(Rn, 262)
+        Me.Label10.Location = New System.Drawing.Point(36, 262)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(14, 12)
         Me.Label10.TabIndex = 9
@@ -878,7 +878,7 @@ Partial Class frmWallRC
         Me.LabelDatf8.Location = New System.Drawing.Point(120, 168)
         Me.LabelDatf8.Name = "LabelDatf8"
         Me.LabelDatf8.Size = New System.Drawing.Size(28, 16)
-        Me.LabelDatf8.TabIndex = Dn
+        Me.LabelDatf8.TabIndex = 37
         Me.LabelDatf8.Text = "Datf8"
         '
         'LabelBar
@@ -924,13 +924,13 @@ Partial Class frmWallRC
         Me.cboTitle.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboTitle.Location = New System.Drawing.Point(384, 32)
         Me.cboTitle.Name = "cboTitle"
-        Me.cboTitle.Size = New System.Drawing.Size(164, MAX_DATF)
+        Me.cboTitle.Size = New System.Drawing.Size(164, 22)
         Me.cboTitle.TabIndex = 24
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(284, Rn)
+        Me.Label2.Location = New System.Drawing.Point(284, 36)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(90, 12)
         Me.Label2.TabIndex = 23
@@ -943,13 +943,13 @@ Partial Class frmWallRC
         Me.cboMode.Items.AddRange(New Object() {"出力指定がある全部材", "ＮＧ部材のみ"})
         Me.cboMode.Location = New System.Drawing.Point(124, 32)
         Me.cboMode.Name = "cboMode"
-        Me.cboMode.Size = New System.Drawing.Size(144, MAX_DATF)
-        Me.cboMode.TabIndex = MAX_DATF
+        Me.cboMode.Size = New System.Drawing.Size(144, 22)
+        Me.cboMode.TabIndex = 22
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(8, Rn)
+        Me.Label1.Location = New System.Drawing.Point(8, 36)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(106, 12)
         Me.Label1.TabIndex = 21
@@ -1087,7 +1087,7 @@ Partial Class frmWallRC
         Me.Label26.Location = New System.Drawing.Point(8, 252)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(69, 14)
-        Me.Label26.TabIndex = MAX_DATF
+        Me.Label26.TabIndex = 22
         Me.Label26.Text = "→ r ・ Qa ="
         '
         'lblResf13
@@ -1143,7 +1143,7 @@ Partial Class frmWallRC
         Me.Label20.Location = New System.Drawing.Point(104, 118)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(39, 12)
-        Me.Label20.TabIndex = MAX_RESF
+        Me.Label20.TabIndex = 13
         Me.Label20.Text = "左の柱"
         '
         'Label22
@@ -1154,7 +1154,7 @@ Partial Class frmWallRC
         Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label22.Location = New System.Drawing.Point(148, 136)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(MAX_DATF, 14)
+        Me.Label22.Size = New System.Drawing.Size(22, 14)
         Me.Label22.TabIndex = 12
         Me.Label22.Text = "Qc"
         '
@@ -1166,7 +1166,7 @@ Partial Class frmWallRC
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(148, 116)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(MAX_DATF, 14)
+        Me.Label19.Size = New System.Drawing.Size(22, 14)
         Me.Label19.TabIndex = 12
         Me.Label19.Text = "Qc"
         '

@@ -152,7 +152,7 @@ Partial Class frmWallSRC
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnPrint, Me.btnPreview, Me.ToolStripSeparator1, Me.btnBefore, Me.btnNext, Me.btnClose})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(634, MAX_DATF)
+        Me.ToolStrip1.Size = New System.Drawing.Size(634, 25)
         Me.ToolStrip1.TabIndex = 3
         Me.ToolStrip1.Text = "ToolStrip1"
         '
@@ -177,7 +177,7 @@ Partial Class frmWallSRC
         'ToolStripSeparator1
         '
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
-        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, MAX_DATF)
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
         '
         'btnBefore
         '
@@ -257,7 +257,7 @@ Partial Class frmWallSRC
         Me.Label37.Location = New System.Drawing.Point(12, 64)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(57, 12)
-        Me.Label37.TabIndex = MAX_RESF
+        Me.Label37.TabIndex = 15
         Me.Label37.Text = "計算結果"
         '
         'cboTitle
@@ -480,7 +480,7 @@ Partial Class frmWallSRC
         Me.Label29.Location = New System.Drawing.Point(104, 116)
         Me.Label29.Name = "Label29"
         Me.Label29.Size = New System.Drawing.Size(46, 14)
-        Me.Label29.TabIndex = MAX_DATF
+        Me.Label29.TabIndex = 25
         Me.Label29.Text = "( wsQa"
         '
         'Label13
@@ -534,7 +534,7 @@ Partial Class frmWallSRC
         Me.Label23.Location = New System.Drawing.Point(12, 180)
         Me.Label23.Name = "Label23"
         Me.Label23.Size = New System.Drawing.Size(38, 14)
-        Me.Label23.TabIndex = Rnmax
+        Me.Label23.TabIndex = 29
         Me.Label23.Text = "→ Qa"
         '
         'Label7
@@ -706,7 +706,7 @@ Partial Class frmWallSRC
         Me.lblResf3.Location = New System.Drawing.Point(64, 52)
         Me.lblResf3.Name = "lblResf3"
         Me.lblResf3.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf3.TabIndex = MAX_RESF
+        Me.lblResf3.TabIndex = 15
         Me.lblResf3.Text = "3"
         Me.lblResf3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -917,7 +917,7 @@ Partial Class frmWallSRC
         Me.PanelData1.Location = New System.Drawing.Point(268, 88)
         Me.PanelData1.Name = "PanelData1"
         Me.PanelData1.Size = New System.Drawing.Size(360, 328)
-        Me.PanelData1.TabIndex = MAX_DATF
+        Me.PanelData1.TabIndex = 25
         '
         'Label10
         '
@@ -959,8 +959,8 @@ Partial Class frmWallSRC
         Me.Label32.AutoSize = True
         Me.Label32.Location = New System.Drawing.Point(64, 170)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(Rnmax, 12)
-        Me.Label32.TabIndex = Rnmax
+        Me.Label32.Size = New System.Drawing.Size(29, 12)
+        Me.Label32.TabIndex = 29
         Me.Label32.Text = "鉄骨"
         '
         'Label11
@@ -1036,7 +1036,7 @@ Partial Class frmWallSRC
         Me.Label40.ForeColor = System.Drawing.Color.Gray
         Me.Label40.Location = New System.Drawing.Point(112, 60)
         Me.Label40.Name = "Label40"
-        Me.Label40.Size = New System.Drawing.Size(Rnmax, 12)
+        Me.Label40.Size = New System.Drawing.Size(29, 12)
         Me.Label40.TabIndex = 21
         Me.Label40.Text = "mm2"
         '
@@ -1102,7 +1102,7 @@ Partial Class frmWallSRC
         Me.Label58.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label58.Location = New System.Drawing.Point(116, 284)
         Me.Label58.Name = "Label58"
-        Me.Label58.Size = New System.Drawing.Size(MAX_DATF, 14)
+        Me.Label58.Size = New System.Drawing.Size(25, 14)
         Me.Label58.TabIndex = 44
         Me.Label58.Text = "Σ h"
         '
@@ -1140,7 +1140,7 @@ Partial Class frmWallSRC
         Me.LabelDatf17.Location = New System.Drawing.Point(132, 236)
         Me.LabelDatf17.Name = "LabelDatf17"
         Me.LabelDatf17.Size = New System.Drawing.Size(40, 16)
-        Me.LabelDatf17.TabIndex = Dnmax
+        Me.LabelDatf17.TabIndex = 54
         Me.LabelDatf17.Text = "17"
         '
         'Label3
@@ -1148,7 +1148,7 @@ Partial Class frmWallSRC
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(244, 132)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(Rnmax, 12)
+        Me.Label3.Size = New System.Drawing.Size(29, 12)
         Me.Label3.TabIndex = 33
         Me.Label3.Text = "右側"
         '
@@ -1280,7 +1280,7 @@ Partial Class frmWallSRC
         Me.LabelHashira.Location = New System.Drawing.Point(8, 150)
         Me.LabelHashira.Name = "LabelHashira"
         Me.LabelHashira.Size = New System.Drawing.Size(51, 12)
-        Me.LabelHashira.TabIndex = MAX_DATF
+        Me.LabelHashira.TabIndex = 25
         Me.LabelHashira.Text = "柱の断面"
         '
         'Label64
@@ -1318,7 +1318,7 @@ Partial Class frmWallSRC
         Me.Label65.Location = New System.Drawing.Point(22, 236)
         Me.Label65.Name = "Label65"
         Me.Label65.Size = New System.Drawing.Size(9, 14)
-        Me.Label65.TabIndex = Snmax
+        Me.Label65.TabIndex = 34
         Me.Label65.Text = "l"
         '
         'LabelWari
@@ -1354,7 +1354,7 @@ Partial Class frmWallSRC
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(128, 132)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(Rnmax, 12)
+        Me.Label25.Size = New System.Drawing.Size(29, 12)
         Me.Label25.TabIndex = 26
         Me.Label25.Text = "左側"
         '
@@ -1448,7 +1448,7 @@ Partial Class frmWallSRC
         Me.LabelDatf8.Location = New System.Drawing.Point(232, 148)
         Me.LabelDatf8.Name = "LabelDatf8"
         Me.LabelDatf8.Size = New System.Drawing.Size(120, 16)
-        Me.LabelDatf8.TabIndex = Snmax
+        Me.LabelDatf8.TabIndex = 34
         Me.LabelDatf8.Text = "Datf8"
         '
         'Label4
@@ -1514,7 +1514,7 @@ Partial Class frmWallSRC
         Me.LabelDatf5.Location = New System.Drawing.Point(128, 108)
         Me.LabelDatf5.Name = "LabelDatf5"
         Me.LabelDatf5.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf5.TabIndex = Dnmax
+        Me.LabelDatf5.TabIndex = 54
         Me.LabelDatf5.Text = "5"
         '
         'LabelDatf6
@@ -1531,7 +1531,7 @@ Partial Class frmWallSRC
         Me.LabelT.AutoSize = True
         Me.LabelT.Location = New System.Drawing.Point(8, 8)
         Me.LabelT.Name = "LabelT"
-        Me.LabelT.Size = New System.Drawing.Size(Rnmax, 12)
+        Me.LabelT.Size = New System.Drawing.Size(29, 12)
         Me.LabelT.TabIndex = 1
         Me.LabelT.Text = "壁厚"
         '
@@ -1548,10 +1548,10 @@ Partial Class frmWallSRC
         'LabelBar
         '
         Me.LabelBar.AutoSize = True
-        Me.LabelBar.Location = New System.Drawing.Point(8, Snmax)
+        Me.LabelBar.Location = New System.Drawing.Point(8, 34)
         Me.LabelBar.Name = "LabelBar"
         Me.LabelBar.Size = New System.Drawing.Size(95, 12)
-        Me.LabelBar.TabIndex = MAX_RESF
+        Me.LabelBar.TabIndex = 15
         Me.LabelBar.Text = "壁の配筋 ( 横筋 )"
         '
         'frmWallSRC

@@ -295,7 +295,7 @@ Partial Class frmBeamWRC
         Me.btnSection.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnSection.Location = New System.Drawing.Point(180, 420)
         Me.btnSection.Name = "btnSection"
-        Me.btnSection.Size = New System.Drawing.Size(76, Snmax)
+        Me.btnSection.Size = New System.Drawing.Size(76, 24)
         Me.btnSection.TabIndex = 21
         Me.btnSection.Text = "断面の変更"
         '
@@ -316,7 +316,7 @@ Partial Class frmBeamWRC
         Me.Label39.Location = New System.Drawing.Point(308, 68)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(62, 12)
-        Me.Label39.TabIndex = MAX_RESF
+        Me.Label39.TabIndex = 31
         Me.Label39.Text = "基本データ"
         '
         'PanelData
@@ -742,7 +742,7 @@ Partial Class frmBeamWRC
         Me.LabelDatf15.Location = New System.Drawing.Point(112, 148)
         Me.LabelDatf15.Name = "LabelDatf15"
         Me.LabelDatf15.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf15.TabIndex = Dnmax
+        Me.LabelDatf15.TabIndex = 44
         Me.LabelDatf15.Text = "Datf15"
         Me.LabelDatf15.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -802,7 +802,7 @@ Partial Class frmBeamWRC
         Me.txtDati11.Location = New System.Drawing.Point(230, 336)
         Me.txtDati11.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati11.Name = "txtDati11"
-        Me.txtDati11.Size = New System.Drawing.Size(Dnmax, 22)
+        Me.txtDati11.Size = New System.Drawing.Size(44, 22)
         Me.txtDati11.TabIndex = 77
         Me.txtDati11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -903,7 +903,7 @@ Partial Class frmBeamWRC
         Me.LabelDatf13.Location = New System.Drawing.Point(280, 88)
         Me.LabelDatf13.Name = "LabelDatf13"
         Me.LabelDatf13.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf13.TabIndex = MAX_RESF
+        Me.LabelDatf13.TabIndex = 31
         Me.LabelDatf13.Text = "Datf13"
         Me.LabelDatf13.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -914,7 +914,7 @@ Partial Class frmBeamWRC
         Me.LabelDatf4.Location = New System.Drawing.Point(280, 28)
         Me.LabelDatf4.Name = "LabelDatf4"
         Me.LabelDatf4.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf4.TabIndex = Dn
+        Me.LabelDatf4.TabIndex = 10
         Me.LabelDatf4.Text = "Datf4"
         Me.LabelDatf4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -936,7 +936,7 @@ Partial Class frmBeamWRC
         Me.LabelDatf9.Location = New System.Drawing.Point(112, 108)
         Me.LabelDatf9.Name = "LabelDatf9"
         Me.LabelDatf9.Size = New System.Drawing.Size(60, 16)
-        Me.LabelDatf9.TabIndex = Snmax
+        Me.LabelDatf9.TabIndex = 24
         Me.LabelDatf9.Text = "Datf9"
         Me.LabelDatf9.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1108,7 +1108,7 @@ Partial Class frmBeamWRC
         Me.txtDati17.Location = New System.Drawing.Point(316, 336)
         Me.txtDati17.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati17.Name = "txtDati17"
-        Me.txtDati17.Size = New System.Drawing.Size(Dnmax, 22)
+        Me.txtDati17.Size = New System.Drawing.Size(44, 22)
         Me.txtDati17.TabIndex = 79
         Me.txtDati17.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1195,7 +1195,7 @@ Partial Class frmBeamWRC
         Me.txtDati5.Location = New System.Drawing.Point(146, 336)
         Me.txtDati5.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.txtDati5.Name = "txtDati5"
-        Me.txtDati5.Size = New System.Drawing.Size(Dnmax, 22)
+        Me.txtDati5.Size = New System.Drawing.Size(44, 22)
         Me.txtDati5.TabIndex = 75
         Me.txtDati5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1303,7 +1303,7 @@ Partial Class frmBeamWRC
         Me.cboMode.Location = New System.Drawing.Point(132, 32)
         Me.cboMode.Name = "cboMode"
         Me.cboMode.Size = New System.Drawing.Size(144, 22)
-        Me.cboMode.TabIndex = Snmax
+        Me.cboMode.TabIndex = 24
         '
         'Label1
         '
@@ -1577,7 +1577,7 @@ Partial Class frmBeamWRC
         Me.LabelPw.ForeColor = System.Drawing.SystemColors.ControlText
         Me.LabelPw.Location = New System.Drawing.Point(36, 264)
         Me.LabelPw.Name = "LabelPw"
-        Me.LabelPw.Size = New System.Drawing.Size(Snmax, 14)
+        Me.LabelPw.Size = New System.Drawing.Size(24, 14)
         Me.LabelPw.TabIndex = 38
         Me.LabelPw.Text = "pw"
         '
@@ -1676,7 +1676,7 @@ Partial Class frmBeamWRC
         Me.lblResf22.Location = New System.Drawing.Point(176, 200)
         Me.lblResf22.Name = "lblResf22"
         Me.lblResf22.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf22.TabIndex = Dnmax
+        Me.lblResf22.TabIndex = 44
         Me.lblResf22.Text = "22"
         Me.lblResf22.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1742,7 +1742,7 @@ Partial Class frmBeamWRC
         Me.lblResf3.Location = New System.Drawing.Point(124, 48)
         Me.lblResf3.Name = "lblResf3"
         Me.lblResf3.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf3.TabIndex = Dn
+        Me.lblResf3.TabIndex = 10
         Me.lblResf3.Text = "3"
         Me.lblResf3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2025,7 +2025,7 @@ Partial Class frmBeamWRC
         Me.lblResf11.Location = New System.Drawing.Point(176, 136)
         Me.lblResf11.Name = "lblResf11"
         Me.lblResf11.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf11.TabIndex = Snmax
+        Me.lblResf11.TabIndex = 24
         Me.lblResf11.Text = "11"
         Me.lblResf11.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2047,7 +2047,7 @@ Partial Class frmBeamWRC
         Me.lblResf13.Location = New System.Drawing.Point(124, 112)
         Me.lblResf13.Name = "lblResf13"
         Me.lblResf13.Size = New System.Drawing.Size(48, 16)
-        Me.lblResf13.TabIndex = MAX_RESF
+        Me.lblResf13.TabIndex = 31
         Me.lblResf13.Text = "13"
         Me.lblResf13.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2111,7 +2111,7 @@ Partial Class frmBeamWRC
         Me.btnCalc0.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCalc0.Location = New System.Drawing.Point(12, 420)
         Me.btnCalc0.Name = "btnCalc0"
-        Me.btnCalc0.Size = New System.Drawing.Size(76, Snmax)
+        Me.btnCalc0.Size = New System.Drawing.Size(76, 24)
         Me.btnCalc0.TabIndex = 19
         Me.btnCalc0.Text = "検定計算"
         '
@@ -2120,7 +2120,7 @@ Partial Class frmBeamWRC
         Me.btnCalc1.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCalc1.Location = New System.Drawing.Point(96, 420)
         Me.btnCalc1.Name = "btnCalc1"
-        Me.btnCalc1.Size = New System.Drawing.Size(76, Snmax)
+        Me.btnCalc1.Size = New System.Drawing.Size(76, 24)
         Me.btnCalc1.TabIndex = 20
         Me.btnCalc1.Text = "算定計算"
         '
