@@ -855,44 +855,44 @@ Partial Public Class frmBeamRC
     Function beam_180(ByVal g As Graphics) As Integer
         Dim datf(Dnmax) As Single
         Dim dati(Snmax) As Integer
-        Dim kei_mat(Dn - 1) As Integer
+        Dim opt(Dn - 1) As Integer
         Dim ret As Integer
 
         Dim m As Integer
         '（印刷範囲）
-        Dim pr_page_max, pr_data_max As Integer
-        Dim img_name As String
+        Dim page, first As Integer
+        Dim r_name As String
 
-        Dim ud(2) As Integer, urf(Rnmax) As Single
-        Dim tmp_buf As String
-        Dim bend_opt(10) As Integer
-        Dim img_filename As String
+        Dim ud(2) As Integer, resf(Rnmax) As Single
+        Dim title As String
+        Dim kei_mat(10) As Integer
+        Dim l_name As String
 
-        pr_page_max = pr_page_count
-        pr_data_max = pr_data_count
+        page = pr_page_count
+        first = pr_data_count
 
         cur_x = origin_x
         cur_y = origin_y
-        Call pr_page(g, pr_page_max)
-        Dim pn_list_y As Integer = 0
-        Dim pn_list_x As Integer = 0
+        Call pr_page(g, page)
+        Dim col As Integer = 0
+        Dim row As Integer = 0
         ' Printing starts from the first unprinted item. Returns the next index once the grid is
-        ' full (pr_yn per row; one row when pr_xn=1, otherwise two). Returns 0 when all items are
+        ' full (pr_yn per column; one column when pr_xn=1, otherwise two). Returns 0 when all items are
         ' printed or beam_ref fails.
-        For m = pr_data_max To counter
-            ret = beam_ref(datf, dati, urf, kei_mat, ud, tmp_buf, img_filename, img_name, bend_opt, m, 1) ' Get each data
+        For m = first To counter
+            ret = beam_ref(datf, dati, resf, opt, ud, title, l_name, r_name, kei_mat, m, 1) ' Get each data
             If ret > 0 Then
-                Call beam_181(g, datf, dati, urf, kei_mat, ud, tmp_buf, img_filename, img_name, bend_opt)
-                pn_list_x = pn_list_x + 1
-                If m < counter And pn_list_x = pr_yn Then
-                    pn_list_x = 0
-                    If pr_xn = 1 Or pn_list_y = 1 Then
+                Call beam_181(g, datf, dati, resf, opt, ud, title, l_name, r_name, kei_mat)
+                row = row + 1
+                If m < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return m + 1
                     Else
-                        pn_list_y = 1
+                        col = 1
                     End If
                 End If
-                pr_set_info(pn_list_y, pn_list_x)
+                pr_set_info(col, row)
             Else
                 Return 0
             End If
