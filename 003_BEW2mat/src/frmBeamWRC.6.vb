@@ -114,8 +114,8 @@ Partial Public Class frmBeamWRC
         cur_x = origin_x
         cur_y = origin_y
         Call pr_page(g, pr_page_count)
-        Dim pn_list_y As Integer = 0
-        Dim pn_list_x As Integer = 0
+        Dim col As Integer = 0
+        Dim row As Integer = 0
         ' Printing starts from the first unprinted member. Returns the next member once the page
         ' is full (pr_yn per column; one column when pr_xn=1, otherwise two). Returns 0 when all
         ' members are printed.
@@ -123,16 +123,16 @@ Partial Public Class frmBeamWRC
             ret = beam_ref(datf, dati, resf, opt, ud, title, kei_mat, m, 1)
             If ret > 0 Then
                 Call beam_181(g, datf, dati, resf, opt, ud, title, kei_mat)
-                pn_list_x = pn_list_x + 1
-                If m < counter And pn_list_x = pr_yn Then
-                    pn_list_x = 0
-                    If pr_xn = 1 Or pn_list_y = 1 Then
+                row = row + 1
+                If m < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return m + 1
                     Else
-                        pn_list_y = 1
+                        col = 1
                     End If
                 End If
-                pr_set_info(pn_list_y, pn_list_x)
+                pr_set_info(col, row)
             Else
                 Return 0
             End If
