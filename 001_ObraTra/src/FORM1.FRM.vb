@@ -797,18 +797,18 @@ Partial Public Class frmBeamSRC
     '*   梁の曲げ耐力図
     '*************************
     Public Function beam_180(ByVal g As Graphics) As Integer
-        Dim ef_p(48) As Single
-        Dim kei(2, 7) As Single
-        Dim kaku(17) As Integer
-        Dim inx(8) As Integer
-        Dim info(10) As Integer
-        Dim atnl(4, (Dn1maxOld - 1)) As Single ' 梁の配筋データ
-        Dim atl(23) As Integer  ' 長期のデータ
-        Dim titl As String
-        Dim titl2 As String
-        Dim data_title As String
-        Dim atncl(4) As Integer ' 端部主筋の打設コン
-        Dim i, pq, p2, ix As Integer
+        Dim datf1(48) As Single
+        Dim datf2(2, 7) As Single
+        Dim dati1(17) As Integer
+        Dim dati2(8) As Integer
+        Dim kei_mat(10) As Integer
+        Dim resf(4, (Dn1maxOld - 1)) As Single ' 梁の配筋データ
+        Dim opt(23) As Integer  ' 長期のデータ
+        Dim l_name As String
+        Dim r_name As String
+        Dim title As String
+        Dim ud(4) As Integer ' 端部主筋の打設コン
+        Dim i, pq, first, row As Integer
 
         '///MAファイルの場合の対応, 2016/06/08追加
         Dim syori_no As Integer
@@ -818,21 +818,21 @@ Partial Public Class frmBeamSRC
 
         syori_no = 1
 
-        pq = pr_page_count : p2 = pr_data_count
+        pq = pr_page_count : first = pr_data_count
         cur_x = origin_x : cur_y = origin_y
         Call pr_page(g, pq)
-        pq = 0 : ix = 0
-        For i = p2 To counter
-            If beam_ref(ef_p, kei, kaku, inx, atnl, atl, atncl, data_title, titl, titl2, info, i, syori_no) > 0 Then
+        pq = 0 : row = 0
+        For i = first To counter
+            If beam_ref(datf1, datf2, dati1, dati2, resf, opt, ud, title, l_name, r_name, kei_mat, i, syori_no) > 0 Then
                 ' 再計算を行う
-                Call beam_181(g, ef_p, kei, kaku, inx, atnl, atl, atncl, data_title, titl, titl2, info)
-                ix = ix + 1
+                Call beam_181(g, datf1, datf2, dati1, dati2, resf, opt, ud, title, l_name, r_name, kei_mat)
+                row = row + 1
                 ' A full set of pr_yn results ends the call, returning i + 1 so printing resumes
                 ' there. If pr_xn is not 1 and pq is still 0, printing instead continues with pq =
                 ' 1.
-                If (i < counter) And (ix = pr_yn) Then
+                If (i < counter) And (row = pr_yn) Then
                     ' 次の頁へ
-                    ix = 0
+                    row = 0
                     If (pr_xn = 1) Or (pq = 1) Then
                         beam_180 = i + 1
                         Exit Function
@@ -840,7 +840,7 @@ Partial Public Class frmBeamSRC
                         pq = 1
                     End If
                 End If
-                Call pr_set_info(pq, ix)
+                Call pr_set_info(pq, row)
             Else
                 beam_180 = 0
                 Exit Function
