@@ -685,38 +685,38 @@ LoopE:
         dt = d8
     End Sub
     Public Function col_180(ByVal g As Graphics) As Integer
-        Dim datf1(44) As Single, datf2(44) As Single, e5(1, 7) As Single, dati1(13) As Integer, dati2(13) As Integer
-        Dim dati5(5) As Integer, sign_d(15) As Integer, msg_c(1) As Integer, exit_c As Integer
-        Dim tate1(1, 39) As Single, tate2(1, 39) As Single, txt_p As String, obj_c(10) As Integer
+        Dim datf11(44) As Single, datf12(44) As Single, datf2(1, 7) As Single, dati11(13) As Integer, dati12(13) As Integer
+        Dim dati2(5) As Integer, opt(15) As Integer, ud(1) As Integer, col As Integer
+        Dim resf1(1, 39) As Single, resf2(1, 39) As Single, title As String, kei_mat(10) As Integer
 
-        Dim kaisi As Integer, saisyu As Integer, i As Integer, dmy_i As Integer
+        Dim page As Integer, first As Integer, i As Integer, row As Integer
 
-        kaisi = ModMat.pr_page_count
-        saisyu = ModMat.pr_data_count
+        page = ModMat.pr_page_count
+        first = ModMat.pr_data_count
 
         ModMat.cur_x = ModMat.origin_x
         ModMat.cur_y = ModMat.origin_y
-        Call ModMat.pr_page(g, kaisi) '用紙別枠処理を行う
-        exit_c = 0 : dmy_i = 0
-        For i = saisyu To ModMat.counter
+        Call ModMat.pr_page(g, page) '用紙別枠処理を行う
+        col = 0 : row = 0
+        For i = first To ModMat.counter
             ' When col_ref fails, the function ends and returns 0, as it also does after the last
             ' item.
-            If col_ref(datf1, datf2, e5, dati1, dati2, dati5, sign_d, tate1, tate2, msg_c, txt_p, obj_c, i, 1) > 0 Then
-                Call col_181(g, datf1, datf2, e5, dati1, dati2, dati5, sign_d, tate1, tate2, msg_c, txt_p, obj_c)
-                dmy_i = dmy_i + 1
-                ' The first time the count reaches pr_yn, exit_c becomes 1 and printing continues.
+            If col_ref(datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, title, kei_mat, i, 1) > 0 Then
+                Call col_181(g, datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, title, kei_mat)
+                row = row + 1
+                ' The first time the count reaches pr_yn, col becomes 1 and printing continues.
                 ' The second time, or at once when pr_xn is 1, the page ends and the next index is
                 ' returned. At the last item no index is returned, so the caller never gets an
                 ' index past counter.
-                If i < ModMat.counter And dmy_i = ModMat.pr_yn Then
-                    dmy_i = 0
-                    If ModMat.pr_xn = 1 Or exit_c = 1 Then
+                If i < ModMat.counter And row = ModMat.pr_yn Then
+                    row = 0
+                    If ModMat.pr_xn = 1 Or col = 1 Then
                         Return i + 1
                     Else
-                        exit_c = 1
+                        col = 1
                     End If
                 End If
-                ModMat.pr_set_info(exit_c, dmy_i)
+                ModMat.pr_set_info(col, row)
             Else
                 Exit Function
             End If
