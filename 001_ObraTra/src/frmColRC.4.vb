@@ -1256,38 +1256,38 @@ LABEL33:
     ''' or less.
     ''' </summary>
     Function col_180(ByVal g As System.Drawing.Graphics) As Integer
-        Dim datf0(Dnmax) As Single
-        Dim datf(Dnmax) As Single
-        Dim kei_mat(22) As Integer
-        Dim err(22) As Integer
-        Dim i, ix, i0 As Integer
-        Dim pier(41) As Single
-        Dim item(41) As Single
-        Dim ltf As String
-        Dim bn(1) As Integer
-        Dim d(SnmaxOld - 1) As Integer
+        Dim datf1(Dnmax) As Single
+        Dim datf2(Dnmax) As Single
+        Dim dati1(22) As Integer
+        Dim dati2(22) As Integer
+        Dim i, page, first As Integer
+        Dim resf1(41) As Single
+        Dim resf2(41) As Single
+        Dim title As String
+        Dim ud(1) As Integer
+        Dim kei_mat(SnmaxOld - 1) As Integer
 
-        ix = pr_page_count
-        i0 = pr_data_count
+        page = pr_page_count
+        first = pr_data_count
         cur_x = origin_x : cur_y = origin_y
-        Call pr_page(g, ix)
-        Dim xc As Integer = 0
-        Dim yc As Integer = 0
+        Call pr_page(g, page)
+        Dim col As Integer = 0
+        Dim row As Integer = 0
 
-        For i = i0 To counter
-            If col_ref(datf0, datf, kei_mat, err, pier, item, bn, ltf, d, i, 1) > 0 Then
-                Call col_181(g, datf0, datf, kei_mat, err, pier, item, bn, ltf, d)
-                yc += 1
+        For i = first To counter
+            If col_ref(datf1, datf2, dati1, dati2, resf1, resf2, ud, title, kei_mat, i, 1) > 0 Then
+                Call col_181(g, datf1, datf2, dati1, dati2, resf1, resf2, ud, title, kei_mat)
+                row += 1
                 ' The last record never starts a new page.
-                If i < counter And yc = pr_yn Then
-                    yc = 0
-                    If pr_xn = 1 Or xc = 1 Then
+                If i < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return i + 1
                     Else
-                        xc = 1
+                        col = 1
                     End If
                 End If
-                pr_set_info(xc, yc)
+                pr_set_info(col, row)
             Else
                 Return 0
             End If
