@@ -663,36 +663,36 @@ Partial Public Class frmColS
     '------------------------------------------------------------------------------
     '------------------------------計算ファイル-------------------------------
     Public Function col_180(ByVal g As System.Drawing.Graphics) As Integer
-        Dim dt(40) As Single, r(12) As Integer, f(4) As Integer, j As Integer, m As Integer, n As Integer
-        Dim resf1(57) As Single, resf2(57) As Single, ncase(1) As Integer, counter As Integer
+        Dim datf1(40) As Single, dati(12) As Integer, opt(4) As Integer, j As Integer, row As Integer, col As Integer
+        Dim resf1(57) As Single, resf2(57) As Single, resi(1) As Integer, first As Integer
         Dim gcc As System.Drawing.Graphics
-        Dim c(7) As Single
-        Dim wkon As String
+        Dim datf2(7) As Single
+        Dim title As String
         gcc = g
         '------------------------------------------------------------------------------
-        Dim pref As Integer
+        Dim page As Integer
         ' Printing resumes at record pr_data_count. The function returns the next record when a
         ' page fills, or 0 when all are printed or col_ref fails.
-        pref = ModMat.pr_page_count
-        counter = ModMat.pr_data_count
+        page = ModMat.pr_page_count
+        first = ModMat.pr_data_count
 
         cur_x = origin_x : cur_y = origin_y
-        Call pr_page(gcc, pref)
-        For j = counter To ModMat.counter
-            If col_ref(dt, c, r, f, resf1, resf2, ncase, wkon, j, 1) > 0 Then
-                Call col_181(gcc, dt, c, r, f, resf1, resf2, ncase, wkon)
-                m = m + 1
-                ' m counts records in the current column. After pr_yn records, a one-column page
+        Call pr_page(gcc, page)
+        For j = first To ModMat.counter
+            If col_ref(datf1, datf2, dati, opt, resf1, resf2, resi, title, j, 1) > 0 Then
+                Call col_181(gcc, datf1, datf2, dati, opt, resf1, resf2, resi, title)
+                row = row + 1
+                ' row counts records in the current column. After pr_yn records, a one-column page
                 ' or the second column ends the page.
-                If j < ModMat.counter And m = pr_yn Then
-                    m = 0
-                    If pr_xn = 1 Or n = 1 Then
+                If j < ModMat.counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return j + 1
                     Else
-                        n = 1
+                        col = 1
                     End If
                 End If
-                pr_set_info(n, m)
+                pr_set_info(col, row)
             Else
                 Return 0
             End If
