@@ -3,39 +3,39 @@ Partial Public Class frmBaseS
 
 #Region "Basic Base Data print"
     Private Function base_180(ByVal g As Graphics) As Integer
-        Dim pyf(64) As Single, ff(7) As Single, dd(Sn) As Integer
+        Dim datf1(64) As Single, datf2(7) As Single, dati(Sn) As Integer
 
         '  Data set
-        Dim npp As Integer, wn As Integer, rs(59) As Single
+        Dim page As Integer, first As Integer, resf1(59) As Single
         Dim j As Integer
-        Dim j2 As Integer, j3 As Integer
+        Dim row As Integer, col As Integer
 
         '  Print Start
-        npp = pr_page_count 'each frame print data count
-        wn = pr_data_count  'Print start data count
+        page = pr_page_count 'page number
+        first = pr_data_count  'Print start data count
 
         cur_x = origin_x : cur_y = origin_y   'top part
-        pr_page(g, npp)             'New page
+        pr_page(g, page)             'New page
 
         '  each page loop
-        Dim ttl As String = Nothing
-        j3 = 0 : j2 = 0
-        For j = wn To counter
-            If base_ref(pyf, ff, dd, rs, ttl, j, 1) > 0 Then
+        Dim title As String = Nothing
+        col = 0 : row = 0
+        For j = first To counter
+            If base_ref(datf1, datf2, dati, resf1, title, j, 1) > 0 Then
                 '  Data Print
-                base_181(g, pyf, ff, dd, rs, ttl)
-                j2 = j2 + 1
+                base_181(g, datf1, datf2, dati, resf1, title)
+                row = row + 1
                 ' When the column fills and data remains, a single-column layout or a full second
                 ' column ends the page. The next start index is returned; otherwise printing moves
                 ' to the second column.
-                If j < counter And j2 = pr_yn Then  'yn : 1 page column
-                    j2 = 0
-                    If pr_xn = 1 Or j3 = 1 Then
+                If j < counter And row = pr_yn Then  'yn : 1 page column
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return j + 1
                     End If
-                    j3 = 1
+                    col = 1
                 End If
-                pr_set_info(j3, j2)
+                pr_set_info(col, row)
             Else
                 ' A record that base_ref rejects ends printing as if all data were done.
                 Return 0
