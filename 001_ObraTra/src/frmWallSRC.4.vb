@@ -266,37 +266,37 @@ Partial Public Class frmWallSRC
     ''' 0 when the records run out.
     ''' </summary>
     Private Function swall_180(ByVal g As Graphics) As Integer
-        Dim kk, i, n As Integer
-        Dim j_line, js As Integer
+        Dim page, first, n As Integer
+        Dim col, row As Integer
         Dim datf(Dnmax) As Single
         Dim dati(34) As Integer
-        Dim npf(10) As Integer
+        Dim kei_mat(10) As Integer
         Dim resf(Rnmax) As Single
-        Dim strs As String
+        Dim title As String
         '
-        kk = pr_page_count
-        i = pr_data_count
+        page = pr_page_count
+        first = pr_data_count
         '
         '計画書のタイトルはフォーム座標系で行う。（標準フォントで計画する）
         cur_x = origin_x : cur_y = origin_y  'タイトルの開始座標
         '
-        pr_page(g, kk) '頁の書式
+        pr_page(g, page) '頁の書式
         '
-        j_line = 0 : js = 0
-        For n = i To counter
-            If swall_ref(datf, dati, resf, strs, npf, n, 1) > 0 Then
-                swall_181(g, datf, dati, resf, strs, npf) : js = js + 1
+        col = 0 : row = 0
+        For n = first To counter
+            If swall_ref(datf, dati, resf, title, kei_mat, n, 1) > 0 Then
+                swall_181(g, datf, dati, resf, title, kei_mat) : row = row + 1
                 '
-                If n < counter And js = pr_yn Then
-                    js = 0
-                    If pr_xn = 1 Or j_line = 1 Then
+                If n < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         swall_180 = n + 1
                         Exit Function
                     Else
-                        j_line = 1 '段
+                        col = 1 '段
                     End If
                 End If
-                pr_set_info(j_line, js)
+                pr_set_info(col, row)
             Else
                 swall_180 = 0 'The data is exhausted.
                 Exit Function
