@@ -478,34 +478,34 @@ Partial Public Class frmWallOpen
     Private Function swall_180(ByVal g As System.Drawing.Graphics) As Integer
         Dim i As Integer, n As Integer
         Dim datf(29) As Single, dati(39) As Integer
-        Dim resf(49) As Single, title As String, ief(10) As Integer
-        Dim pg As Integer, id As Integer
-        pg = pr_page_count
-        id = pr_data_count
+        Dim resf(49) As Single, title As String, kei_mat(10) As Integer
+        Dim page As Integer, first As Integer
+        page = pr_page_count
+        first = pr_data_count
 
         cur_x = origin_x
         cur_y = origin_y
-        Call pr_page(g, pg)
+        Call pr_page(g, page)
 
-        Dim np As Integer, yc As Integer
-        np = 0
-        yc = 0
+        Dim col As Integer, row As Integer
+        col = 0
+        row = 0
 
-        For i = id To counter
-            n = swall_ref(datf, dati, resf, title, ief, i, 1)
+        For i = first To counter
+            n = swall_ref(datf, dati, resf, title, kei_mat, i, 1)
             If n > 0 Then
-                Call swall_181(g, datf, dati, resf, title, ief)
-                yc += 1
+                Call swall_181(g, datf, dati, resf, title, kei_mat)
+                row += 1
                 ' A column is full after pr_yn records. With one column per page, or with the
                 ' second column already used, the page ends and i+1 is returned.
-                If i < counter And yc = pr_yn Then
-                    yc = 0
-                    If pr_xn = 1 Or np = 1 Then
+                If i < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return i + 1
                     End If
-                    np = 1
+                    col = 1
                 End If
-                Call pr_set_info(np, yc)
+                Call pr_set_info(col, row)
             Else
                 Return 0
             End If
