@@ -542,25 +542,25 @@ Partial Public Class frmPanelRC
 
 
     Private Function panel_180(ByVal g As Graphics) As Integer
-        Dim iError As Integer, i As Integer, j As Integer
+        Dim first As Integer, i As Integer, j As Integer
         Dim datf(29) As Single, dati(29) As Integer
         Dim resf(29) As Single, title As String
-        Dim k_mat() As Integer
+        Dim kei_mat() As Integer
 
-        ReDim k_mat(10)
+        ReDim kei_mat(10)
         '/* ­ú­»»ÝðZbg· */
         j = pr_page_count
-        iError = pr_data_count
+        first = pr_data_count
         cur_x = origin_x
         cur_y = origin_y
         Call pr_page(g, j)
-        Dim yw2 As Integer = 0
+        Dim col As Integer = 0
         '/* ----- fìÁ ----- */
         j = 0
-        For i = iError To counter
+        For i = first To counter
             '/* ----- fîñÌÇÝì± ----- */
-            If panel_ref(datf, dati, resf, title, k_mat, i, 1) > 0 Then
-                Call panel_181(g, datf, dati, resf, title, k_mat)
+            If panel_ref(datf, dati, resf, title, kei_mat, i, 1) > 0 Then
+                Call panel_181(g, datf, dati, resf, title, kei_mat)
                 '/* Î½lÅÌo· */
                 j = j + 1
                 ' The i < counter test keeps the last record from producing a resume index.
@@ -568,17 +568,17 @@ Partial Public Class frmPanelRC
                     '/* ----- tÖÌ·Ú ----- */
                     j = 0
                     '/* ---------------------- */
-                    If pr_xn = 1 Or yw2 = 1 Then
+                    If pr_xn = 1 Or col = 1 Then
                         ' This returns the next record index so printing can resume on a new page.
                         ' It happens once pr_yn joints fill a column and no second column is free.
                         ' A return of 0 means all records were printed or a load failed.
                         panel_180 = i + 1
                         Exit Function
                     Else
-                        yw2 = 1
+                        col = 1
                     End If
                 End If
-                Call pr_set_info(yw2, j)
+                Call pr_set_info(col, j)
             Else
                 panel_180 = 0
                 Exit Function
