@@ -765,10 +765,10 @@ Public Class frmBrace
 
         Dim page As Integer
         Dim i As Integer
-        Dim nend As Integer
+        Dim first As Integer
 
         page = pr_page_count
-        nend = pr_data_count
+        first = pr_data_count
 
         cur_x = origin_x
         cur_y = origin_y
@@ -780,28 +780,28 @@ Public Class frmBrace
 
         Dim ret As Integer
         Dim title As String
-        Dim yn, xn As Integer
-        yn = 0
-        xn = 0
-        For i = nend To counter
+        Dim col, row As Integer
+        col = 0
+        row = 0
+        For i = first To counter
             ret = brace_ref(datf, dati, resf, title, i, 1)
             If ret > 0 Then
                 brace_181(g, datf, dati, resf, title)
-                xn = xn + 1
+                row = row + 1
 
-                ' xn counts rows in the current column. After pr_yn rows, printing moves to a
+                ' row counts rows in the current column. After pr_yn rows, printing moves to a
                 ' second column. The page is full after one column when pr_xn = 1, or after two
                 ' columns otherwise. The next page then starts at i + 1.
-                If i < counter And xn = pr_yn Then
-                    xn = 0
-                    If pr_xn = 1 Or yn = 1 Then
+                If i < counter And row = pr_yn Then
+                    row = 0
+                    If pr_xn = 1 Or col = 1 Then
                         Return i + 1
                     Else
-                        yn = 1
+                        col = 1
                     End If
                 End If
 
-                pr_set_info(yn, xn)
+                pr_set_info(col, row)
 
             Else
                 Return 0
