@@ -269,7 +269,7 @@ Partial Public Class frmBeamS
         Dim resi(5) As Integer
         Dim title As String
         Dim l_name As String, r_name As String
-        Dim mo_flag As Integer
+        Dim col As Integer
 
         j = pr_page_count  '現在の頁
         i = pr_data_count '印刷を開始する測点
@@ -277,7 +277,7 @@ Partial Public Class frmBeamS
         cur_y = origin_y '印刷開始のＹ座標
         Call pr_page(g, j)
         ' From here j counts the beams in the current block; it no longer holds the page number.
-        mo_flag = 0 : j = 0
+        col = 0 : j = 0
         For i = i To counter
             If beam_ref(datf1, datf2, dati, opt, resf, resi, title, _
                 l_name, r_name, i, 1) <= 0 Then Exit Function
@@ -287,15 +287,15 @@ Partial Public Class frmBeamS
             ' one.
             If i < counter And j = pr_yn Then
                 j = 0
-                If pr_xn = 1 Or mo_flag = 1 Then
+                If pr_xn = 1 Or col = 1 Then
                     ' This returns the index to resume from on the next page. A return of 0 means
                     ' all beams are printed.
                     Return i + 1
                 Else
-                    mo_flag = 1
+                    col = 1
                 End If
             End If
-            pr_set_info(mo_flag, j) '情報を設定
+            pr_set_info(col, j) '情報を設定
         Next i
         Return 0
     End Function
