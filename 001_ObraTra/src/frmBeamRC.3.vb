@@ -139,7 +139,7 @@ Partial Public Class frmBeamRC
         Dim t_datal(), t_sn(), t_datan() As Single
         Dim count2 As Integer
         Dim iy As Integer
-        Dim p1() As Integer
+        Dim kei_mat() As Integer
         Dim a1(), b1() As Integer
         Dim c1(,) As Single
         Dim d1() As Single
@@ -150,7 +150,7 @@ Partial Public Class frmBeamRC
         Dim ud(2) As Integer
 
         '///ＦＲＣ追加項目
-        Dim tisai(Rnmax + 1 - 1) As Single
+        Dim resf(Rnmax + 1 - 1) As Single
         '//異形鉄筋1999.06.03
         opt = New Integer(Dn - 1) {}
         '///ＦＲＣ追加項目
@@ -161,7 +161,7 @@ Partial Public Class frmBeamRC
         ' 2番目 短期付着の検討	
         ' 3番目 長期付着の検討	
         ' 4番目 SI(Site Information file)フォーマットの読み込み
-        p1 = New Integer(10) {}
+        kei_mat = New Integer(10) {}
         a1 = New Integer(1) {}
         b1 = New Integer(1) {}
         c1 = New Single(1, 1) {}
@@ -190,7 +190,7 @@ Partial Public Class frmBeamRC
         dati(18) = 4  '///90/10/01
         '///ＦＲＣ追加項目
         For i_loop = 0 To Rnmax
-            tisai(i_loop) = 0.0#
+            resf(i_loop) = 0.0#
         Next i_loop
         '///ＦＲＣ追加項目
 
@@ -206,7 +206,7 @@ Partial Public Class frmBeamRC
         line_text1 = LineInput(2)
         line_text2 = LineInput(2)
         line_text3 = LineInput(2)
-        Call get_kei_mat(line_text1, p1)
+        Call get_kei_mat(line_text1, kei_mat)
         '
         Call txt_to_val(line_text2, datal, count, 4)
         a1(0) = CInt(datal(0) + 0.1)
@@ -449,7 +449,7 @@ Partial Public Class frmBeamRC
             count2 = count2 + 1
             ' count2 is raised first so records are numbered from 1. It also counts members that
             ' beam_170 rejected, and the function returns that total.
-            b = beam_170(datf, dati, tisai, opt, ud, title, data_text2, data_text3, p1, count2)
+            b = beam_170(datf, dati, resf, opt, ud, title, data_text2, data_text3, kei_mat, count2)
             '内部ファイル数に応じたデータの書き込み
             '//2000.08.02
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
