@@ -333,11 +333,11 @@ Partial Public Class frmColRC
         Dim qnx() As Single
         Dim qny() As Single
         Dim qw() As Single
-        Dim conc(41) As Single, reinf(41) As Single
+        Dim resf1(41) As Single, resf2(41) As Single
         Dim kei_mat() As Integer
-        Dim db As Integer
-        Dim nn As String
-        Dim kind(1) As Integer
+        Dim n As Integer
+        Dim title As String
+        Dim ud(1) As Integer
         ReDim kei_mat(10), face(1), qs(1), qnx(2), qny(2), pq(1), qw(1), qf(1), f1(17), f2(17)
         For i = 0 To Dnmax
             dat1(i) = 0
@@ -348,8 +348,8 @@ Partial Public Class frmColRC
             dati2(i) = 0
         Next
         For i = 0 To 41
-            conc(i) = 0
-            reinf(i) = 0
+            resf1(i) = 0
+            resf2(i) = 0
         Next
         ' The file holds one kei_mat line, then two face lines (the first fills qnx, the second
         ' qny), then ten lines per member in the order read below.
@@ -376,12 +376,12 @@ Partial Public Class frmColRC
             pq(i) = f1(5)
         Next
         import = 1
-        db = 0
+        n = 0
         ' Arrays are reused between members without clearing, so a slot that a member's lines do
         ' not set keeps the previous member's value.
         While Not EOF(2)
             ss = LineInput(2)
-            nn = Trim(ss)
+            title = Trim(ss)
             ss = LineInput(2)
             txt_to_val(ss, f1, tp, 9)
             For i = 0 To 4
@@ -517,10 +517,10 @@ Partial Public Class frmColRC
             dati2(5) = dati1(5)
             dati2(10) = dati1(10)
             dati2(11) = dati1(11)
-            db = db + 1
-            ' Each member is saved as record db, counting from 1. With mode 1, col_170 would map
-            ' db through ng_index instead.
-            ret = col_170(dat1, dat2, dati1, dati2, conc, reinf, kind, nn, kei_mat, db)
+            n = n + 1
+            ' Each member is saved as record n, counting from 1. With mode 1, col_170 would map
+            ' n through ng_index instead.
+            ret = col_170(dat1, dat2, dati1, dati2, resf1, resf2, ud, title, kei_mat, n)
         End While
 
         Finally
@@ -529,7 +529,7 @@ Partial Public Class frmColRC
         End Try
         ' Returns the number of members saved, which is 0 when the file holds only the header
         ' lines.
-        import_data = db
+        import_data = n
     End Function
 #Region "断面"
     Private Sub col_import_mat(ByRef datf() As Single, ByRef dati() As Integer, ByRef face() As Integer, ByRef qs() As Integer, ByRef qnx() As Single, ByRef qny() As Single, ByRef pw() As Single, ByVal f1() As Single)
