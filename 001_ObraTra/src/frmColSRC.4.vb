@@ -534,7 +534,7 @@ Partial Public Class frmColSRC
         Dim opt(15) As Integer
         Dim yps As Single
         Dim yps_def As Integer
-        Dim kd1(10) As Integer
+        Dim kei_mat(10) As Integer
         Dim kd(0 To 10) As Integer
         Dim kn_b(1) As Integer
         Dim kn_h(1) As Integer
@@ -547,8 +547,8 @@ Partial Public Class frmColSRC
         Dim rsf2(1, 39) As Single
         Dim val_count As Integer
         Dim err_code As Integer
-        Dim job_name_in As String
-        Dim e_resrc(1) As Integer
+        Dim title As String
+        Dim ud(1) As Integer
 
         For i = 0 To 44
             dtf11(i) = 0
@@ -599,7 +599,7 @@ Partial Public Class frmColSRC
         FileOpen(2, FilExp, OpenMode.Input)
         Try
         buf = LineInput(2)
-        get_kei_mat(buf, kd1)
+        get_kei_mat(buf, kei_mat)
         buf = LineInput(2)
         txt_to_val(buf, mx, val_count, 2)
         ' Side 0 and side 1 figures come from the second and third header lines.
@@ -623,7 +623,7 @@ Partial Public Class frmColSRC
 
         istock = 0
         Do Until EOF(2)
-            job_name_in = LineInput(2)
+            title = LineInput(2)
             buf = LineInput(2)
             txt_to_val(buf, mx, val_count, 7)
             For jm = 0 To 4
@@ -821,7 +821,7 @@ Partial Public Class frmColSRC
 
             ' istock is 1-based and the col_170 return value is not checked; import stays 1 for
             ' the whole loop and is reset after the file is closed.
-            err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, e_resrc, job_name_in, kd1, istock)
+            err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, ud, title, kei_mat, istock)
 
         Loop
         Finally
