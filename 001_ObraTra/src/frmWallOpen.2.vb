@@ -744,7 +744,7 @@ Partial Public Class frmWallOpen
     '
     '   部材数を返す
     Public Function import_data() As Integer
-        Dim fpatht As String, fpathkei As String, fpathkei2 As String
+        Dim line_text1 As String, line_text2 As String, line_text3 As String
 
         ' swall_170 writes datf 0 to Dn, resf 0 to Rn and dati 0 to Sn, so Dn, Rn and Sn must not
         ' exceed 29, 49 and 39.
@@ -756,7 +756,7 @@ Partial Public Class frmWallOpen
 
         Dim s(17) As Single, fc(17) As Single, gy(17) As Single
 
-        Dim fdra(49) As Single
+        Dim wresf(49) As Single
 
         Dim i As Integer
 
@@ -767,7 +767,7 @@ Partial Public Class frmWallOpen
             widati(i) = 0
         Next i
         For i = 0 To Rn
-            fdra(i) = 0
+            wresf(i) = 0
         Next i
 
         ' File number 1 is the record file used by swall_170 and swall_ref, so the import text
@@ -775,19 +775,19 @@ Partial Public Class frmWallOpen
         ' cut short makes LineInput fail.
         Call FileOpen(2, FilExp, OpenMode.Input)
         Try
-        fpatht = LineInput(2)
-        fpathkei = LineInput(2)
+        line_text1 = LineInput(2)
+        line_text2 = LineInput(2)
 
-        Call get_kei_mat(fpatht, wkei_mat)
-        Call txt_to_val(fpathkei, s, wdn, 1)
+        Call get_kei_mat(line_text1, wkei_mat)
+        Call txt_to_val(line_text2, s, wdn, 1)
         wriat(0) = s(0)
         wriat(1) = s(1)
         import = 1
         memb_n = 0
         Do While EOF(2) = False
             wtitle = LineInput(2)
-            fpatht = LineInput(2)
-            Call txt_to_val(fpatht, s, wdn, 4)
+            line_text1 = LineInput(2)
+            Call txt_to_val(line_text1, s, wdn, 4)
             For i = 0 To 4
                 memb_index(i) = CInt(s(i) + 0.1)      '' index配列は捨てないで残しておく
             Next i
@@ -795,12 +795,12 @@ Partial Public Class frmWallOpen
             ' It picks one value of each pair, e.g. s(2) or s(3).
             index = memb_index(1)
 
-            fpatht = LineInput(2)
-            fpathkei = LineInput(2)
-            fpathkei2 = LineInput(2)
-            Call txt_to_val(fpatht, s, wdn, 9)
-            Call txt_to_val(fpathkei, gy, wdn, 7)
-            Call txt_to_val(fpathkei2, fc, wdn, 10)
+            line_text1 = LineInput(2)
+            line_text2 = LineInput(2)
+            line_text3 = LineInput(2)
+            Call txt_to_val(line_text1, s, wdn, 9)
+            Call txt_to_val(line_text2, gy, wdn, 7)
+            Call txt_to_val(line_text3, fc, wdn, 10)
 
             'Ls・Lz・Bx
             wdatf(3) = 10.0# * s(index)
@@ -831,8 +831,8 @@ Partial Public Class frmWallOpen
             widati(18) = CInt(fc(4) + 0.1)
 
             '開口情報
-            fpatht = LineInput(2)
-            Call txt_to_val(fpatht, s, wdn, 17)
+            line_text1 = LineInput(2)
+            Call txt_to_val(line_text1, s, wdn, 17)
             wdatf(0) = 10.0# * s(0)      'X
             wdatf(1) = 10.0# * s(1)      'Y
             wdatf(2) = 10.0# * s(3)      'Dx
@@ -853,7 +853,7 @@ Partial Public Class frmWallOpen
             memb_n = memb_n + 1
             ' swall_170 chooses its offset from mode, so mode must be 0 during import. A member
             ' rejected by swall_150 is still counted, but its record is not written.
-            Call swall_170(wdatf, widati, fdra, wtitle, wkei_mat, memb_n)
+            Call swall_170(wdatf, widati, wresf, wtitle, wkei_mat, memb_n)
         Loop
 
         Finally
