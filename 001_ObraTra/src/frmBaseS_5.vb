@@ -227,9 +227,9 @@ Partial Public Class frmBaseS
         Dim dati(14) As Integer
         Dim datf3() As Single
         Dim i As Integer, ll As Integer
-        Dim wf1(59) As Single
+        Dim resf1(59) As Single
         Dim s1 As String
-        Dim s2 As String
+        Dim title As String
         Dim k As Integer
         Dim l As Integer
 
@@ -244,7 +244,7 @@ Partial Public Class frmBaseS
             dati(i) = 0
         Next i
         For i = 0 To Rn
-            wf1(i) = 0
+            resf1(i) = 0
         Next i
 
         ' The file holds one header line, then seven lines per member: title, member numbers,
@@ -266,7 +266,7 @@ Partial Public Class frmBaseS
         n = 0
 
         Do While Not EOF(2)
-            s2 = LineInput(2)
+            title = LineInput(2)
             s1 = LineInput(2)
             Call txt_to_val(s1, datf3, l, 4)
             For i = 0 To 4
@@ -363,7 +363,7 @@ Partial Public Class frmBaseS
 
             n = n + 1
             ' Mode must be 0 here, since base_170 maps n through ng_index in mode 1.
-            k = base_170(datf0, datf2, dati, wf1, s2, n)           'プロジェクトファイル・データをセーブ
+            k = base_170(datf0, datf2, dati, resf1, title, n)           'プロジェクトファイル・データをセーブ
 
         Loop
         Finally
