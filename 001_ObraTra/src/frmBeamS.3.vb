@@ -411,9 +411,9 @@ Partial Public Class frmBeamS
         Dim dati1d(15) As Integer
         Dim j1d(), k1d(), l1d(), m1d(), n1d() As Single
         Dim resf1d(67) As Single
-        Dim resi1d(10) As Integer
+        Dim opt1d(10) As Integer
         Dim ret As Integer
-        Dim opt1d(5) As Integer
+        Dim resi1d(5) As Integer
         Dim rst As String
         Dim lname1, rname1 As String
         Dim ncbn, u0, v0 As Integer
@@ -442,15 +442,15 @@ Partial Public Class frmBeamS
         Next
 
         For i = 0 To 10
-            resi1d(i) = 0
+            opt1d(i) = 0
         Next
-        resi1d(2) = 1
-        resi1d(4) = 2
+        opt1d(2) = 1
+        opt1d(4) = 2
         For i = 0 To 67
             resf1d(i) = 0
         Next
         For i = 0 To 5
-            opt1d(i) = -1
+            resi1d(i) = -1
         Next
         For i = 0 To MaxHogo
             datfh(i) = 0
@@ -464,10 +464,10 @@ Partial Public Class frmBeamS
         Call txt_to_val(line1, j1d, ic, 3)            'タイトル(未使用)
         ' Integer fields arrive as Single and convert with rounding. The 0.1 offset only shifts
         ' values within 0.1 below a .5 boundary, for example 2.45 becomes 3.
-        resi1d(0) = j1d(0) + 0.1
-        resi1d(5) = j1d(1) + 0.1
+        opt1d(0) = j1d(0) + 0.1
+        opt1d(5) = j1d(1) + 0.1
         kc = j1d(2) + 0.1
-        resi1d(6) = j1d(3) + 0.1
+        opt1d(6) = j1d(3) + 0.1
         Call txt_to_val(line2, k1d, ic, 4)            'ｸﾗｽ    1:SS400
         datf1d(13) = k1d(0)         'クラス
 
@@ -482,9 +482,9 @@ Partial Public Class frmBeamS
         ' import is 1 only while the first member is written.
         import = 1
         ncbn = 0
-        ' Header defaults are kept so each member starts from them. resi1d is reused across
+        ' Header defaults are kept so each member starts from them. opt1d is reused across
         ' members and would otherwise carry the previous override.
-        u0 = resi1d(0) : v0 = resi1d(5)
+        u0 = opt1d(0) : v0 = opt1d(5)
         ' Each member takes seven lines: name, table 1, then five data lines. A file ending
         ' part-way through a member stops with a read error.
         Do While EOF(2) = False
@@ -549,26 +549,26 @@ Partial Public Class frmBeamS
             Next
             datf1d(1) = j1d(10)        'dx1
             datf1d(2) = j1d(11)        'dx2
-            resi1d(0) = u0
-            resi1d(5) = v0
+            opt1d(0) = u0
+            opt1d(5) = v0
             ' A positive value overrides the header default. The file value is 1-based and is
             ' stored 0-based, so 3 becomes 2.
             If j1d(12) > 0.1 Then
-                resi1d(0) = j1d(12) + 0.1
-                resi1d(0) = resi1d(0) - 1
+                opt1d(0) = j1d(12) + 0.1
+                opt1d(0) = opt1d(0) - 1
             End If
             If j1d(13) > 0.1 Then
-                resi1d(5) = j1d(13) + 0.1
-                resi1d(5) = resi1d(5) - 1
+                opt1d(5) = j1d(13) + 0.1
+                opt1d(5) = opt1d(5) - 1
             End If
             For i = 0 To 2
                 datf1d(i + 3) = j1d(14 + i) 'dx(17),dx(18),dx(19)
             Next
-            resi1d(4) = j1d(17) + 0.1
-            resi1d(7) = j1d(18) + 0.1
-            resi1d(8) = j1d(19) + 0.1
-            resi1d(9) = j1d(20) + 0.1
-            resi1d(10) = j1d(21) + 0.1   'pcf追加コードとしてのデータ(必要性？)
+            opt1d(4) = j1d(17) + 0.1
+            opt1d(7) = j1d(18) + 0.1
+            opt1d(8) = j1d(19) + 0.1
+            opt1d(9) = j1d(20) + 0.1
+            opt1d(10) = j1d(21) + 0.1   'pcf追加コードとしてのデータ(必要性？)
             '-------------------------------------------
             datf1d(29) = j1d(22)         'clsso
             datf1d(30) = j1d(23)         'clsso
@@ -633,7 +633,7 @@ Partial Public Class frmBeamS
             ' Record position follows mode; with mode 0, member number ncbn goes to record ncbn.
             ' If beam_150 rejects the member, nothing is written but ncbn still advances, so that
             ' record keeps its old bytes.
-            ret = beam_170(datf1d, datf2d, dati1d, resi1d, resf1d, opt1d, rst, lname1, rname1, ncbn)
+            ret = beam_170(datf1d, datf2d, dati1d, opt1d, resf1d, resi1d, rst, lname1, rname1, ncbn)
             import = 0
         Loop
         Finally
