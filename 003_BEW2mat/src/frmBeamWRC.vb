@@ -42,7 +42,7 @@ Partial Public Class frmBeamWRC
         Dim title_mat As String
         Dim title_tmp As String
         Dim line1, line2, line3, line4 As String
-        Dim tmp(Dn - 1) As Integer
+        Dim opt(Dn - 1) As Integer
         Dim sum As Integer
         Dim sum_cw, dcr_cw1, dcr_cw2 As Single
         Dim ret As Integer
@@ -83,13 +83,13 @@ Partial Public Class frmBeamWRC
         Next i
 
         For i = 0 To 9
-            tmp(i) = 0
+            opt(i) = 0
         Next i
 
-        tmp(1) = 100.0
-        tmp(2) = 200.0
-        tmp(3) = 1
-        tmp(4) = 0
+        opt(1) = 100.0
+        opt(2) = 200.0
+        opt(3) = 1
+        opt(4) = 0
 
         FileOpen(2, FilExp, OpenMode.Input)
         Try
@@ -131,11 +131,11 @@ Partial Public Class frmBeamWRC
 
             k = memb_index(1)
 
-            tmp(7) = dat_tmp5(6) + 0.1
-            If (tmp(7) > 1) Then
-                tmp(7) = 1
+            opt(7) = dat_tmp5(6) + 0.1
+            If (opt(7) > 1) Then
+                opt(7) = 1
             End If
-            tmp(9) = dat_tmp5(7) + 0.1
+            opt(9) = dat_tmp5(7) + 0.1
 
             line1 = LineInput(2)
             line2 = LineInput(2)
@@ -192,10 +192,10 @@ Partial Public Class frmBeamWRC
             datf(33) = dcr_cw2
             datf(36) = sum_cw
 
-            tmp(1) = 100.0
-            tmp(2) = 200.0
-            tmp(0) = ud_tmp(0) + 1
-            tmp(6) = dat_tmp6(10) + 0.1
+            opt(1) = 100.0
+            opt(2) = 200.0
+            opt(0) = ud_tmp(0) + 1
+            opt(6) = dat_tmp6(10) + 0.1
 
             dati(22) = dat_tmp6(11) + 0.1
             dati(23) = dat_tmp6(12) + 0.1
@@ -213,7 +213,7 @@ Partial Public Class frmBeamWRC
 
             datf(43) = dat_tmp7(10)
 
-            If (tmp(9) > 0) Then
+            If (opt(9) > 0) Then
                 datf(38) = -dat_tmp9(0)
                 datf(39) = dat_tmp9(1)
                 datf(40) = dat_tmp9(2)
@@ -225,7 +225,7 @@ Partial Public Class frmBeamWRC
             ' Counted before the call, so record numbers start at 1 whether or not the record
             ' passes.
             nd = nd + 1
-            sum = beam_170(datf, dati, resf, tmp, ud, title_mat, kei_mat, nd)
+            sum = beam_170(datf, dati, resf, opt, ud, title_mat, kei_mat, nd)
         Loop
         Finally
         FileClose(2)
@@ -246,12 +246,12 @@ Partial Public Class frmBeamWRC
         Dim rcd As Integer
         Dim dummy As Byte
         Dim i3 As Integer
-        Dim semiass As Integer
+        Dim ret As Integer
 
         dummy = 0
-        semiass = beam_150(datf, dati, resf, opt, ud, kei_mat)
+        ret = beam_150(datf, dati, resf, opt, ud, kei_mat)
 
-        If semiass = False Then
+        If ret = False Then
             beam_170 = 0
             Exit Function
         End If
