@@ -105,13 +105,13 @@ Partial Public Class frmColSRC
         Dim nptr As Integer ' put / get  pointer
         Dim pad As Byte = 0
 		
-		Dim i11, i12, i2, f00 As Integer
+		Dim i11, i12, i2, ret As Integer
 		
 		' The tiers are recalculated before saving. When col_150 returns 0 nothing is written, so
 		' the record already at this slot stays as it was.
-		f00 = col_150(datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, kei_mat)
+		ret = col_150(datf11, datf12, datf2, dati11, dati12, dati2, opt, resf1, resf2, ud, kei_mat)
 		
-		If f00 = 0 Then
+		If ret = 0 Then
 			col_170 = 0
 			Exit Function
 		End If
