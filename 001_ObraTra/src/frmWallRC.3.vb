@@ -345,7 +345,7 @@ Partial Public Class frmWallRC
     End Sub
     Public Function import_data() As Int32
         Dim ss As String, fg1 As String, fg2 As String, fg3 As String, nx As Int32
-        Dim datf(Dn) As Single, dati(Sn) As Int32, rd(Rn) As Single, i As Int32, r As Int32
+        Dim datf(Dn) As Single, dati(Sn) As Int32, resf(Rn) As Single, i As Int32, r As Int32
         Dim kei_mat(10) As Int32, data As Int32
         Dim kin(1, 1) As Single, wfc(14) As Single, wfs(14) As Single, tfs(14) As Single
         Dim id As Int32, title As String, wk_kei As String
@@ -357,7 +357,7 @@ Partial Public Class frmWallRC
             dati(i) = 0
         Next
         For i = 0 To Rn
-            rd(i) = 0.0#
+            resf(i) = 0.0#
         Next
         FileOpen(2, FilExp, OpenMode.Input)
         Try
@@ -440,7 +440,7 @@ Partial Public Class frmWallRC
             ' Records are numbered 1..nx in file order, and nx is returned as the record count.
             nx = nx + 1
             '書き込み
-            id = swall_170(datf, dati, rd, title, kei_mat, nx)
+            id = swall_170(datf, dati, resf, title, kei_mat, nx)
         Loop
         Finally
         Dim file(0) As Int32
