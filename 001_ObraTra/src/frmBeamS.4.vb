@@ -19,7 +19,7 @@ Partial Public Class frmBeamS
 		Dim bh2() As Single
 		Dim opm As Single
 		Dim datf() As Single
-		Dim mx, fb1 As Single
+		Dim Es, fb1 As Single
 		Dim nErr As Integer
 		Dim fs As Single
 		Dim mp() As Single
@@ -51,7 +51,7 @@ Partial Public Class frmBeamS
 			err_index(i) = 0
 		Next i
 		
-		set_young(mx)
+		set_young(Es)
 		stl_def()
 		
 		' datf10 needs Dn+1 = 31 elements.
@@ -631,18 +631,18 @@ Partial Public Class frmBeamS
 		If dati(12) = 0 Then
 			' A positive datf(23) replaces the computed load term.
 			If datf(23) > 0.1 Then
-				wb = 100.0 * datf(23) / (mx * bh2(1))
+				wb = 100.0 * datf(23) / (Es * bh2(1))
 			Else
-				wb = 5.0 * (datf(11) + datf(12)) * wa * wa * wa / (384.0 * mx * bh2(1))
+				wb = 5.0 * (datf(11) + datf(12)) * wa * wa * wa / (384.0 * Es * bh2(1))
 			End If
-			wc = 100.0 * (datf(6) + datf(8)) * wa * wa / (16.0 * mx * bh2(1))
+			wc = 100.0 * (datf(6) + datf(8)) * wa * wa / (16.0 * Es * bh2(1))
 			
 		Else
 			If datf(23) > 0.1 Then
-				wb = 100.0 * datf(23) / (mx * bh2(1))
+				wb = 100.0 * datf(23) / (Es * bh2(1))
 			Else
 				' Cantilever uses WL³/3EI with no end-moment term.
-				wb = (datf(11) + datf(12)) * wa * wa * wa / (3.0 * mx * bh2(1))
+				wb = (datf(11) + datf(12)) * wa * wa * wa / (3.0 * Es * bh2(1))
 			End If
 			wc = 0.0
 		End If
@@ -760,7 +760,7 @@ Partial Public Class frmBeamS
 	Private Sub beam_151(ByVal opt() As Integer, ByVal sp() As Single, ByRef resf() As Single)
 		Dim bf, sigmax As Single
 		Dim fb1 As Single = stl_f(opt(0))
-		Dim hj, huka, fun, ok, tw, tf, sigmax2, zp As Single
+		Dim hj, huka, fun, leg, tf, tw, sigmax2, zp As Single
 		
 		sh_zp(sp, zp)
 		resf(58) = fb1 * zp / 100.0    'tons
@@ -772,8 +772,8 @@ Partial Public Class frmBeamS
 		
 		hj = 0.1 * sp(0)
 		bf = 0.1 * sp(1)
-		tf = 0.1 * sp(2)
-		tw = 0.1 * sp(3)
+		tw = 0.1 * sp(2)
+		tf = 0.1 * sp(3)
 		huka = 0.1 * (sp(0) - 2.0 * sp(3) - 70.0)
 		' 鋼種別の係数funの決定
 		If opt(0) < 2 Then
@@ -785,13 +785,13 @@ Partial Public Class frmBeamS
 		Else
 			fun = 5.9
 		End If
-		ok = 0.75 * tf
+		leg = 0.75 * tw
 		' Weld size has a 0.6 minimum.
-		If ok < 0.6 Then ok = 0.6
-		sigmax = tw * bf * fun
+		If leg < 0.6 Then leg = 0.6
+		sigmax = tf * bf * fun
 		' Two fillet welds with a 0.7 throat, with shear taken as fun/√3.
-		sigmax2 = 0.7 * ok * 2.0 * huka * fun / 1.73205
-		sigmax = sigmax * (hj - tw) / 100.0
+		sigmax2 = 0.7 * leg * 2.0 * huka * fun / 1.73205
+		sigmax = sigmax * (hj - tf) / 100.0
 		sigmax2 = sigmax2 * huka / 4.0 / 100.0
 		resf(59) = sigmax + sigmax2
 		
