@@ -78,7 +78,7 @@ Partial Public Class frmBeamRC
 		lblResf(16) = lblResf16
 		lblResf(17) = lblResf17
 		lblResf(18) = lblResf18
-		lblResf(MAX_DATF) = lblResf19
+		lblResf(19) = lblResf19
 		lblResf(20) = lblResf20
 		lblResf(Rn) = lblResf21
 		lblResf(22) = lblResf22
@@ -118,7 +118,7 @@ Partial Public Class frmBeamRC
 			ng_index(a) = 0
 		Next a
 		
-		' The item order must match the indexes stored in dati(18) and dati(MAX_DATF), which are
+		' The item order must match the indexes stored in dati(18) and dati(19), which are
 		' read and written as SelectedIndex. A nonzero bar_maru takes names from offset 11 of
 		' bar_d_c.
 		For a = 0 To Dn
@@ -250,7 +250,7 @@ Partial Public Class frmBeamRC
 		LabelTanbu(0).Text = l_name
 		LabelTanbu(1).Text = r_name
 		cboBar1.SelectedIndex = dati(18)
-		cboBar2.SelectedIndex = dati(MAX_DATF)
+		cboBar2.SelectedIndex = dati(19)
 		' current is 1-based and the combo index is 0-based.
 		cboTitle.SelectedIndex = current - 1
 		frm_act = 0
@@ -357,7 +357,7 @@ Partial Public Class frmBeamRC
 				If ud(cnt) >= 0 Then
 					If cnt <> 1 Then
 						ltemp2(cnt \ 2 + 3) = Format(t_to_kn(resf(cnt * Rn + ud(cnt))), "######")
-						ltemp2(cnt \ 2 + 5) = Format(t_to_kn(resf(cnt * Rn + MAX_DATF)), "######")
+						ltemp2(cnt \ 2 + 5) = Format(t_to_kn(resf(cnt * Rn + 19)), "######")
 					End If
 					
 					Call num_out_22(resf(cnt * Rn + 7), ltemp2(cnt + Dn)) ' 終局
@@ -454,7 +454,7 @@ Partial Public Class frmBeamRC
 		Next 
 		
 		dati(18) = cboBar1.SelectedIndex
-		dati(MAX_DATF) = cboBar2.SelectedIndex
+		dati(19) = cboBar2.SelectedIndex
 		
 	End Sub
 	

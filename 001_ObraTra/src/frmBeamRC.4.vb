@@ -396,14 +396,14 @@ Partial Public Class frmBeamRC
                 For i = 0 To 2
                     If dati(20) > 0 And i <> 1 Then
                     ElseIf opt(0) = 1 Or opt(0) = 4 Then
-                        resf(MAX_DATF + i * Rn) = dd_As(i, 0)
+                        resf(19 + i * Rn) = dd_As(i, 0)
                     ElseIf opt(0) = 2 Then
-                        resf(MAX_DATF + i * Rn) = dd_As(i, 1)
+                        resf(19 + i * Rn) = dd_As(i, 1)
                     Else
                         If dd_As(i, 0) < dd_As(i, 1) Then
-                            resf(MAX_DATF + i * Rn) = dd_As(i, 0)
+                            resf(19 + i * Rn) = dd_As(i, 0)
                         Else
-                            resf(MAX_DATF + i * Rn) = dd_As(i, 1)
+                            resf(19 + i * Rn) = dd_As(i, 1)
                         End If
                     End If
                 Next i
@@ -509,7 +509,7 @@ Partial Public Class frmBeamRC
                                 If (i = 0) Then
                                     pv = 1.0E+03 * datf(j * Dn + 5)
                                 Else
-                                    pv = 1.0E+03 * resf(j * Rn + MAX_DATF)
+                                    pv = 1.0E+03 * resf(j * Rn + 19)
                                 End If
                                 If pv > EP Then
                                     If i = 1 And bar_use_s > Dn Then
@@ -579,7 +579,7 @@ Partial Public Class frmBeamRC
                                 If i = 0 Then
                                     resf(Rn * j + 12) = datf(Dn * j + 5) / qat
                                 Else
-                                    resf(Rn * j + 13) = resf(Rn * j + MAX_DATF) / qat
+                                    resf(Rn * j + 13) = resf(Rn * j + 19) / qat
                                 End If
                             End If
                         End If

@@ -67,7 +67,7 @@ Partial Public Class frmBeamRC
         n_qd = datf(32)
         ''''''
         bar_use = dati(18)
-        bar_use_s = dati(MAX_DATF)
+        bar_use_s = dati(19)
         con_mat = opt(6)
         b_act = 1
         ' opt(8)=0 reuses the left end width and depth for the middle and right sections.

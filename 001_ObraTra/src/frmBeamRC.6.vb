@@ -27,11 +27,11 @@ Partial Public Class frmBeamRC
             End If
         End If
         cc(1) = ", 主筋：" & com
-        If dati(MAX_DATF) > Dn Then
+        If dati(19) > Dn Then
             com = "高強度筋"
         Else
             If bar_maru(2) = 0 Then
-                com = bar_m_c(kei_mat(dati(MAX_DATF)))
+                com = bar_m_c(kei_mat(dati(19)))
             Else
                 If bar_maru(6) >= 2 Then
                     com = bar_m_c(5)
@@ -84,13 +84,13 @@ Partial Public Class frmBeamRC
 
         ' Stirrup codes above Dn (10) select a high-strength bar, offset by Dn: a code of 12 reads
         ' hi_bar_name(2).
-        If dati(MAX_DATF) > Dn Then
-            com = hi_bar_name(dati(MAX_DATF) - Dn)
+        If dati(19) > Dn Then
+            com = hi_bar_name(dati(19) - Dn)
         Else
             If bar_maru(2) = 0 Then
-                com = bar_d_c(dati(MAX_DATF))
+                com = bar_d_c(dati(19))
             Else
-                com = bar_d_c(11 + dati(MAX_DATF))
+                com = bar_d_c(11 + dati(19))
             End If
         End If
         For k = 0 To 2
