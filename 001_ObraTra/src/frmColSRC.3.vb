@@ -94,9 +94,7 @@ Partial Public Class frmColSRC
         lblResf(30) = lblResf30
         lblResf(31) = lblResf31
         lblResf(32) = lblResf32
-        ' Slot 33 reuses MAX_DATF, so this list also depends on MAX_DATF being 33, and on MAX_RESF
-        ' being 47 for the last slot.
-        lblResf(MAX_DATF) = lblResf33
+        lblResf(33) = lblResf33
 
         lblResf(34) = lblResf34
         lblResf(35) = lblResf35

@@ -27,10 +27,7 @@ Partial Public Class frmColSRC
                 num_out_70(resf1(i, 6), res(8 + i * 2))
                 num_out_70(resf2(i, 6), res(9 + i * 2))
                 num_out_70(resf1(i, 7), res(12 + i * 2))
-                ' Sn1max, Dn1maxOld, MAX_DATF and Dn1max serve here only as the numbers 13, 29, 33
-                ' and 44, which fit the slot pattern of their neighbours; changing any of those
-                ' constants moves these labels.
-                num_out_70(resf2(i, 7), res(Sn1max + i * 2))
+                num_out_70(resf2(i, 7), res(13 + i * 2))
                 num_out_32(resf1(i, 22), res(16 + i * 2))
                 ' Ratios above 1 are flagged; exactly 1 passes.
                 If resf1(i, 22) > 1 Then warn(16 + i * 2) = 1
@@ -46,12 +43,12 @@ Partial Public Class frmColSRC
                 If resf2(i, 24) > 1 Then warn(25 + i * 2) = 1
                 num_out_32(resf1(i, 25), res(28 + i * 2))
                 If resf1(i, 25) > 1 Then warn(28 + i * 2) = 1
-                num_out_32(resf2(i, 25), res(Dn1maxOld + i * 2))
-                If resf2(i, 25) > 1 Then warn(Dn1maxOld + i * 2) = 1
+                num_out_32(resf2(i, 25), res(29 + i * 2))
+                If resf2(i, 25) > 1 Then warn(29 + i * 2) = 1
                 num_out_32(resf1(i, 26), res(32 + i * 2))
                 If resf1(i, 26) > 1 Then warn(32 + i * 2) = 1
-                num_out_32(resf2(i, 26), res(MAX_DATF + i * 2))
-                If resf2(i, 26) > 1 Then warn(MAX_DATF + i * 2) = 1
+                num_out_32(resf2(i, 26), res(33 + i * 2))
+                If resf2(i, 26) > 1 Then warn(33 + i * 2) = 1
                 num_out_32(resf1(i, 27), res(36 + i * 2))
                 If resf1(i, 27) > 1 Then warn(36 + i * 2) = 1
                 num_out_32(resf2(i, 27), res(37 + i * 2))
@@ -60,8 +57,8 @@ Partial Public Class frmColSRC
                 num_out_70(resf2(i, 11), res(41 + i * 2))
                 ' Shown as a percentage and flagged below 0.8%: 0.0075 prints as 0.75 in the
                 ' warning colour.
-                num_out_32(100.0 * resf1(i, 30), res(Dn1max + i * 2))
-                If resf1(i, 30) < 0.008 Then warn(Dn1max + i * 2) = 1
+                num_out_32(100.0 * resf1(i, 30), res(44 + i * 2))
+                If resf1(i, 30) < 0.008 Then warn(44 + i * 2) = 1
                 num_out_32(100.0 * resf2(i, 30), res(45 + i * 2))
                 If resf2(i, 30) < 0.008 Then warn(45 + i * 2) = 1
             End If
