@@ -61,7 +61,7 @@ Partial Public Class frmWallOpen
         lblResf(19) = lblResf19
         lblResf(20) = lblResf20
         lblResf(21) = lblResf21
-        lblResf(MAX_DATF) = lblResf22
+        lblResf(22) = lblResf22
         lblResf(23) = lblResf23
         lblResf(24) = lblResf24
         lblResf(25) = lblResf25
@@ -298,12 +298,12 @@ Partial Public Class frmWallOpen
         ' Only a strict excess passes. A tie is shown with "<" and flagged in orange, and the Y
         ' and X checks below follow the same rule.
         If resf(45) > resf(5) Then      '補強筋
-            lblStr(MAX_DATF) = ">  "
+            lblStr(22) = ">  "
         Else
-            lblStr(MAX_DATF) = "<  "
-            err_code(MAX_DATF) = 1
+            lblStr(22) = "<  "
+            err_code(22) = 1
         End If
-        lblStr(MAX_DATF) = lblStr(MAX_DATF) & Format(resf(5), "#######")
+        lblStr(22) = lblStr(22) & Format(resf(5), "#######")
 
         lblStr(23) = Format(resf(41), "#######")
         lblStr(24) = Format(resf(42), "#######")
