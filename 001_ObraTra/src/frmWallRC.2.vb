@@ -21,7 +21,7 @@ Partial Public Class frmWallRC
         LabelDatf(10) = LabelDatf10
         LabelDatf(11) = LabelDatf11
         LabelDatf(12) = LabelDatf12
-        LabelDatf(MAX_RESF) = LabelDatf13
+        LabelDatf(13) = LabelDatf13
         LabelDatf(14) = LabelDatf14
         LabelDatf(15) = LabelDatf15
         LabelDatf(16) = LabelDatf16
@@ -191,12 +191,12 @@ Partial Public Class frmWallRC
             Else
                 LabelDatf(12).Text = "連続スパンの耐震壁"
             End If
-            LabelDatf(MAX_RESF).Text = Format(datf(MAX_RESF), "##0.00")
+            LabelDatf(13).Text = Format(datf(13), "##0.00")
             LabelDatf(14).Text = Format(datf(2), "##0.00")
             LabelDatf(15).Text = Format(datf(4), "##0.00")
             LabelDatf(16).Text = Format(datf(5), "##0.00")
             ' With 0, only the support condition shows "考慮しない"; labels 18 to 21 stay blank.
-            If dati(MAX_DATF) = 0 Then
+            If dati(22) = 0 Then
                 LabelDatf(17).Text = "考慮しない"
             Else
                 LabelDatf(18).Text = Format(datf(15), "##0.00")

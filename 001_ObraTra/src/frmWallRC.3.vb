@@ -372,7 +372,7 @@ Partial Public Class frmWallRC
         txt_to_val(fg1, wfc, data, 5)
         '副壁
         kin(0, 0) = wfc(0) : kin(0, 1) = wfc(1) : kin(1, 0) = wfc(2) : kin(1, 1) = wfc(3)
-        dati(MAX_DATF) = CInt(wfc(4) + 0.1)
+        dati(22) = CInt(wfc(4) + 0.1)
         datf(24) = wfc(5)
         ' import is 1 only while records are being written in this loop.
         import = 1
