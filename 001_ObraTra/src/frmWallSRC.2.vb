@@ -24,7 +24,7 @@ Partial Public Class frmWallSRC
         LabelDatf(12) = LabelDatf12
         LabelDatf(13) = LabelDatf13
         LabelDatf(14) = LabelDatf14
-        LabelDatf(MAX_RESF) = LabelDatf15
+        LabelDatf(15) = LabelDatf15
         LabelDatf(16) = LabelDatf16
         LabelDatf(17) = LabelDatf17
         LabelDatf(18) = LabelDatf18
