@@ -58,7 +58,7 @@ Partial Public Class frmBeamWRC
             datf(i) = 0.0
         Next i
 
-        datf(MAX_RESF) = 4.0
+        datf(31) = 4.0
         datf(32) = 1
         datf(33) = 1
 
@@ -184,9 +184,9 @@ Partial Public Class frmBeamWRC
             ' A field 13 below 0.1 counts as absent, and field 9 of the second line is used
             ' instead; otherwise 25 gives 2.5.
             If (dat_tmp5(13) < 0.1) Then
-                datf(MAX_RESF) = dat_tmp6(9)
+                datf(31) = dat_tmp6(9)
             Else
-                datf(MAX_RESF) = 0.1 * dat_tmp5(13)
+                datf(31) = 0.1 * dat_tmp5(13)
             End If
             datf(32) = dcr_cw1
             datf(33) = dcr_cw2
