@@ -138,10 +138,9 @@ Partial Public Class frmBeamS
         ElseIf opt(0) = 4 Then    'H-CT
 
         End If
-        ' MAX_RESF (29) and Dn (30) are used here as datf1 indices holding Mu and Qu.
-        If dati(14) = 1 And datf1(MAX_RESF) > 0.1 Then  '塑性化
-            str(MAX_RESF) = "Mu = " & float_to_int_to_str(datf1(MAX_RESF))
-            If datf1(MAX_RESF) > resf(64) Then
+        If dati(14) = 1 And datf1(29) > 0.1 Then  '塑性化
+            str(MAX_RESF) = "Mu = " & float_to_int_to_str(datf1(29))
+            If datf1(29) > resf(64) Then
                 str(MAX_RESF) = str(MAX_RESF) & " > "
             Else
                 str(MAX_RESF) = str(MAX_RESF) & " < "

@@ -106,7 +106,7 @@ Partial Public Class frmBeamS
 				nErr = 3
 			ElseIf datf(1) + datf(2) > datf(0) And dati(0) <> 4 Then 
 				nErr = 4
-			ElseIf datf(MAX_DATF) < 0.001F Then 
+			ElseIf datf(13) < 0.001F Then 
 				nErr = 5
 			ElseIf (dati(0) = 4 Or dati(1) = 4 Or dati(2) = 4) And dati(0) + dati(1) + dati(2) <> 12 Then 
 				nErr = 6
@@ -147,7 +147,7 @@ Partial Public Class frmBeamS
 		resf(9) = datf(6) + datf(9)
 		resf(12) = datf(8) + datf(10)
 		
-		resf(MAX_DATF) = datf(11)
+		resf(13) = datf(11)
 		resf(16) = datf(12)
 		
 		resf(17) = datf(11) + ac3
@@ -186,7 +186,7 @@ Partial Public Class frmBeamS
 				resf(1) = alfA * wa * wa + bra * wa + sfa    '位置 y での応力
 				resf(6) = resf(5) - ac3 * wa
 				resf(10) = System.Math.Abs(resf(1)) + resf(6)
-				resf(14) = System.Math.Abs(resf(MAX_DATF) - wa * (datf(11) + datf(12)) / datf(0))
+				resf(14) = System.Math.Abs(resf(13) - wa * (datf(11) + datf(12)) / datf(0))
 				resf(18) = resf(14) + ac3
 				
 				'雪荷重
@@ -198,7 +198,7 @@ Partial Public Class frmBeamS
 				End If
 			ElseIf dati(12) = 1 Then 
 				resf(1) = resf(0) * (datf(0) - datf(1)) / datf(0)
-				resf(14) = System.Math.Abs(resf(MAX_DATF)) * (datf(0) - datf(1)) / datf(0)
+				resf(14) = System.Math.Abs(resf(13)) * (datf(0) - datf(1)) / datf(0)
 			Else
 				resf(1) = resf(4) * datf(1) / datf(0)
 				resf(14) = System.Math.Abs(resf(16)) * datf(1) / datf(0)
@@ -221,7 +221,7 @@ Partial Public Class frmBeamS
 				End If
 			ElseIf dati(12) = 1 Then 
 				resf(3) = resf(0) * datf(2) / datf(0)
-				resf(Sn) = System.Math.Abs(resf(MAX_DATF)) * datf(2) / datf(0)
+				resf(Sn) = System.Math.Abs(resf(13)) * datf(2) / datf(0)
 			Else
 				resf(3) = resf(4) * (datf(0) - datf(2)) / datf(0)
 				resf(Sn) = System.Math.Abs(resf(16)) * (datf(0) - datf(2)) / datf(0)
@@ -541,11 +541,11 @@ Partial Public Class frmBeamS
 		Next i
 		' Earlier validation rejects datf(13) below 0.001, so these divisions never divide by
 		' zero.
-		If datf(MAX_DATF) < 0.999 Then
-			resf(21) = resf(21) / datf(MAX_DATF)
-			resf(25) = resf(25) / datf(MAX_DATF)
-			resf(26) = resf(26) / datf(MAX_DATF)
-			resf(MAX_RESF) = resf(MAX_RESF) / datf(MAX_DATF)
+		If datf(13) < 0.999 Then
+			resf(21) = resf(21) / datf(13)
+			resf(25) = resf(25) / datf(13)
+			resf(26) = resf(26) / datf(13)
+			resf(29) = resf(29) / datf(13)
 		End If
 		
 		' Allowable shear is F/1.5/√3, with 1.73205 standing for √3.
@@ -731,7 +731,7 @@ Partial Public Class frmBeamS
 				If dati(Sn) = 0 Then
 					err_index(6) = err_index(6) + 1
 				Else
-					If datf(MAX_RESF) < resf(64) Or datf(Dn) < resf(65) Then
+					If datf(29) < resf(64) Or datf(Dn) < resf(65) Then
 						err_index(7) = err_index(7) + 1
 					End If
 				End If

@@ -400,8 +400,7 @@ Partial Public Class frmBeamS
             Call pr_print5(g, mj, 10, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
         End If
         For i = 0 To 3
-            ' MAX_DATF serves as an offset here, reading resf(13) to resf(16).
-            name(i) = beam_182(t_to_kn(resf(MAX_DATF + i))) ' 応力
+            name(i) = beam_182(t_to_kn(resf(13 + i))) ' 応力
         Next
         If snow_case = 0 Then
             Call pr_print3(g, mj, 11, 2, "QL", 11, name(0), 24, name(1))
@@ -546,11 +545,9 @@ Partial Public Class frmBeamS
             End If
             Call pr_print1(g, mj, 19, 2, name(0))
             name(0) = "保有耐力接合部の検定"
-            ' MAX_RESF and Dn serve as indexes: Mu is datf1(29) and Qu is datf1(30), the last
-            ' element.
-            If dati(14) = 1 And datf1(MAX_RESF) > 0.1 Then
-                name(0) = name(0) & "  Mu = " & float_to_int_to_str(datf1(MAX_RESF))
-                If datf1(MAX_RESF) > resf(64) Then
+            If dati(14) = 1 And datf1(29) > 0.1 Then
+                name(0) = name(0) & "  Mu = " & float_to_int_to_str(datf1(29))
+                If datf1(29) > resf(64) Then
                     name(0) = name(0) & " > "
                 Else
                     name(0) = name(0) & " < "
