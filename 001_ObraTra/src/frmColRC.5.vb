@@ -374,8 +374,8 @@ Partial Public Class frmColRC
             If dati1(21) > 0 And resf1(35) > 0.00001 Then
                 num_out_22(CSng(100.0 * resf1(35)), s(0))
                 ' Index 33 is the Y counterpart of resf1(32), which the X line uses.
-                num_out_22(CSng(100.0 * resf1(MAX_DATF)), s(1))
-                If resf1(35) > resf1(MAX_DATF) Then
+                num_out_22(CSng(100.0 * resf1(33)), s(1))
+                If resf1(35) > resf1(33) Then
                     s(0) &= " >"
                 Else
                     s(0) &= " <"
