@@ -691,8 +691,8 @@ continue2:
                 If resf(j, Sn1max + i) + resf(j, 20 + i) > UNT1 Then
                     resf(j, 23 + i) = resf(j, 4) / (resf(j, Sn1max + i) + resf(j, 20 + i))
                     If calc_opt1 = 1 Then
-                        If resf(j, MAX_DATF + i) + resf(j, 35 + i) > UNT1 Then
-                            resf(j, 23 + i) = resf(j, 23 + i) + Smf_f(j, 7) / (resf(j, MAX_DATF + i) + resf(j, 35 + i))
+                        If resf(j, 33 + i) + resf(j, 35 + i) > UNT1 Then
+                            resf(j, 23 + i) = resf(j, 23 + i) + Smf_f(j, 7) / (resf(j, 33 + i) + resf(j, 35 + i))
                         End If
                     End If
                 Else

@@ -619,12 +619,12 @@ line145:
                     If col_method(lad2, opt(4)) = 0 Then
                         If sig > resf(lad2, 19) Then
                             If sig < resf(lad2, 19) + resf(lad2, 9) Then
-                                resf(lad, MAX_DATF + iw) = resf(lad2, 11) * (1.0# - (sig - resf(lad2, 19)) / resf(lad2, 9))
+                                resf(lad, 33 + iw) = resf(lad2, 11) * (1.0# - (sig - resf(lad2, 19)) / resf(lad2, 9))
                             End If
                         ElseIf sig < 0.0# And -sig > resf(lad2, 18) Then
                             sig = -sig
                             If sig < resf(lad2, 18) + resf(lad2, 9) Then
-                                resf(lad, MAX_DATF + iw) = resf(lad2, 11) * (1.0# - (sig - resf(lad2, 18)) / resf(lad2, 9))
+                                resf(lad, 33 + iw) = resf(lad2, 11) * (1.0# - (sig - resf(lad2, 18)) / resf(lad2, 9))
                             End If
                         Else
                             sig_r = 0.0#
@@ -641,7 +641,7 @@ line145:
                             End If
 
                             resf(lad, 35 + iw) = sig_r
-                            resf(lad, MAX_DATF + iw) = resf(lad2, 11)
+                            resf(lad, 33 + iw) = resf(lad2, 11)
 
                         End If
 
