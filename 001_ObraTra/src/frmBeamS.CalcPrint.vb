@@ -269,7 +269,7 @@ Partial Public Class frmBeamS
         Dim resi(5) As Integer
         Dim title As String
         Dim l_name As String, r_name As String
-        Dim mo_flag As Integer
+        Dim col As Integer
 
         j = pr_page_count  '現在の頁
         i = pr_data_count '印刷を開始する測点
@@ -277,7 +277,7 @@ Partial Public Class frmBeamS
         cur_y = origin_y '印刷開始のＹ座標
         Call pr_page(g, j)
         ' From here j counts the beams in the current block; it no longer holds the page number.
-        mo_flag = 0 : j = 0
+        col = 0 : j = 0
         For i = i To counter
             If beam_ref(datf1, datf2, dati, opt, resf, resi, title, _
                 l_name, r_name, i, 1) <= 0 Then Exit Function
@@ -287,15 +287,15 @@ Partial Public Class frmBeamS
             ' one.
             If i < counter And j = pr_yn Then
                 j = 0
-                If pr_xn = 1 Or mo_flag = 1 Then
+                If pr_xn = 1 Or col = 1 Then
                     ' This returns the index to resume from on the next page. A return of 0 means
                     ' all beams are printed.
                     Return i + 1
                 Else
-                    mo_flag = 1
+                    col = 1
                 End If
             End If
-            pr_set_info(mo_flag, j) '情報を設定
+            pr_set_info(col, j) '情報を設定
         Next i
         Return 0
     End Function
@@ -400,8 +400,7 @@ Partial Public Class frmBeamS
             Call pr_print5(g, pr_font, 10, 1, "(検定比)", 11, name(0), 24, name(1), 50, name(2), 63, name(3))
         End If
         For i = 0 To 3
-            ' MAX_DATF serves as an offset here, reading resf(13) to resf(16).
-            name(i) = beam_182(t_to_kn(resf(MAX_DATF + i))) ' 応力
+            name(i) = beam_182(t_to_kn(resf(13 + i))) ' 応力
         Next
         If snow_case = 0 Then
             Call pr_print3(g, pr_font, 11, 2, "QL", 11, name(0), 24, name(1))
@@ -546,11 +545,9 @@ Partial Public Class frmBeamS
             End If
             Call pr_print1(g, pr_font, 19, 2, name(0))
             name(0) = "保有耐力接合部の検定"
-            ' MAX_RESF and Dn serve as indexes: Mu is datf1(29) and Qu is datf1(30), the last
-            ' element.
-            If dati(14) = 1 And datf1(MAX_RESF) > 0.1 Then
-                name(0) = name(0) & "  Mu = " & float_to_int_to_str(datf1(MAX_RESF))
-                If datf1(MAX_RESF) > resf(64) Then
+            If dati(14) = 1 And datf1(29) > 0.1 Then
+                name(0) = name(0) & "  Mu = " & float_to_int_to_str(datf1(29))
+                If datf1(29) > resf(64) Then
                     name(0) = name(0) & " > "
                 Else
                     name(0) = name(0) & " < "

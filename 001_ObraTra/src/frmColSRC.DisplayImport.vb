@@ -27,10 +27,7 @@ Partial Public Class frmColSRC
                 num_out_70(resf1(i, 6), res(8 + i * 2))
                 num_out_70(resf2(i, 6), res(9 + i * 2))
                 num_out_70(resf1(i, 7), res(12 + i * 2))
-                ' Sn1max, Dn1maxOld, MAX_DATF and Dn1max serve here only as the numbers 13, 29, 33
-                ' and 44, which fit the slot pattern of their neighbours; changing any of those
-                ' constants moves these labels.
-                num_out_70(resf2(i, 7), res(Sn1max + i * 2))
+                num_out_70(resf2(i, 7), res(13 + i * 2))
                 num_out_32(resf1(i, 22), res(16 + i * 2))
                 ' Ratios above 1 are flagged; exactly 1 passes.
                 If resf1(i, 22) > 1 Then warn(16 + i * 2) = 1
@@ -46,12 +43,12 @@ Partial Public Class frmColSRC
                 If resf2(i, 24) > 1 Then warn(25 + i * 2) = 1
                 num_out_32(resf1(i, 25), res(28 + i * 2))
                 If resf1(i, 25) > 1 Then warn(28 + i * 2) = 1
-                num_out_32(resf2(i, 25), res(Dn1maxOld + i * 2))
-                If resf2(i, 25) > 1 Then warn(Dn1maxOld + i * 2) = 1
+                num_out_32(resf2(i, 25), res(29 + i * 2))
+                If resf2(i, 25) > 1 Then warn(29 + i * 2) = 1
                 num_out_32(resf1(i, 26), res(32 + i * 2))
                 If resf1(i, 26) > 1 Then warn(32 + i * 2) = 1
-                num_out_32(resf2(i, 26), res(MAX_DATF + i * 2))
-                If resf2(i, 26) > 1 Then warn(MAX_DATF + i * 2) = 1
+                num_out_32(resf2(i, 26), res(33 + i * 2))
+                If resf2(i, 26) > 1 Then warn(33 + i * 2) = 1
                 num_out_32(resf1(i, 27), res(36 + i * 2))
                 If resf1(i, 27) > 1 Then warn(36 + i * 2) = 1
                 num_out_32(resf2(i, 27), res(37 + i * 2))
@@ -60,8 +57,8 @@ Partial Public Class frmColSRC
                 num_out_70(resf2(i, 11), res(41 + i * 2))
                 ' Shown as a percentage and flagged below 0.8%: 0.0075 prints as 0.75 in the
                 ' warning colour.
-                num_out_32(100.0 * resf1(i, 30), res(Dn1max + i * 2))
-                If resf1(i, 30) < 0.008 Then warn(Dn1max + i * 2) = 1
+                num_out_32(100.0 * resf1(i, 30), res(44 + i * 2))
+                If resf1(i, 30) < 0.008 Then warn(44 + i * 2) = 1
                 num_out_32(100.0 * resf2(i, 30), res(45 + i * 2))
                 If resf2(i, 30) < 0.008 Then warn(45 + i * 2) = 1
             End If
@@ -534,7 +531,7 @@ Partial Public Class frmColSRC
         Dim opt(15) As Integer
         Dim yps As Single
         Dim yps_def As Integer
-        Dim kd1(10) As Integer
+        Dim kei_mat(10) As Integer
         Dim kd(0 To 10) As Integer
         Dim kn_b(1) As Integer
         Dim kn_h(1) As Integer
@@ -547,8 +544,8 @@ Partial Public Class frmColSRC
         Dim rsf2(1, 39) As Single
         Dim val_count As Integer
         Dim err_code As Integer
-        Dim job_name_in As String
-        Dim e_resrc(1) As Integer
+        Dim title As String
+        Dim ud(1) As Integer
 
         For i = 0 To 44
             dtf11(i) = 0
@@ -599,7 +596,7 @@ Partial Public Class frmColSRC
         FileOpen(2, FilExp, OpenMode.Input)
         Try
         buf = LineInput(2)
-        get_kei_mat(buf, kd1)
+        get_kei_mat(buf, kei_mat)
         buf = LineInput(2)
         txt_to_val(buf, mx, val_count, 2)
         ' Side 0 and side 1 figures come from the second and third header lines.
@@ -623,7 +620,7 @@ Partial Public Class frmColSRC
 
         istock = 0
         Do Until EOF(2)
-            job_name_in = LineInput(2)
+            title = LineInput(2)
             buf = LineInput(2)
             txt_to_val(buf, mx, val_count, 7)
             For jm = 0 To 4
@@ -821,7 +818,7 @@ Partial Public Class frmColSRC
 
             ' istock is 1-based and the col_170 return value is not checked; import stays 1 for
             ' the whole loop and is reset after the file is closed.
-            err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, e_resrc, job_name_in, kd1, istock)
+            err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, ud, title, kei_mat, istock)
 
         Loop
         Finally
