@@ -38,8 +38,10 @@ Public Class ColRC001Tests
         snow_opt1 = 0 : snow_opt2 = 0
     End Sub
 
-    ' Runs col_150 on a fresh form with arrays sized as ext_def and the form fields size them.
-    Private Shared Function Check(ByVal ml As Single, ByVal spacing As Integer, ByRef resf1() As Single, ByRef datf1() As Single, ByRef err() As Integer) As Integer
+    ' Runs col_150 on a fresh form with arrays sized as ext_def and the form fields size them;
+    ' change, where given, then edits each end.
+    Private Shared Function Check(ByVal ml As Single, ByVal spacing As Integer, ByRef resf1() As Single, ByRef datf1() As Single, ByRef err() As Integer,
+                                  Optional ByVal change As Action(Of Single(), Integer()) = Nothing) As Integer
         Dim f As New frmColRC
         f.ext_def()
         datf1 = New Single(54) {}
@@ -49,6 +51,10 @@ Public Class ColRC001Tests
         SetEnd(datf1, dati1, ml)
         SetEnd(datf2, dati2, ml)
         dati1(2) = spacing : dati2(2) = spacing
+        If change IsNot Nothing Then
+            change(datf1, dati1)
+            change(datf2, dati2)
+        End If
         Dim ret As Integer = f.col_150(datf1, datf2, dati1, dati2, resf1, resf2, ud, kei_mat)
         err = CType(Fld(f, "err_index"), Integer())
         f.Dispose()
@@ -89,20 +95,13 @@ Public Class ColRC001Tests
     <Fact>
     Public Sub CircularColumnWithItsNeutralAxisPastTheCentre()
         SetGlobals(0)
-        Dim f As New frmColRC
-        f.ext_def()
-        Dim datf1(54), datf2(54), resf1(41), resf2(41) As Single
-        Dim dati1(22), dati2(22), ud(1), kei_mat(10) As Integer
-        For Each d In {datf1, datf2}
-            SetEnd(d, If(d Is datf1, dati1, dati2), 20)
-            ' A 60 cm circle, Fc 70, 8-D25 a face, N 300 t.
-            d(0) = 0 : d(3) = 300 : d(28) = 70
-        Next
-        For Each i In {dati1, dati2}
-            i(0) = 8 : i(6) = 8 : i(15) = 1
-        Next
-        Assert.Equal(1, f.col_150(datf1, datf2, dati1, dati2, resf1, resf2, ud, kei_mat))
-        f.Dispose()
+        Dim resf1() As Single = Nothing, datf1() As Single = Nothing, err() As Integer = Nothing
+        ' A 60 cm circle, Fc 70, 8-D25 a face, N 300 t.
+        Assert.Equal(1, Check(20, 100, resf1, datf1, err,
+                              Sub(d, i)
+                                  d(0) = 0 : d(3) = 300 : d(28) = 70
+                                  i(0) = 8 : i(6) = 8 : i(15) = 1
+                              End Sub))
         ' Under N + ΔN = 330 t the compression zone passes the centre: the balance angle is 92.3°
         ' (acos of the axis depth over the radius), not 177.7°, so the short-term Ma is 66.8 t･m
         ' (70.1 with the wrong angle) and the ratio 0.52.
