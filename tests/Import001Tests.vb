@@ -149,6 +149,40 @@ Public Class Import001Tests
         FirstOkLastNg(recs)
     End Sub
 
+    ' The second member made invalid (Fc 0, or a zero size or length): the check refuses it, it is
+    ' not counted, and the third member takes its record.
+    <Theory>
+    <InlineData("beam_rc", "RunBeamRC", 12, "0 0 24 24", "0 0 0 24", "RG1")>
+    <InlineData("beam_s", "RunBeamS", 12, "600 0 0", "0 0 0", "RG1")>
+    <InlineData("beam_src", "RunBeamSRC", 16, "0 0 24 24", "0 0 0 24", "RG1")>
+    <InlineData("col_rc", "RunColRC", 16, " 24 ", " 0 ", "2C1")>
+    <InlineData("col_s", "RunColS", 11, "30 0 3.6", "30 0 0", "2C1")>
+    <InlineData("col_src", "RunColSRC", 19, " 24 ", " 0 ", "2C1")>
+    <InlineData("wall_rc", "RunWallRC", 9, " 24 ", " 0 ", "W3")>
+    <InlineData("wall_src", "RunWallSRC", 16, " 24 ", " 0 ", "W3")>
+    <InlineData("panel_rc", "RunPanelRC", 10, " 24 ", " 0 ", "JR-C2")>
+    Public Sub LeavesOutAMemberItsCheckRefuses(ByVal kind As String, ByVal run As String, ByVal line As Integer,
+                                               ByVal value As String, ByVal invalid As String, ByVal third As String)
+        AtRepoRoot()
+        Assert.Equal(0, set_env("stubs/launch/obratra_import_" & kind & ".txt"))
+        FileClose()
+        Dim lines() As String = File.ReadAllLines(FilExp)
+        Assert.Contains(value, lines(line))
+        lines(line) = lines(line).Replace(value, invalid)
+        ' An RC or SRC column gives the concrete on the line of each direction.
+        If kind.StartsWith("col_") And kind <> "col_s" Then lines(line + 2) = lines(line)
+        FilExp = Path.Combine(Path.GetTempPath(), kind & "_invalid.txt")
+        FilWrk = Path.ChangeExtension(FilExp, ".wrk")
+        File.WriteAllLines(FilExp, lines)
+        If File.Exists(FilWrk) Then File.Delete(FilWrk)
+        mode = 0
+        Modal.Run(Sub() CallByName(New frmMain, run, CallType.Method))
+        Dim all() As Byte = File.ReadAllBytes(FilWrk)
+        Assert.Equal(3, counter)
+        Assert.Equal(3 * datsize, all.Length)
+        Assert.Equal(third, New Rec(all.Skip(datsize).ToArray()).Text(0, 22))
+    End Sub
+
     <Fact>
     Public Sub ColRCSnow()
         Const DATF1 = 52, DATF2 = 272

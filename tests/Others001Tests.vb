@@ -99,12 +99,14 @@ Public Class Others001Tests
                 Assert.Equal("2 / 4", Txt(f, "LabelCurData"))
                 Assert.Equal("J2-C1", Ctl(Of ComboBox)(f, "cboTitle").Text)
                 Assert.Equal("├", Txt(f, "LabelDatf20"))
+                ' An exterior joint (one beam, two columns) takes κA 7: 7·0.595·500·600 = 1250 kN.
+                Assert.Equal("1250 > QDj", Txt(f, "lblResf6"))
 
                 Ctl(Of ComboBox)(f, "cboTitle").SelectedIndex = 3
                 Assert.Equal("4 / 4", Txt(f, "LabelCurData"))
                 Assert.False(Tool(f, "btnNext").Enabled)
                 Assert.Equal("せん断耐力が不足", Txt(f, "lblWarning"))
-                Assert.Equal("669 < QDj", Txt(f, "lblResf6"))
+                Assert.Equal("937 < QDj", Txt(f, "lblResf6"))
                 Assert.Equal(Color.OrangeRed, Ctl(Of Label)(f, "lblResf6").ForeColor)
 
                 Tool(f, "btnBefore").PerformClick()
@@ -146,17 +148,42 @@ Public Class Others001Tests
 
     <Fact>
     Public Sub PanelRCRoundBarsTakeTheRoundBarAllowables()
+        ' The first joint's left beam gets 4-D10 slab bars.
+        Dim lines() As String = File.ReadAllLines("stubs/data/panel_rc.txt")
+        lines(4) = lines(4).Replace("700 0 0 640", "700 4 0 640")
+        Dim export As String = Path.Combine(dir, "panel_slab.txt")
+        File.WriteAllLines(export, lines)
         WithDialog("panel_rc",
             Sub(f)
                 ' Round main bars with bar_maru(6) = 1 are SR235: R22 (3.80 cm²) at 235 N/mm²
-                ' give 89.3 kN a bar and ΣMy/j = 0.9/0.875·10·89.3 = 919 kN.
-                Assert.Equal("4/2-R22", Txt(f, "LabelDatf6"))
-                Assert.Equal("919", Txt(f, "lblResf3"))
-                ' Otherwise SR295: 0.9/0.875·10·3.80·29.5 = 1153 kN.
+                ' give 89.3 kN a bar, 10 bars 893 kN. The slab bars stay deformed (bar_maru(5) = 0):
+                ' 4·0.71 cm² at SD295 give 83.8 kN. ΣMy/j = 0.9/0.875·(893 + 83.8) = 1005 kN.
+                Assert.Equal({"4/2-R22", "4-D10"}, {Txt(f, "LabelDatf6"), Txt(f, "LabelDatf12")})
+                Assert.Equal("1005", Txt(f, "lblResf3"))
+                ' Otherwise SR295: 0.9/0.875·(10·3.80·29.5 + 83.8) = 1239 kN.
                 bar_maru(6) = 0
                 Ctl(Of Button)(f, "btnCalc0").PerformClick()
-                Assert.Equal("1153", Txt(f, "lblResf3"))
-            End Sub, setup:=Sub() bar_maru(1) = 1)
+                Assert.Equal("1239", Txt(f, "lblResf3"))
+            End Sub, export, Sub() bar_maru(1) = 1)
+    End Sub
+
+    <Fact>
+    Public Sub PanelRCRoundColumnCountsAQuarterOfItsBars()
+        ' The third joint (┬) with the ultimate check and a round lower column, 550 mm across with
+        ' 8-D22.
+        Dim lines() As String = File.ReadAllLines("stubs/data/panel_rc.txt")
+        lines(16) = "3 0 3 1 1 0 1 0 0"
+        lines(20) = "1 55 55 0 0 0 0 4 0 4 4 8 4 4 0 0 0 0 350 285"
+        Dim export As String = Path.Combine(dir, "panel_round.txt")
+        File.WriteAllLines(export, lines)
+        WithDialog("panel_rc",
+            Sub(f)
+                Ctl(Of ComboBox)(f, "cboTitle").SelectedIndex = 2
+                ' The column yields first (dati(27) = 1). Only a quarter of the round column's bars
+                ' count, so its yield moment, qc and QDju are a quarter of what all eight give (818,
+                ' 77).
+                Assert.Equal("204 ( 柱降伏 ) 899 > QDju 19", Row(f, "lblResf7", "lblResf8", "lblResf10"))
+            End Sub, export)
     End Sub
 
 #End Region
@@ -308,6 +335,50 @@ Public Class Others001Tests
                 Assert.Equal({"1600", "113  >", "1400", "136  >", "88  >"},
                              Texts(f, "lblResf10", "lblResf11", "lblResf15", "lblResf16", "lblResf1"))
                 Assert.Equal("なし", Txt(f, "lblWarning"))
+            End Sub, export)
+    End Sub
+
+    <Fact>
+    Public Sub BaseSTakesEachSectionsOwnAreaModulusAndAxes()
+        ' An H-300x300x10x15 (r 13, F 235) whose strong axis is Y, with both joint checks, under
+        ' N 900; then a pipe whose X and Y curves differ.
+        Dim export As String = Path.Combine(dir, "base.txt")
+        File.WriteAllLines(export, {
+            "1 1 1.0 1.0 1 1 1", "1C5", "1 0 1 1 1",
+            "1 300 300 10 15 13 3 0 6 22 235 1.0 1.0 1.0 1.0",
+            "-300 0 -250 0 -130 60 -110 45 0 95 0 70 1100 170 1100 120 2600 0 2600 0",
+            "-400 0 -330 0 -170 80 -145 60 0 125 0 92 1450 225 1450 160 3400 0 3400 0",
+            "900 10 5 0 20 10 0 10 5 0 40 20 0",
+            "1C6", "2 0 1 1 1",
+            "3 318.5 10 0 0 0 6 0 8 24 235 1.0 1.0 1.0 1.0",
+            "-450 0 -300 0 -200 90 -150 60 0 140 0 100 1500 260 1200 200 3500 0 3000 0",
+            "-600 0 -400 0 -260 120 -200 80 0 185 0 130 1950 340 1560 260 4500 0 3900 0",
+            "850 10 8 110 120 60 0 8 6 95 110 55 0"})
+        WithDialog("base_s",
+            Sub(f)
+                ' Steel code 3 is F 325 with α 1.2. A = 2·30·1.5 + 27·1.0 = 117 cm², Ny = 117·32.5 =
+                ' 3803 kN. X (weak axis): Zp = 30²·1.5/2 + 27·1.0²/4 + fillets 1.15 = 682.9 cm³, Mp =
+                ' 221.9 kN･m up to the web's 27·32.5 = 878 kN; at 900, 1.2·221.9·(3803 − 900)/(3803 −
+                ' 878) = 264. Y (strong): Zp = 1483.9 cm³, Mp = 482.3 kN･m up to 439 kN;
+                ' 1.2·482.3·(3803 − 900)/(3803 − 439) = 499.
+                Assert.Equal({"264", "499"}, Texts(f, "lblResf41", "lblResf43"))
+                ' The pipe takes X from the first pair: N = 850 + 110 on (0, 140)-(1500, 260).
+                Tool(f, "btnNext").PerformClick()
+                Assert.Equal({"140", "217  >"}, Texts(f, "LabelDatf3", "lblResf1"))
+            End Sub, export)
+    End Sub
+
+    <Fact>
+    Public Sub BaseSBoltShearUnderTensionPastTheBolts()
+        ' The first base under N = -300 ∓ 500: at the j end the tension 800 passes twice the bolts'
+        ' 340 kN, and the bolt shear falls to that of one side, 340/√3 = 196 kN.
+        Dim lines() As String = File.ReadAllLines("stubs/data/base_s.txt")
+        lines(6) = "-300 10 8 500 120 60 0 8 6 95 110 55 0"
+        Dim export As String = Path.Combine(dir, "base.txt")
+        File.WriteAllLines(export, lines)
+        WithDialog("base_s",
+            Sub(f)
+                Assert.Equal({"-800", "196  >"}, Texts(f, "lblResf5", "lblResf8"))
             End Sub, export)
     End Sub
 

@@ -291,6 +291,7 @@ Partial Public Class frmBaseS
                 For i = 0 To 1
                     datf2(i) = datf3(i + 1)
                 Next i
+                dati(1) = 0
             End If
             dati(2) = datf3(6) + .1       'mat ヤング係数の番号 bs_e=1
             dati(3) = datf3(7) + .1       'stlf
@@ -782,7 +783,9 @@ Partial Public Class frmBaseS
             dpo = Sqrt(1 - dpo * dpo)
             d1 = sc * (1 + dpo)
         Else
+            ' The same cap holds here, where d passes a once the tension nd exceeds 2a.
             d = -a - nd
+            If d > a Then d = a
             dpo = d / a
             dpo = Sqrt(1 - dpo * dpo)
             d1 = sc * (1 + dpo)
@@ -832,15 +835,15 @@ Partial Public Class frmBaseS
             h = b - 2 * f
             If dir = 0 Then
                 sa = a * f * (b - f) + h * h * c / 4 + 0.4292 * e * e * (h - 0.4467 * e)
-                i = 2 * f + c * h
+                i = 2 * a * f + c * h
                 g = i * lm
                 h = c * h
                 n(4) = g
                 n(3) = g * h / (2 * i)
                 d = lm * sa
             Else
-                sa = a * a * f / 2 + h * c * c + 0.4292 * e * e * (c + 0.4467 * e)
-                i = 2 * f + c * h
+                sa = a * a * f / 2 + h * c * c / 4 + 0.4292 * e * e * (c + 0.4467 * e)
+                i = 2 * a * f + c * h
                 g = i * lm          'kg/cm^2
                 h = c * h           'kgm
                 n(4) = g

@@ -447,9 +447,10 @@ Partial Public Class frmBeamRC
             '///ＦＲＣ追加項目
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
             count2 = count2 + 1
-            ' count2 is raised first so records are numbered from 1. It also counts members that
-            ' beam_170 rejected, and the function returns that total.
+            ' count2 is raised first so records are numbered from 1. A member that beam_170 rejects
+            ' is not counted, and the next one takes its record.
             b = beam_170(datf, dati, resf, opt, ud, title, data_text2, data_text3, kei_mat, count2)
+            If b = 0 Then count2 = count2 - 1
             '内部ファイル数に応じたデータの書き込み
             '//2000.08.02
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''

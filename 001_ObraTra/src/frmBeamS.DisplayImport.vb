@@ -630,9 +630,10 @@ Partial Public Class frmBeamS
             End If
             ncbn = ncbn + 1
             ' Record position follows mode; with mode 0, member number ncbn goes to record ncbn.
-            ' If beam_150 rejects the member, nothing is written but ncbn still advances, so that
-            ' record keeps its old bytes.
+            ' If beam_150 rejects the member, nothing is written and ncbn goes back, so the next
+            ' member takes that record.
             ret = beam_170(datf1d, datf2d, dati1d, opt1d, resf1d, resi1d, rst, lname1, rname1, ncbn)
+            If ret = 0 Then ncbn = ncbn - 1
             import = 0
         Loop
         Finally

@@ -381,6 +381,7 @@ skip1:
             'read finish
 
             rslt = beam_170(datf1, datf2, dati1, dati2, resf, opt, ud, title, l_name, r_name, kei_mat, count)
+            If rslt = 0 Then count = count - 1
 
         Loop
 

@@ -519,8 +519,10 @@ Partial Public Class frmColRC
             dati2(11) = dati1(11)
             n = n + 1
             ' Each member is saved as record n, counting from 1. With mode 1, col_170 would map
-            ' n through ng_index instead.
+            ' n through ng_index instead. A member that col_170 refuses is not counted, and the
+            ' next one takes its record.
             ret = col_170(dat1, dat2, dati1, dati2, resf1, resf2, ud, title, kei_mat, n)
+            If ret = 0 Then n = n - 1
         End While
 
         Finally

@@ -264,6 +264,7 @@ Partial Public Class frmColS
             '       write data
             ' *******************************************************
             ret = col_170(datf1, datf2, dati, opt, resf1, resf2, resi, dname, tnos)
+            If ret = 0 Then tnos = tnos - 1
 
         Loop
 

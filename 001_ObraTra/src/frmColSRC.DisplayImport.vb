@@ -816,9 +816,10 @@ Partial Public Class frmColSRC
 
             istock = istock + 1
 
-            ' istock is 1-based and the col_170 return value is not checked; import stays 1 for
-            ' the whole loop and is reset after the file is closed.
+            ' istock is 1-based, and a member that col_170 rejects is not counted; import stays 1
+            ' for the whole loop and is reset after the file is closed.
             err_code = col_170(dtf11, dtf12, dtf2, dti11, dti12, dti2, opt, rsf1, rsf2, ud, title, kei_mat, istock)
+            If err_code = 0 Then istock = istock - 1
 
         Loop
         Finally

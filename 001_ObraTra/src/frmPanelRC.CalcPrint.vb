@@ -5,7 +5,7 @@ Partial Public Class frmPanelRC
 
 
     Private Function panel_150(ByRef datf0() As Single, ByRef dati() As Integer, ByRef resf() As Single, ByVal kei_mat() As Integer) As Integer
-        Dim i As Integer, a1 As Single, a2 As Single, d1 As Single, d2 As Single
+        Dim i As Integer, j As Integer, a1 As Single, a2 As Single, d1 As Single, d2 As Single
         Dim dt As Single
         Dim datf(29) As Single
         Dim ndt As Integer
@@ -148,6 +148,8 @@ Partial Public Class frmPanelRC
         Else
             i = 11  '¹IàÝƵÄ
         End If
+        ' The slab bars take their own offset from bar_maru(5), as get_bar_str and get_bar_ft do.
+        If bar_maru(5) = 0 Then j = 0 Else j = 11
         ' bar_ft must be filled before any get_bar_ft call below.
         Call set_bar_ft1(bar_ft)
 
@@ -157,7 +159,7 @@ Partial Public Class frmPanelRC
             ' force and take their strength through nMemb = 1.
             qu0(0) = (dati(1) + dati(18)) * bar_at(i + dati(9)) _
                    * get_bar_ft(kei_mat, dati(9))
-            qu0(0) = qu0(0) + dati(3) * bar_at(i + dati(10)) _
+            qu0(0) = qu0(0) + dati(3) * bar_at(j + dati(10)) _
                    * get_bar_ft(kei_mat, dati(10), 1)
             qu0(2) = (dati(2) + dati(19)) * bar_at(i + dati(9)) _
                    * get_bar_ft(kei_mat, dati(9))
@@ -169,7 +171,7 @@ Partial Public Class frmPanelRC
                    * get_bar_ft(kei_mat, dati(11))
             qu0(3) = (dati(4) + dati(20)) * bar_at(i + dati(11)) _
                    * get_bar_ft(kei_mat, dati(11))
-            qu0(3) = qu0(3) + dati(6) * bar_at(i + dati(12)) _
+            qu0(3) = qu0(3) + dati(6) * bar_at(j + dati(12)) _
                    * get_bar_ft(kei_mat, dati(12), 1)
         End If
 
@@ -281,15 +283,15 @@ Partial Public Class frmPanelRC
         '----------------------------------------------------------
         'JγΓÝNeXÑÍ
         Select Case NF1
-            ' NF1 picks κA and χ. Case 0 (┼) gives 10 and 1.0. Cases 3 and 4 (┴ ┬) give 7 and 0.7.
-            ' Cases 1 and 2 (├ ┤) give 5 and 0.7. The corner types give 3 and 0.4.
+            ' NF1 picks κA and χ. Case 0 (┼) gives 10 and 1.0. Cases 1 and 2 (├ ┤) give 7 and 0.7.
+            ' Cases 3 and 4 (┴ ┬) give 5 and 0.7. The corner types give 3 and 0.4.
             Case 0
                 resf(14) = 10
                 resf(6) = 1
-            Case 3, 4
+            Case 1, 2
                 resf(14) = 7
                 resf(6) = 0.7
-            Case 1, 2
+            Case 3, 4
                 resf(14) = 5
                 resf(6) = 0.7
             Case Else
@@ -409,9 +411,10 @@ Partial Public Class frmPanelRC
                     resf(2) = dati(7) * bar_at(i + dati(13)) _
                             * get_bar_ft(kei_mat, dati(13), 2)
 
-                    ' A zero width marks a round column: only a quarter of the bars count, and the
-                    ' lever depth is 0.886 × diameter.
-                    If datf(6) < 0.1 Then
+                    ' A zero width marks a round column: only a quarter of the bars count. The width is
+                    ' read from datf0, since datf(6) and datf(7) already hold the equal-area side,
+                    ' 0.886 × diameter, which is also the lever depth.
+                    If datf0(6) < 1 Then
                         resf(2) = 0.25 * resf(2)
                     End If
 
@@ -436,7 +439,7 @@ Partial Public Class frmPanelRC
                     resf(3) = dati(8) * bar_at(i + dati(14)) _
                             * get_bar_ft(kei_mat, dati(14), 2)
 
-                    If datf(9) < 0.1 Then
+                    If datf0(9) < 1 Then
                         resf(3) = 0.25 * resf(3)
                     End If
 

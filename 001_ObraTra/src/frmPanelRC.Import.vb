@@ -534,10 +534,10 @@ Partial Public Class frmPanelRC
                 If datf_imp(20) < 0.1 Then datf_imp(20) = datf_imp(19)
             End If
 
-            ' ns advances even when panel_170 rejects a member, so that record number is passed
-            ' over with nothing written to it.
+            ' A member that panel_170 rejects is not counted, and the next one takes its record.
             ns = ns + 1
             res = panel_170(datf_imp, dati_imp, resf_imp, title, t_kei_mat, ns)
+            If res = 0 Then ns = ns - 1
 
         End While
 
@@ -546,7 +546,7 @@ Partial Public Class frmPanelRC
         import = 0
         End Try
 
-        ' Count of members read, including any that failed the check.
+        ' Count of members saved.
         Return ns
 
     End Function

@@ -437,10 +437,12 @@ Partial Public Class frmWallRC
             dati(12) = CInt(tfs(9) + 0.1)
             dati(13) = CInt(tfs(10) + 0.1)
             dati(24) = CInt(tfs(11) + 0.1)
-            ' Records are numbered 1..nx in file order, and nx is returned as the record count.
+            ' Records are numbered 1..nx in file order, and nx is returned as the record count. A
+            ' member that swall_170 rejects is not counted, and the next one takes its record.
             nx = nx + 1
             '書き込み
             id = swall_170(datf, dati, resf, title, kei_mat, nx)
+            If id = 0 Then nx = nx - 1
         Loop
         Finally
         FileClose(2)

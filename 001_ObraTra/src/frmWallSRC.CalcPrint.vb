@@ -181,8 +181,8 @@ Partial Public Class frmWallSRC
         Dim i As Integer
         Dim at, dt0, a, ps, wfs, sgr As Single
         i = 0
-        ' A bar code above 10 selects the high-strength table; round bars use an offset of 11 into
-        ' bar_at.
+        ' A bar code above 10 selects the high-strength table, area included; round bars use an
+        ' offset of 11 into bar_at.
         If nbar2 > 10 Then
             sgr = 10 * hi_bar_data(nbar2 - 10, 3) '鉄筋降伏点
         ElseIf bar_maru(4) = 0 Then
@@ -201,6 +201,7 @@ Partial Public Class frmWallSRC
         ' The lever arm is 7/8 of the effective depth, e.g. d = 80 and dtf = 8 give 63.
         dt0 = (d - dtf) * 7 / 8 '応力中心間距離
         at = bar_at(i + nbar2)
+        If nbar2 > 10 Then at = hi_bar_data(nbar2 - 10, 1)
 
         ps = n * at / (0.1 * b * pitch)
         ' Steel is counted only when every steel dimension is given or sb1 is set; otherwise the

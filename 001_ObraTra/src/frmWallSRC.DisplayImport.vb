@@ -682,12 +682,13 @@ Partial Public Class frmWallSRC
             ' numbering in swall_170 follows mode, so this mapping holds only in mode 0.
             j += 1
             rtn = swall_170(c1, b1, r1, sName, k_mat, j)
+            If rtn = 0 Then j -= 1
         Loop
         Finally
             FileClose(2)
             import = 0
         End Try
-        ' Returns the number of members read, or 0 for a file with headers only.
+        ' Returns the number of members saved, or 0 for a file with headers only.
         import_data = j
 
     End Function

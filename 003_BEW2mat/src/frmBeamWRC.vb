@@ -25,8 +25,8 @@ Partial Public Class frmBeamWRC
 
     ''' <summary>
     ''' Reads the export: two header lines, then six lines per record. Returns the number of records
-    ''' read, including ones that fail the check. EOF is tested only before each record, so the file
-    ''' must hold complete six-line groups.
+    ''' saved; one that fails the check is left out. EOF is tested only before each record, so the
+    ''' file must hold complete six-line groups.
     ''' </summary>
     Function import_data() As Integer
 
@@ -222,10 +222,11 @@ Partial Public Class frmBeamWRC
             End If
 
             datf(35) = dat_tmp7(3) + dat_tmp7(4)
-            ' Counted before the call, so record numbers start at 1 whether or not the record
-            ' passes.
+            ' Counted before the call, so record numbers start at 1; a record that fails the check
+            ' is not counted, and the next one takes its place.
             nd = nd + 1
             sum = beam_170(datf, dati, resf, opt, ud, title_mat, kei_mat, nd)
+            If sum = 0 Then nd = nd - 1
         Loop
         Finally
         FileClose(2)
