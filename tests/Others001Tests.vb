@@ -318,6 +318,25 @@ Public Class Others001Tests
     End Sub
 
     <Fact>
+    Public Sub BaseSNgOnlyWithNoNgMemberGraphsTheShownBase()
+        Dim lines() As String = File.ReadAllLines("stubs/data/base_s.txt")
+        Array.Resize(lines, lines.Length - 6)
+        Dim export As String = Path.Combine(dir, "base_ok.txt")
+        File.WriteAllLines(export, lines)
+        Dim n As Single = 0
+        WithDialog("base_s",
+            Sub(f)
+                Modal.Run(Sub() Ctl(Of ComboBox)(f, "cboMode").SelectedIndex = 1)
+                Assert.Contains("NG部材はありません", Modal.Seen.Single())
+                Assert.Equal("1C1", Ctl(Of ComboBox)(f, "cboTitle").Text)
+                Modal.Run(Sub() Invoke(f, "LinkShowGraph_LinkClicked", f, Nothing))
+                n = mn_stress(0, 0, 0)
+            End Sub, export)
+        ' 1C1's N 850 + 110 (1C3's would be 420 + 60).
+        Assert.Equal(960.0F, n)
+    End Sub
+
+    <Fact>
     Public Sub BaseSStrongYAxisTakesTheWholeYCurve()
         ' An H column whose strong axis is Y (section code 1): X takes the second column pair of
         ' each M-N point, Y the first, here (−300, 0) (−130, 60) (0, 95) (1100, 170) (2600, 0).

@@ -34,8 +34,10 @@ Partial Public Class frmBaseS
             If ng_count = 0 Then
                 MsgBox("NG部材はありません", MsgBoxStyle.Information, job_name)
                 ' Resetting the selection raises this event again. Mode is still 0 then, so the
-                ' handler exits at its first check.
+                ' handler exits at its first check. The member shown is read back over the scan's
+                ' last one.
                 cboMode.SelectedIndex = 0
+                base_ref(datf1, datf2, dati, resf1, title, current)
                 Exit Sub
             Else
                 mode = 1

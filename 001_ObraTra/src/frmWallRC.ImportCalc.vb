@@ -657,6 +657,8 @@ Partial Public Class frmWallRC
                     '鉄筋名称No.11-23
                     aa = dati(8 + 3 * i) * hi_bar_data((dati(9 + 3 * i) - 10), 1)
                     aw = hi_bar_data((dati(9 + 3 * i) - 10), 3)
+                    ' SI data give it in N/mm², ten times smaller than the bar_ft scale, as in frmColRC.
+                    If unit_si = 1 And unit_conv = 1 Then aw = 10 * aw
                     ps = hi_bar_data((dati(9 + 3 * i) - 10), 4)
                 End If
                 '柱筋比

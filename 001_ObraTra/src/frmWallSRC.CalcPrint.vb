@@ -185,6 +185,8 @@ Partial Public Class frmWallSRC
         ' offset of 11 into bar_at.
         If nbar2 > 10 Then
             sgr = 10 * hi_bar_data(nbar2 - 10, 3) '鉄筋降伏点
+            ' Data not in SI give it on the bar_ft scale already, as in frmColRC.
+            If unit_si = 0 Or unit_conv = 0 Then sgr = hi_bar_data(nbar2 - 10, 3)
         ElseIf bar_maru(4) = 0 Then
             sgr = bar_ft(kei_mat(nbar2), 1)
         Else
