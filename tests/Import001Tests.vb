@@ -7,6 +7,11 @@ Imports ObraTra
 ''' (22-byte title, memb_index and err_index as Short, then the fields in their write order).
 ''' </summary>
 Public Class Import001Tests
+    Inherits TempFolderTests
+
+    Public Sub New()
+        MyBase.New("import001_")
+    End Sub
 
     Private Class Rec
         Private ReadOnly b() As Byte
@@ -164,20 +169,15 @@ Public Class Import001Tests
     Public Sub LeavesOutAMemberItsCheckRefuses(ByVal kind As String, ByVal run As String, ByVal line As Integer,
                                                ByVal value As String, ByVal invalid As String, ByVal third As String)
         AtRepoRoot()
-        Assert.Equal(0, set_env("stubs/launch/obratra_import_" & kind & ".txt"))
-        FileClose()
-        Dim lines() As String = File.ReadAllLines(FilExp)
-        Assert.Contains(value, lines(line))
-        lines(line) = lines(line).Replace(value, invalid)
-        ' An RC or SRC column gives the concrete on the line of each direction.
-        If kind.StartsWith("col_") And kind <> "col_s" Then lines(line + 2) = lines(line)
-        FilExp = Path.Combine(Path.GetTempPath(), kind & "_invalid.txt")
-        FilWrk = Path.ChangeExtension(FilExp, ".wrk")
-        File.WriteAllLines(FilExp, lines)
-        If File.Exists(FilWrk) Then File.Delete(FilWrk)
-        mode = 0
-        Modal.Run(Sub() CallByName(New frmMain, run, CallType.Method))
-        Dim all() As Byte = File.ReadAllBytes(FilWrk)
+        Dim wrk As String = Nothing
+        Modal.Run(Sub() wrk = ImportSample(dir, kind, Sub(m) CallByName(m, run, CallType.Method), edit:=
+            Sub(l)
+                Assert.Contains(value, l(line))
+                l(line) = l(line).Replace(value, invalid)
+                ' An RC or SRC column gives the concrete on the line of each direction.
+                If kind.StartsWith("col_") And kind <> "col_s" Then l(line + 2) = l(line)
+            End Sub))
+        Dim all() As Byte = File.ReadAllBytes(wrk)
         Assert.Equal(3, counter)
         Assert.Equal(3 * datsize, all.Length)
         Assert.Equal(third, New Rec(all.Skip(datsize).ToArray()).Text(0, 22))

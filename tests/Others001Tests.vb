@@ -26,20 +26,21 @@ Public Class Others001Tests
     End Sub
 
     ' Imports stubs/data/<kind>.txt (or export) as the batch launch does, into the temp folder;
-    ' setup runs after the launch file is read.
-    Private Function Import(ByVal kind As String, ByVal export As String, ByVal setup As Action) As String
+    ' setup runs after the launch file is read, and edit may change the export's lines.
+    Private Function Import(ByVal kind As String, ByVal export As String, ByVal setup As Action,
+                            ByVal edit As Action(Of List(Of String))) As String
         Return ImportSample(dir, kind, Sub(m) RunKind(kind, m),
                             Sub()
                                 If export IsNot Nothing Then FilExp = export
                                 If setup IsNot Nothing Then setup()
-                            End Sub)
+                            End Sub, edit)
     End Function
 
     ' Opens the kind's dialog from the menu on a copy of the imported file and hands it to act
     ' while it is shown. Returns the work copy as the dialog left it.
     Private Function WithDialog(ByVal kind As String, ByVal act As Action(Of Form), Optional ByVal export As String = Nothing,
-                                Optional ByVal setup As Action = Nothing) As Byte()
-        Dim wrk As String = Import(kind, export, setup)
+                                Optional ByVal setup As Action = Nothing, Optional ByVal edit As Action(Of List(Of String)) = Nothing) As Byte()
+        Dim wrk As String = Import(kind, export, setup, edit)
         calc_stat = 1
         DataFile(If(kind = "panel_rc", 9, If(kind = "brace", 10, 11))) = wrk
         FilTmp = Path.Combine(dir, kind & ".tmp")
@@ -149,10 +150,6 @@ Public Class Others001Tests
     <Fact>
     Public Sub PanelRCRoundBarsTakeTheRoundBarAllowables()
         ' The first joint's left beam gets 4-D10 slab bars.
-        Dim lines() As String = File.ReadAllLines("stubs/data/panel_rc.txt")
-        lines(4) = lines(4).Replace("700 0 0 640", "700 4 0 640")
-        Dim export As String = Path.Combine(dir, "panel_slab.txt")
-        File.WriteAllLines(export, lines)
         WithDialog("panel_rc",
             Sub(f)
                 ' Round main bars with bar_maru(6) = 1 are SR235: R22 (3.80 cm²) at 235 N/mm²
@@ -164,18 +161,12 @@ Public Class Others001Tests
                 bar_maru(6) = 0
                 Ctl(Of Button)(f, "btnCalc0").PerformClick()
                 Assert.Equal("1239", Txt(f, "lblResf3"))
-            End Sub, export, Sub() bar_maru(1) = 1)
+            End Sub, setup:=Sub() bar_maru(1) = 1,
+            edit:=Sub(l) l(4) = l(4).Replace("700 0 0 640", "700 4 0 640"))
     End Sub
 
     <Fact>
     Public Sub PanelRCRoundColumnCountsAQuarterOfItsBars()
-        ' The third joint (┬) with the ultimate check and a round lower column, 550 mm across with
-        ' 8-D22.
-        Dim lines() As String = File.ReadAllLines("stubs/data/panel_rc.txt")
-        lines(16) = "3 0 3 1 1 0 1 0 0"
-        lines(20) = "1 55 55 0 0 0 0 4 0 4 4 8 4 4 0 0 0 0 350 285"
-        Dim export As String = Path.Combine(dir, "panel_round.txt")
-        File.WriteAllLines(export, lines)
         WithDialog("panel_rc",
             Sub(f)
                 Ctl(Of ComboBox)(f, "cboTitle").SelectedIndex = 2
@@ -183,7 +174,13 @@ Public Class Others001Tests
                 ' count, so its yield moment, qc and QDju are a quarter of what all eight give (818,
                 ' 77).
                 Assert.Equal("204 ( 柱降伏 ) 899 > QDju 19", Row(f, "lblResf7", "lblResf8", "lblResf10"))
-            End Sub, export)
+            End Sub,
+            edit:=Sub(l)
+                      ' The third joint (┬) with the ultimate check and a round lower column, 550 mm
+                      ' across with 8-D22.
+                      l(16) = "3 0 3 1 1 0 1 0 0"
+                      l(20) = "1 55 55 0 0 0 0 4 0 4 4 8 4 4 0 0 0 0 350 285"
+                  End Sub)
     End Sub
 
 #End Region
@@ -319,10 +316,7 @@ Public Class Others001Tests
 
     <Fact>
     Public Sub BaseSNgOnlyWithNoNgMemberGraphsTheShownBase()
-        Dim lines() As String = File.ReadAllLines("stubs/data/base_s.txt")
-        Array.Resize(lines, lines.Length - 6)
-        Dim export As String = Path.Combine(dir, "base_ok.txt")
-        File.WriteAllLines(export, lines)
+        ' The sample without its NG base, 1C4.
         Dim n As Single = 0
         WithDialog("base_s",
             Sub(f)
@@ -331,7 +325,7 @@ Public Class Others001Tests
                 Assert.Equal("1C1", Ctl(Of ComboBox)(f, "cboTitle").Text)
                 Modal.Run(Sub() Invoke(f, "LinkShowGraph_LinkClicked", f, Nothing))
                 n = mn_stress(0, 0, 0)
-            End Sub, export)
+            End Sub, edit:=Sub(l) l.RemoveRange(l.Count - 6, 6))
         ' 1C1's N 850 + 110 (1C3's would be 420 + 60).
         Assert.Equal(960.0F, n)
     End Sub
@@ -359,7 +353,7 @@ Public Class Others001Tests
 
     <Fact>
     Public Sub BaseSTakesEachSectionsOwnAreaModulusAndAxes()
-        ' An H-300x300x10x15 (r 13, F 235) whose strong axis is Y, with both joint checks, under
+        ' An H-300x300x10x15 (r 13, steel code 3) whose strong axis is Y, with both joint checks, under
         ' N 900; then a pipe whose X and Y curves differ.
         Dim export As String = Path.Combine(dir, "base.txt")
         File.WriteAllLines(export, {
@@ -391,14 +385,10 @@ Public Class Others001Tests
     Public Sub BaseSBoltShearUnderTensionPastTheBolts()
         ' The first base under N = -300 ∓ 500: at the j end the tension 800 passes twice the bolts'
         ' 340 kN, and the bolt shear falls to that of one side, 340/√3 = 196 kN.
-        Dim lines() As String = File.ReadAllLines("stubs/data/base_s.txt")
-        lines(6) = "-300 10 8 500 120 60 0 8 6 95 110 55 0"
-        Dim export As String = Path.Combine(dir, "base.txt")
-        File.WriteAllLines(export, lines)
         WithDialog("base_s",
             Sub(f)
                 Assert.Equal({"-800", "196  >"}, Texts(f, "lblResf5", "lblResf8"))
-            End Sub, export)
+            End Sub, edit:=Sub(l) l(6) = "-300 10 8 500 120 60 0 8 6 95 110 55 0")
     End Sub
 
 #End Region
